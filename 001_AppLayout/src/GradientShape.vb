@@ -1,0 +1,141 @@
+Imports System.Math
+Imports System.Drawing.Drawing2D
+Public Class GradientShape
+    Inherits DiagramElement
+
+    Public Property Title() As String
+        Get
+            Return _title
+        End Get
+        Set(ByVal value As String)
+            _title = value
+        End Set
+    End Property
+    Private _title As String
+
+    Public Property OutlineColor() As Color
+        Get
+            Return _outlineColor
+        End Get
+        Set(ByVal value As Color)
+            _outlineColor = value
+        End Set
+    End Property
+    Private _outlineColor As Color
+
+    Public Property Transform() As AppSettings.GateFigure
+        Get
+            Return _transform
+        End Get
+        Set(ByVal value As AppSettings.GateFigure)
+            _transform = value
+        End Set
+    End Property
+    Private _transform As AppSettings.GateFigure
+
+    Private _middleBounds As Rectangle
+    Public _innerBounds As Rectangle
+
+    Public Overrides Sub Dispose()
+        EndPort = Nothing
+        MyBase.Dispose()
+    End Sub
+
+    Public Overrides Sub Paint(ByVal e As PaintEventArgs, ByVal t As Boolean)
+        ' The flag t is ignored.
+        Paint(e)
+    End Sub
+
+    Public Overrides Sub Paint(ByVal e As PaintEventArgs)
+        MyBase.Paint(e)
+
+        Dim brush As PathGradientBrush
+        ' One pen outlines all three polygons and is disposed at the end.
+        Dim pen As New Pen(New SolidBrush(GraphicsUtil.AdjustBrightness(OutlineColor, -100)), 2)
+        Dim points() As Point = GraphicsUtil.GetPolygonPoints(_innerBounds, Transform)
+        ' Polygons are filled only while EndPort is set. Outlines are always drawn.
+        If EndPort IsNot Nothing Then e.Graphics.FillPolygon(New SolidBrush(Color.FromArgb(100, OutlineColor)), points)
+        e.Graphics.DrawPolygon(pen, points)
+
+        points = GraphicsUtil.GetPolygonPoints(_middleBounds, Transform)
+        If EndPort IsNot Nothing Then e.Graphics.FillPolygon(New SolidBrush(Color.FromArgb(100, OutlineColor)), points)
+        e.Graphics.DrawPolygon(pen, points)
+
+        points = GraphicsUtil.GetPolygonPoints(Bounds, Transform)
+        brush = New PathGradientBrush(points)
+        brush.CenterColor = Color.FromArgb(100, Theme.BackgroundColor)
+        With brush
+            ' A single surround colour applies to every point of the polygon.
+            .SurroundColors = {Color.FromArgb(180, OutlineColor)}
+        End With
+        ' This fill is drawn over the inner rings. Its alpha of 100 at the centre and 180 at the
+        ' edge lets them show through.
+        If EndPort IsNot Nothing Then e.Graphics.FillPolygon(brush, points)
+        e.Graphics.DrawPolygon(pen, points)
+
+        brush.Dispose()
+        brush = Nothing
+        pen.Dispose()
+        pen = Nothing
+    End Sub
+
+
+    Public Overrides Sub UpdateLayout(ByVal e As Double, ByVal t As Double, ByVal [as] As Double, ByVal [by] As Double, _
+    ByVal [do] As Double, ByVal [if] As Double, ByVal [in] As Double, ByVal [is] As Double, ByVal [on] As Double, _
+    ByVal [or] As Double, ByVal ts As Double, ByVal trackLevels As Double)
+
+        Dim tCurX As Double
+        Dim tCurY As Double
+        Dim tCurH As Double
+        Dim tCurW As Double
+
+        Dim scaleFactor As Double
+
+        ' The inner ring is laid out at [do] + 0.06. The Bounds that the base call below produces
+        ' are read back to size it.
+        scaleFactor = GraphicsUtil.ComputeNextValue([if], [is], [or], trackLevels, [do] + 0.06, Theme.PerspectivePower)
+        tCurY = GraphicsUtil.ComputeNextValueAlt([in], [on], ts, trackLevels, [do] + 0.06, Theme.PerspectivePower)
+
+        MyBase.UpdateLayout(scaleFactor, tCurY, [as], [by], [do] + 0.06, [if], [in], [is], [on], [or], ts, trackLevels)
+
+        tCurW = Bounds.Width / 2
+        tCurH = Bounds.Height / 2
+        tCurX = Bounds.X + tCurW
+        tCurY = Bounds.Y + tCurH
+        ' The inner ring is half the size, centred on the same point. For Bounds (0,0,200,80):
+        ' centre (100,40), inner (50,20,100,40).
+        _innerBounds.X = CInt(tCurX - ((tCurW * 0.5)))
+        _innerBounds.Width = CInt((tCurW * 0.5) * 2)
+        _innerBounds.Y = CInt(tCurY - ((tCurH * 0.5)))
+        _innerBounds.Height = CInt((tCurH * 0.5) * 2)
+
+        ' The middle ring uses [do] + 0.03, between the inner offset and the outer one.
+        scaleFactor = GraphicsUtil.ComputeNextValue([if], [is], [or], trackLevels, [do] + 0.03, Theme.PerspectivePower)
+        tCurY = GraphicsUtil.ComputeNextValueAlt([in], [on], ts, trackLevels, [do] + 0.03, Theme.PerspectivePower)
+
+        MyBase.UpdateLayout(scaleFactor, tCurY, [as], [by], [do] + 0.03, [if], [in], [is], [on], [or], ts, trackLevels)
+
+        tCurW = Bounds.Width / 2
+        tCurH = Bounds.Height / 2
+        tCurX = Bounds.X + tCurW
+        tCurY = Bounds.Y + tCurH
+        ' Three-quarter size around the same centre. For Bounds (0,0,200,80) this gives
+        ' (25,10,150,60).
+        _middleBounds.X = CInt(tCurX - ((tCurW * 0.75)))
+        _middleBounds.Width = CInt((tCurW * 0.75) * 2)
+        _middleBounds.Y = CInt(tCurY - ((tCurH * 0.75)))
+        _middleBounds.Height = CInt((tCurH * 0.75) * 2)
+
+
+        ' Must run last. The two earlier base calls leave Bounds at the ring geometry, and this
+        ' call restores Bounds from the caller's own e and t.
+        MyBase.UpdateLayout(e, t, [as], [by], [do], [if], [in], [is], [on], [or], ts, trackLevels)
+
+    End Sub
+
+    Public Sub New()
+        OutlineColor = Theme.GateChipDefaultColor
+        Transform = Theme.GateChipDefaultFigure
+    End Sub
+
+End Class
