@@ -50,6 +50,8 @@ Public Class AppSettings
         Plain = 0
         Shadow = 1
         Outline = 2
+        Filename = Plain
+        TrimExt = Shadow
     End Enum
 #End Region
 #Region "ファイル入出力"
@@ -613,6 +615,11 @@ Public Class AppSettings
         Warning = 2
         Info = 3
         Verbose = 4
+        None = Off
+        z = [Error]
+        fps = Warning
+        zFps = Info
+        zFpsXY = Verbose
     End Enum
 #Region "コントロール"
 #Region "かく自然変換"
@@ -626,6 +633,7 @@ Public Class AppSettings
         ''' </summary>
         Reversed = -1
         Normal = 1
+        Inverted = Reversed
     End Enum
     ''' <summary>
     ''' カーソルの左右変換度合を示す値を取得または設定します。
@@ -747,6 +755,7 @@ Public Class AppSettings
     Public Enum DeployOrder
         Ascending = 0
         Descending = 1
+        左右優先 = Ascending
     End Enum
     Public Property ExtendFolderFileDeployOrder() As DeployOrder
         Get
@@ -1598,6 +1607,10 @@ Public Class AppSettings
         Right = 1
         Down = 2
         Left = 3
+        Inner = Up
+        RightAbove = Right
+        Above = Down
+        LeftAbove = Left
     End Enum
     ''' <summary>
     ''' Stored in the file as its integer value for the title direction, so the numbers must stay
@@ -1622,6 +1635,12 @@ Public Class AppSettings
         Right = 3
         Top = 4
         Bottom = 5
+        LeftTop = Horizontal
+        RightTop = Vertical
+        RightCenter = Left
+        RightBottom = Right
+        LeftBottom = Top
+        LeftCenter = Bottom
     End Enum
     ''' <summary>
     ''' Stored in the file as its integer value for the radar position, so the numbers must stay
@@ -1636,13 +1655,17 @@ Public Class AppSettings
         Bottom = 5
         BottomLeft = 6
         Left = 7
+        TopCenter = Top
+        MiddleRight = Right
+        BottomCenter = Bottom
+        MiddleLeft = Left
     End Enum
     ''' <summary>
     ''' Stored in the file as its integer value for the gate chip figure, so the numbers must stay
     ''' stable.
     ''' </summary>
     Public Enum GateFigure
-        Circle = 0
+        Circle = 7
         Square = 1
         Triangle = 2
         Diamond = 3
@@ -1650,6 +1673,13 @@ Public Class AppSettings
         Hexagon = 5
         Star = 6
         Cross = 7
+        Polygon3 = 0
+        Polygon4 = 1
+        Polygon5 = 2
+        Polygon6 = 3
+        Polygon8 = 4
+        Polygon10 = 5
+        Polygon12 = 6
     End Enum
     Public Enum ShapeKind
         Rectangle = 0
@@ -1666,6 +1696,21 @@ Public Class AppSettings
         Program = 11
         Url = 12
         Shortcut = 13
+        ExtraButton1 = 0
+        ExtraButton2 = 1
+        MiddleButton = 2
+        AltDouble = 3
+        CtrlDouble = 4
+        InsertDouble = 5
+        NumLockDouble = 6
+        Pause = 7
+        PauseDouble = 8
+        ScrollLockDouble = 9
+        ShiftDouble = 10
+        WheelUpDownUp = 11
+        WheelDownUpDown = 12
+        XButton1 = ExtraButton1
+        XButton2 = ExtraButton2
     End Enum
     Public Enum SizeLevel
         Small = 0

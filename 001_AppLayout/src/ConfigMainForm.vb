@@ -21,6 +21,8 @@ Partial Public Class ConfigMainForm
     Public Enum ClipboardAction As Integer
         Cut = 0
         Copy = 1
+        平行移動 = Cut
+        コピー配置 = Copy
     End Enum
 #End Region
 
@@ -68,6 +70,16 @@ Partial Public Class ConfigMainForm
     Private DefaultConfigPopup As TipDefaultForm
 
     Public Property LayerSetDocument As SettingsStore
+
+    ''' <summary>The shared settings, MainFormBase.App, under the name the editor reads them by.</summary>
+    Public Property AppConfig As AppSettings
+        Get
+            Return App
+        End Get
+        Set(ByVal value As AppSettings)
+            App = value
+        End Set
+    End Property
 
     ''' <summary>その時にユーザーが何をしているかを返す</summary>
     Private Function _GetNowForm() As EditMode

@@ -18,6 +18,12 @@ Public Class GraphicsUtil
         Plain = 0
         Labeled = 1
         Linked = 2
+        e子アイテムを展開しない = Plain
+        e動的にフォルダーを展開する = Labeled
+        e静的にフォルダーを展開する = Linked
+        フォルダー = Labeled
+        ファイル = Linked
+
     End Enum
 
 

@@ -197,7 +197,7 @@ Public Class IconItem
         End Get
     End Property
 
-    Public Overrides Function __n5feceb66ffc86f38d952786c() As DiagramElement
+    Public Function __n5feceb66ffc86f38d952786c() As DiagramElement
         ' MemberwiseClone copies the Bitmaps reference, so the clone and the original share one
         ' list, and releasing either empties both.
         Dim obj As IconItem = MemberwiseClone()
@@ -552,7 +552,7 @@ Public Class IconItem
     ''' This picks a stock resource id from ids for drives and known folders. path must not be
     ''' empty, because the first-character checks throw on an empty string.
     ''' </summary>
-    Private Function LoadStockIconFrom(ByVal path As String, ByVal iconSize As Integer, ByVal ids As IBitmapLoader) As Bitmap
+    Private Function LoadStockIconFrom(ByVal path As String, ByVal iconSize As Integer, ByVal ids As IconSourceBase) As Bitmap
         Dim iResourceIndex As Integer = 0
 
         If _isFolder AndAlso

@@ -132,7 +132,7 @@ Public Class IconTipPropertyControl
     ''' </summary>
     Private Sub SetExecuteFile(ByVal path As String)
         Me.targetItem.DirectoryPath = path
-        Me.targetItem.DisplayName = CStr(GraphicsUtil.GetFileNameForDisplay(Me.targetItem.DirectoryPath, ItemSelectorControl.SharedDocument.DisplaySettings))
+        Me.targetItem.DisplayName = CStr(GraphicsUtil.GetFileNameForDisplay(Me.targetItem.DirectoryPath, ItemSelectorControl.SharedDocument.CaptionDefaultType))
         Me.targetItem.ParentDirectory = System.IO.Path.GetDirectoryName(Me.targetItem.DirectoryPath)
         Me.targetItem.SmallIconPath = Me.targetItem.DirectoryPath
         Me.targetItem.MediumIconPath = Me.targetItem.DirectoryPath

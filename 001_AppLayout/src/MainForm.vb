@@ -25,7 +25,7 @@ Partial Public Class MainForm
             MyBase.EffectProgress = value
             ' Opacity follows the effect only when no back image is used; with a backdrop the form
             ' stays fully opaque.
-            If Not Config.UseBackImage AndAlso Config.BackImagePath = "" Then
+            If Not App.UseScreenshot AndAlso App.PictureFileName = "" Then
                 Opacity = value
             Else
                 Opacity = 1.0
@@ -37,7 +37,7 @@ Partial Public Class MainForm
         ' The Opened effect always starts; the cursor is restored only when the setting allows it.
         StartEffect(DisplaySettings.ZoomLevel.Opened)
 
-        If Not Config.SetCursorToCenterOnOpening Then Exit Sub
+        If Not App.MouseRestore Then Exit Sub
         Cursor.Position = SavedCursor
     End Sub
 
@@ -47,13 +47,13 @@ Partial Public Class MainForm
         SavedCursor = Cursor.Position
 
         'BackImagePathが""のときにのみ、CaptureBackImageする
-        If Config.BackImagePath = "" Then
+        If App.PictureFileName = "" Then
             If Backdrop IsNot Nothing Then
                 Backdrop.Dispose()
                 Backdrop = Nothing
             End If
 
-            If Config.UseBackImage Then
+            If App.UseScreenshot Then
                 ' The capture runs before Show() below, so it copies what lies under the form's
                 ' bounds rather than the form itself.
                 Backdrop = CaptureBackImage()
@@ -105,7 +105,7 @@ Partial Public Class MainForm
 
     Private Sub OnSubLauncherActivated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
 
-        BackColor = Config.CursorColor
+        BackColor = App.BackgroundColor
 
         ' When the bounds are unchanged only the layout is refreshed; otherwise the layer is moved
         ' and resized to match.
@@ -129,7 +129,7 @@ Partial Public Class MainForm
     Public Overrides Sub OnEffectStarting()
         ' The current graph and pan are saved before both forms hide, so the effect starts from
         ' this view.
-        ViewAnchor.Graph = IconLayer.CurrentItem
+        ViewAnchor.Current = IconLayer.CurrentItem
 
         ViewAnchor.PanX = IconLayer.PanX
         ViewAnchor.PanY = IconLayer.PanY
@@ -239,8 +239,8 @@ Partial Public Class MainForm
     Private Sub OnLauncher_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles IconLayer.MouseClick, Me.MouseClick
         If IconLayer.CurrentItem.Focus Is Nothing Then Exit Sub
         If Not TypeOf IconLayer.CurrentItem.Focus Is IconItem Then Exit Sub
-        If (e.Button = Config.btnClickFolderToShowProperty AndAlso CType(IconLayer.CurrentItem.Focus, IconItem).IsFolder) OrElse _
-            (e.Button = Config.btnClickFileToShowProperty AndAlso Not CType(IconLayer.CurrentItem.Focus, IconItem).IsFolder) Then
+        If (e.Button = App.LauncherTriggerFolderExplorer AndAlso CType(IconLayer.CurrentItem.Focus, IconItem).IsFolder) OrElse _
+            (e.Button = App.LauncherTriggerFileExplorer AndAlso Not CType(IconLayer.CurrentItem.Focus, IconItem).IsFolder) Then
             ShowPropertyOfFocusedItem()
         End If
     End Sub
@@ -276,10 +276,10 @@ Partial Public Class MainForm
 
             ' This gives whole cells minus one; for example, a width of 953 with size plus margin
             ' of 100 yields Int(9.53) - 1 = 8 columns.
-            Dim horizonBlockNum As Integer = CInt(Int(Me.Width / (Config.standardItemSize + Config.standardItemMargin)) - 1)
-            Dim verticalBlockNum As Integer = CInt(Int(Me.Height / (Config.standardItemSize + Config.standardItemMargin)) - 1)
+            Dim horizonBlockNum As Integer = CInt(Int(Me.Width / (App.IconSize + App.IconMargin)) - 1)
+            Dim verticalBlockNum As Integer = CInt(Int(Me.Height / (App.IconSize + App.IconMargin)) - 1)
 
-            file.EndPort = folderMaker.LayoutFolder(file.DirectoryPath, file.Column, file.Row, Config, horizonBlockNum, verticalBlockNum)
+            file.EndPort = folderMaker.LayoutFolder(file.DirectoryPath, file.Column, file.Row, App, horizonBlockNum, verticalBlockNum)
 
             If folderMaker.LastStatus = FileSystemScanner.ScanStatus.FolderNotFound Then
                 ' OnEffectStarting hides both forms first, so the message box is not left behind
@@ -321,7 +321,7 @@ Partial Public Class MainForm
 
             ' If SetupFolders fails, nothing starts; the GradientShape test below does not match
             ' an IconItem.
-            If file.IsFolder AndAlso file.EndPort Is Nothing AndAlso Config.dynamicFolderEnabled Then
+            If file.IsFolder AndAlso file.EndPort Is Nothing AndAlso App.ExtendFolderLayer Then
                 If SetupFolders(file) Then
                     If condition Then
                         StartEffect(DisplaySettings.ZoomLevel.DynamicFolderStuffed)
@@ -407,7 +407,7 @@ Partial Public Class MainForm
             Dim builder As New ContextMenuBuilder
             ' The menu is built into the single backgndFolder created in the constructor and
             ' reused every time.
-            builder.BuildMenu(IconLayer.CurrentItem, IconLayer.CurrentItem.Focus, backgndFolder, Config)
+            builder.BuildMenu(IconLayer.CurrentItem, IconLayer.CurrentItem.Focus, backgndFolder, App)
 
             IconLayer.CurrentItem = backgndFolder
             StartEffect(DisplaySettings.ZoomLevel.WorkspaceReplaced)
@@ -421,8 +421,8 @@ Partial Public Class MainForm
         ' Pointer motion is taken relative to AnchorPoint, and the cursor is snapped back each
         ' call. For example, with AnchorPoint.X 500 and x 510, PanX grows by 10 × Mouse_Horizon ×
         ' mouseHorizonOneMillimeter × Scale.
-        IconLayer.PanX -= (AnchorPoint.X - x) * CInt(Config.Mouse_Horizon) * Config.mouseHorizonOneMillimeter * IconLayer.CurrentItem.Scale
-        IconLayer.PanY -= (AnchorPoint.Y - y) * CInt(Config.Mouse_Vertical) * Config.mouseVerticalOneMillimeter * IconLayer.CurrentItem.Scale
+        IconLayer.PanX -= (AnchorPoint.X - x) * CInt(App.MouseInvertX) * App.MouseMoveRateX * IconLayer.CurrentItem.Scale
+        IconLayer.PanY -= (AnchorPoint.Y - y) * CInt(App.MouseInvertY) * App.MouseMoveRateY * IconLayer.CurrentItem.Scale
         Cursor.Position = AnchorPoint
 
         ' Static keeps its value across calls, so the caption fade only restarts when the focused
@@ -460,12 +460,12 @@ Partial Public Class MainForm
 
         If IconLayer.CurrentItem.Focus Is Nothing Then
             Select Case e.Button
-                Case Config.btnClickNonItemToOpenExplorer
+                Case App.LauncherTriggerBlankVanish
                     StartEffect(DisplaySettings.ZoomLevel.Opened)
                     Exit Sub
 
                 ' With no history this falls through to the button tests below.
-                Case Config.btnClickNonItemToReturnPrevious
+                Case App.LauncherTriggerBlankBackward
                     If NodeHistory.Count > 0 Then
                         StartEffect(DisplaySettings.ZoomLevel.Backward)
                         Exit Sub
@@ -479,10 +479,10 @@ Partial Public Class MainForm
 
         If (TypeOf IconLayer.CurrentItem.Focus Is IconItem AndAlso _
             CType(IconLayer.CurrentItem.Focus, IconItem).IsFolder AndAlso _
-            e.Button = Config.btnClickFolderToOpen) OrElse _
+            e.Button = App.LauncherTriggerFolderExtend) OrElse _
             (TypeOf IconLayer.CurrentItem.Focus Is IconItem AndAlso _
             Not CType(IconLayer.CurrentItem.Focus, IconItem).IsFolder AndAlso _
-            e.Button = Config.btnClickFileToOpen) OrElse _
+            e.Button = App.LauncherTriggerFileExecute) OrElse _
             (Not TypeOf IconLayer.CurrentItem.Focus Is IconItem AndAlso _
             e.Button = Windows.Forms.MouseButtons.Left) Then
             ' Needed because a Nothing focus also satisfies the "not IconItem" test above.
@@ -490,10 +490,10 @@ Partial Public Class MainForm
                 StartLaunch()
             End If
 
-        ElseIf condition = (e.Button = Config.btnClickGridItemEntersDynamicFolder) Then
+        ElseIf condition = (e.Button = App.LauncherTriggerContextMenu) Then
             GoDynamicFolder()
 
-        ElseIf condition = (e.Button = Config.btnClickItemToReturnPrevious) Then
+        ElseIf condition = (e.Button = App.LauncherTriggerBackward) Then
             If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.Backgnd Then
                 StartEffect(DisplaySettings.ZoomLevel.CloseMenu)
             ElseIf NodeHistory.Count > 0 Then
@@ -506,8 +506,8 @@ Partial Public Class MainForm
     Private Sub OnLauncher_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs) Handles IconLayer.MouseWheel, Me.MouseWheel
         If Not Visible Then Exit Sub
         If EffectTimer.Enabled Then Exit Sub
-        ' The wheel only records the current scale into Config.
-        Config.mouseWheelApplyingScale = IconLayer.CurrentItem.Scale
+        ' The wheel only records the current scale into App.MouseWheelZoomLimit.
+        App.MouseWheelZoomLimit = IconLayer.CurrentItem.Scale
     End Sub
 
     Protected Overrides Sub OnEffectCompleted(ByVal e As DisplaySettings.ZoomLevel)

@@ -14,6 +14,14 @@ Public Class NodeGraph
         Plain
         Primary
         Secondary
+        Normal = Plain
+        AUTOMATIC = Plain
+        上位 = Plain
+        下位 = Primary
+        Paste = Primary
+        Backgnd = Secondary
+        EndImage = Secondary
+        コンテキストメニュー = Secondary
     End Enum
 
     Public Delegate Sub NodeEventHandler(ByVal node As DiagramElement)
@@ -488,9 +496,9 @@ Public Class NodeGraph
                 'Logical connection, draw based on section review style
                 If level = 0 Then
                     If node Is Focus Then
-                        node.PaintHighlight(e, node.Bounds, highlightScale)
+                        node.PaintSelection(e, node.Bounds, highlightScale)
                     ElseIf Focus IsNot Nothing AndAlso node Is Focus.Label Then
-                        node.PaintHighlight(e, node.Bounds, highlightScale)
+                        node.PaintSelection(e, node.Bounds, highlightScale)
                     End If
                 End If
             End If

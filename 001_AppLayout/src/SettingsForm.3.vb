@@ -427,7 +427,7 @@ Partial Public Class SettingsForm
     End Sub
 
     'ボタンクリック
-    Private Sub PickAccentColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccentColorButton.Click
+    Private Sub PickAccentColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetButton.Click
         If ChooseColor(ExtraSettings.BackgroundColor) Then
             GraphicsUtil.StyleLabel(Me.TitleLabel, ExtraSettings.BackgroundColor)
             RaiseChanged(False)
@@ -495,14 +495,14 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickBorderColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles BorderColorButton.Click
+    Private Sub PickBorderColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         If ChooseColor(ExtraSettings.SelectColor1) Then
             GraphicsUtil.StyleLabel(Me.PreviewLabel, ExtraSettings.SelectColor1)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickShadowColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShadowColorButton.Click
+    Private Sub PickShadowColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         If ChooseColor(ExtraSettings.SelectColor2) Then
             GraphicsUtil.StyleLabel(Me.ModeLabel, ExtraSettings.SelectColor2)
             RaiseChanged(False)
@@ -521,7 +521,7 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickHighlightColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles HighlightColorButton.Click
+    Private Sub PickHighlightColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton10.Click
         If ChooseColor(ExtraSettings.ExtendFolderSymbolColor) Then
             GraphicsUtil.StyleLabel(Me.CaptionLabel22, ExtraSettings.ExtendFolderSymbolColor)
             RaiseChanged(False)
@@ -534,14 +534,14 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickBackgroundColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackgroundColorButton.Click
+    Private Sub PickBackgroundColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
         If ChooseColor(ExtraSettings.GridColor) Then
             GraphicsUtil.StyleLabel(Me.PathLabel, ExtraSettings.GridColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickMainFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainFontButton.Click
+    Private Sub PickMainFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintButton.Click
         If ChooseFont(ExtraSettings.CaptionFont) Then
             ExtraSettings.CaptionFont = Me.FontPicker.Font
             Me.PrintLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.CaptionFont)
@@ -549,14 +549,14 @@ Partial Public Class SettingsForm
         End If
     End Sub
 
-    Private Sub PickTextColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextColorButton.Click
+    Private Sub PickTextColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         If ChooseColor(ExtraSettings.CaptionBackColor) Then
             GraphicsUtil.StyleLabel(Me.CopyrightLabel, ExtraSettings.CaptionBackColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickSecondaryColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondaryColorButton.Click
+    Private Sub PickSecondaryColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpButton.Click
         If ChooseColor(ExtraSettings.CaptionForeColor) Then
             GraphicsUtil.StyleLabel(Me.VersionLabel, ExtraSettings.CaptionForeColor)
             RaiseChanged(False)
@@ -574,7 +574,7 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickSecondaryFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondaryFontButton.Click
+    Private Sub PickSecondaryFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportButton.Click
         If ChooseFont(ExtraSettings.TitleFont) Then
             ExtraSettings.TitleFont = Me.FontPicker.Font
             Me.ExportLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TitleFont)
@@ -582,7 +582,7 @@ Partial Public Class SettingsForm
         End If
     End Sub
 
-    Private Sub PickIconColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles IconColorButton.Click
+    Private Sub PickIconColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshButton.Click
         If ChooseColor(ExtraSettings.TitleForeColor) Then
             GraphicsUtil.StyleLabel(Me.RateLabel, ExtraSettings.TitleForeColor)
             RaiseChanged(False)
@@ -594,14 +594,14 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickFrameColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles FrameColorButton.Click
+    Private Sub PickFrameColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles UndoButton.Click
         If ChooseColor(ExtraSettings.TenkeyOddColor) Then
             GraphicsUtil.StyleLabel(Me.HistoryLabel, ExtraSettings.TenkeyOddColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickGridColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridColorButton.Click
+    Private Sub PickGridColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles FontButton.Click
         If ChooseColor(ExtraSettings.TenkeyEvenColor) Then
             GraphicsUtil.StyleLabel(Me.ColorLabel, ExtraSettings.TenkeyEvenColor)
             RaiseChanged(False)
@@ -612,7 +612,7 @@ Partial Public Class SettingsForm
         ExtraSettings.TenkeyGuidanceType = CType(Me.ThemeComboBox.SelectedIndex, ShortcutLabel.HintState)
     End Sub
 
-    Private Sub PickTitleFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles TitleFontButton.Click
+    Private Sub PickTitleFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click
         If ChooseFont(ExtraSettings.TenkeyFont) Then
             ExtraSettings.TenkeyFont = Me.FontPicker.Font
             Me.LanguageLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TenkeyFont)
@@ -626,7 +626,7 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickShadeColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShadeColorButton.Click
+    Private Sub PickShadeColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImportButton.Click
         If ChooseColor(ExtraSettings.CenterGuideColor) Then
             GraphicsUtil.StyleLabel(Me.ImportLabel, ExtraSettings.CenterGuideColor)
             RaiseChanged(False)
@@ -639,21 +639,21 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickLineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles LineColorButton.Click
+    Private Sub PickLineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton3.Click
         If ChooseColor(ExtraSettings.RadarBlipColor) Then
             GraphicsUtil.StyleLabel(Me.CaptionLabel7, ExtraSettings.RadarBlipColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickFillColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles FillColorButton.Click
+    Private Sub PickFillColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton2.Click
         If ChooseColor(ExtraSettings.RadarBackColor) Then
             GraphicsUtil.StyleLabel(Me.CaptionLabel5, ExtraSettings.RadarBackColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickOutlineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutlineColorButton.Click
+    Private Sub PickOutlineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton1.Click
         If ChooseColor(ExtraSettings.RadarVisibleAreaColor) Then
             GraphicsUtil.StyleLabel(Me.CaptionLabel3, ExtraSettings.RadarVisibleAreaColor)
             RaiseChanged(False)
@@ -677,7 +677,7 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickStatusFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles StatusFontButton.Click
+    Private Sub PickStatusFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton6.Click
         If ChooseFont(ExtraSettings.GuidanceFont) Then
             ExtraSettings.GuidanceFont = Me.FontPicker.Font
             Me.CaptionLabel14.Text = GraphicsUtil.DescribeFont(ExtraSettings.GuidanceFont)
@@ -685,14 +685,14 @@ Partial Public Class SettingsForm
         End If
     End Sub
 
-    Private Sub PickAltColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles AltColorButton.Click
+    Private Sub PickAltColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton5.Click
         If ChooseColor(ExtraSettings.GuidanceForeColor) Then
             GraphicsUtil.StyleLabel(Me.CaptionLabel12, ExtraSettings.GuidanceForeColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickCaptionColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionColorButton.Click
+    Private Sub PickCaptionColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton4.Click
         If ChooseColor(ExtraSettings.GuidanceBackColor) Then
             GraphicsUtil.StyleLabel(Me.CaptionLabel10, ExtraSettings.GuidanceBackColor)
             RaiseChanged(False)
@@ -734,7 +734,7 @@ Partial Public Class SettingsForm
     ''' ShowModal. ValueChanged is raised so listeners pick up the restored values. Close then runs
     ''' HandleFormClosing in Discard mode, which still shows the prompt when changes are pending.
     ''' </summary>
-    Private Sub ApplyAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplyCloseButton.Click
+    Private Sub ApplyAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton7.Click
         ExtraSettings.CopyFrom(Me._displaySettings)
         If Me._hasPendingChanges = True Then
             RaiseChanged(False)
@@ -743,7 +743,7 @@ Partial Public Class SettingsForm
     End Sub
 
     '初期化
-    Private Sub ResetToDefaults(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetButton.Click
+    Private Sub ResetToDefaults(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton9.Click
         ' Button2 (Cancel) is the default, so Enter leaves the settings unchanged.
         If MessageBox.Show("全体設定をインストール時の状態に戻しますか？", "全体設定値の復元確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Cancel Then Exit Sub
         ' Only ExtraSettings changes here; the snapshot is untouched, so closing in Discard mode
@@ -756,7 +756,7 @@ Partial Public Class SettingsForm
     ''' Confirm makes HandleFormClosing skip both the prompt and the snapshot restore, and that is
     ''' what keeps the edits.
     ''' </summary>
-    Private Sub ConfirmAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfirmButton.Click
+    Private Sub ConfirmAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton8.Click
         Me._closeMode = CloseMode.Confirm
         Me.Close()
     End Sub
@@ -820,7 +820,7 @@ Partial Public Class SettingsForm
     End Sub
 
 #Region "壁紙ファイルを開く"
-    Private Sub PickWallpaperFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrowseWallpaperButton.Click
+    Private Sub PickWallpaperFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
         Me.FilePicker.FileName = ExtraSettings.PictureFileName
         ' VB compares Nothing as equal to "", so a null name also skips setting InitialDirectory.
         If ExtraSettings.PictureFileName <> "" Then Me.FilePicker.InitialDirectory = System.IO.Path.GetDirectoryName(ExtraSettings.PictureFileName)

@@ -173,7 +173,7 @@ Public Class SettingsStore
         tx.Column = GraphicsUtil.SplitField(node.Attributes("position").Value, 0)
         tx.Row = GraphicsUtil.SplitField(node.Attributes("position").Value, 1)
         tx.Size = New System.Drawing.Size(GraphicsUtil.SplitField(node.Attributes("size").Value, 0), GraphicsUtil.SplitField(node.Attributes("size").Value, 1))
-        tx.TextFont = New System.Drawing.Font(GraphicsUtil.SplitField(node.Attributes("font").Value, 0), GraphicsUtil.SplitField(node.Attributes("font").Value, 1), GraphicsUtil.SplitField(node.Attributes("font").Value, 2))
+        tx.TextFont = New System.Drawing.Font(GraphicsUtil.SplitField(node.Attributes("font").Value, 0), CSng(GraphicsUtil.SplitField(node.Attributes("font").Value, 1)), CType(CInt(GraphicsUtil.SplitField(node.Attributes("font").Value, 2)), System.Drawing.FontStyle))
         tx.TextColor = System.Drawing.Color.FromArgb(GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 0), GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 1), GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 2), GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 3))
         tx.OutlineColor = System.Drawing.Color.FromArgb(GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 0), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 1), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 2), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 3))
         tx.Alignment = node.Attributes("align").Value

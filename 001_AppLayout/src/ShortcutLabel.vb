@@ -49,6 +49,9 @@ Public Class ShortcutLabel
         Pending = 1
         Armed = 2
         Fired = 3
+        Numbers = Pending
+        Whole = Armed
+        Letters = Fired
     End Enum
 
     Dim _history As Stack(Of NodeGraph)
@@ -68,6 +71,26 @@ Public Class ShortcutLabel
         End Get
         Set(ByVal value As NodeGraph)
             Me._current = value
+        End Set
+    End Property
+
+    Dim _panX As Double
+    Public Property PanX As Double
+        Get
+            Return Me._panX
+        End Get
+        Set(ByVal value As Double)
+            Me._panX = value
+        End Set
+    End Property
+
+    Dim _panY As Double
+    Public Property PanY As Double
+        Get
+            Return Me._panY
+        End Get
+        Set(ByVal value As Double)
+            Me._panY = value
         End Set
     End Property
 

@@ -41,6 +41,16 @@ Public Class TextOverlay
         HexagonPointedVertical = 7
         HexagonPointedHorizontal = 8
         RoundedRectangle = 9
+        fg_tetragon = Rectangle
+        fg_lackTopLeft = PentagonLeftTop
+        fg_lackTopRight = PentagonRightTop
+        fg_lackBottomRight = PentagonRightBottom
+        fg_lacktBottomLeft = PentagonLeftBottom
+        fg_ArrowLeft = HexagonPointedLeftRight
+        fg_ArrowRight = HexagonPointedTopBottom
+        fg_ArrowUp = HexagonPointedVertical
+        fg_ArrowBottom = HexagonPointedHorizontal
+        fg_roundRect = RoundedRectangle
     End Enum
 
     ''' <summary>
@@ -57,6 +67,9 @@ Public Class TextOverlay
         TopLeft = 6
         TopCenter = 7
         TopRight = 8
+        左中 = MiddleLeft
+        右中 = MiddleRight
+        左上 = TopLeft
     End Enum
 
     ''' <summary>
@@ -214,7 +227,7 @@ Public Class TextOverlay
     Private Sub DrawMiddleLine(ByVal e As System.Windows.Forms.PaintEventArgs)
         With e.Graphics
             Dim cr As New Pen(Me.TextColor)
-            .DrawRectangle(cr, Me.Bounds.X, Me.Bounds.Y + Me.Bounds.Height / 2, Me.Bounds.Width, 1)
+            .DrawRectangle(cr, Me.Bounds.X, Me.Bounds.Y + Me.Bounds.Height \ 2, Me.Bounds.Width, 1)
         End With
     End Sub
 

@@ -37,5 +37,9 @@ None = 0
 First = 1
 Second = 2
 Third = 4
+i小さなアイコン = None
+小 = First
+i大きなアイコン = Second
+i超大きなアイコン = Third
 End Enum
 End Namespace

@@ -1,0 +1,92 @@
+''' <summary>
+''' What chips draw with, read from the shared settings (DiagramElement.Theme): the stock bitmaps,
+''' the caption kind, the thumbnail size, the extensions that get an icon of their own, the icon
+''' cache and the folder corner colour. A stock bitmap the settings don't hold yet is a blank
+''' placeholder, kept in the settings so that their Dispose frees it.
+''' </summary>
+Public Class IconResources
+
+    Private Shared Function Stock(ByVal getIcon As Func(Of AppSettings, Bitmap), ByVal setIcon As Action(Of AppSettings, Bitmap)) As Bitmap
+        If getIcon(DiagramElement.Theme) Is Nothing Then setIcon(DiagramElement.Theme, New Bitmap(32, 32))
+        Return getIcon(DiagramElement.Theme)
+    End Function
+
+    ''' <summary>A chip whose icons could not be loaded.</summary>
+    Public Shared ReadOnly Property cxc As Bitmap
+        Get
+            Return Stock(Function(s) s.FileIcon, Sub(s, b) s.FileIcon = b)
+        End Get
+    End Property
+    ''' <summary>A chip with no bitmap at all.</summary>
+    Public Shared ReadOnly Property cxd As Bitmap
+        Get
+            Return Stock(Function(s) s.BlankIcon, Sub(s, b) s.BlankIcon = b)
+        End Get
+    End Property
+    ''' <summary>The ring menu's Backward command.</summary>
+    Public Shared ReadOnly Property cxe As Bitmap
+        Get
+            Return Stock(Function(s) s.BackwardIcon, Sub(s, b) s.BackwardIcon = b)
+        End Get
+    End Property
+    ''' <summary>The ring menu's Explorer command.</summary>
+    Public Shared ReadOnly Property cxf As Bitmap
+        Get
+            Return Stock(Function(s) s.ExplorerIcon, Sub(s, b) s.ExplorerIcon = b)
+        End Get
+    End Property
+    ''' <summary>The ring menu's GotoConfig command.</summary>
+    Public Shared ReadOnly Property cxg As Bitmap
+        Get
+            Return Stock(Function(s) s.ContextIcon, Sub(s, b) s.ContextIcon = b)
+        End Get
+    End Property
+    ''' <summary>The ring menu's ShowProperty command.</summary>
+    Public Shared ReadOnly Property cxh As Bitmap
+        Get
+            Return Stock(Function(s) s.FolderIcon, Sub(s, b) s.FolderIcon = b)
+        End Get
+    End Property
+    ''' <summary>The ring menu's RefreshDynamicFolderIcon command.</summary>
+    Public Shared ReadOnly Property cxi As Bitmap
+        Get
+            Return Stock(Function(s) s.ExtendIcon, Sub(s, b) s.ExtendIcon = b)
+        End Get
+    End Property
+    ''' <summary>The ring menu's MoveStartPosition command.</summary>
+    Public Shared ReadOnly Property cxj As Bitmap
+        Get
+            Return Stock(Function(s) s.VanishIcon, Sub(s, b) s.VanishIcon = b)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property cvu As AppSettings.CaptionKind
+        Get
+            Return DiagramElement.Theme.CaptionDefaultType
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property cvn As Integer
+        Get
+            Return DiagramElement.Theme.BitmapThumbnailMaxSize
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property cxb As Dictionary(Of String, String)
+        Get
+            Return DiagramElement.Theme.LinkExtensions
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property cxk As Dictionary(Of String, Bitmap)
+        Get
+            Return DiagramElement.Theme.ThumbnailCache
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property cuk As Color
+        Get
+            Return DiagramElement.Theme.ExtendFolderSymbolColor
+        End Get
+    End Property
+End Class
