@@ -200,7 +200,7 @@ Public Class NodeGraph
     Private _depth As Integer
     Private _root As DiagramElement
     Private _cellSize As Size
-    Private _zoom As Single
+    Private _zoom As Single = 1
     Private _focus, _hover As DiagramElement
     Private _offsetX, _offsetY, _scale As Double
     Private Shared _anchorX, _anchorY As Double
