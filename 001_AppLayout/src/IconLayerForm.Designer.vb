@@ -47,6 +47,7 @@ Partial Class IconLayerForm
         Me.MinimizeBox = False
         Me.Name = "IconLayer"
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.TransparencyKey = System.Drawing.Color.Black
         Me.ResumeLayout(False)
 

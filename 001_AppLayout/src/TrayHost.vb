@@ -94,6 +94,7 @@ Public Class TrayHost
         Dim area As Rectangle = Screen.FromPoint(Cursor.Position).WorkingArea
         Dim size As New Size(CInt(area.Width * Me.Settings.BackgroundSizeWidth), CInt(area.Height * Me.Settings.BackgroundSizeHeight))
         Me.Launcher.Bounds = New Rectangle(area.X + (area.Width - size.Width) \ 2, area.Y + (area.Height - size.Height) \ 2, size.Width, size.Height)
+        Me.Launcher.IconLayer.Bounds = Me.Launcher.Bounds
         Me.Launcher.AnchorPoint = New Point(Me.Launcher.Left + size.Width \ 2, Me.Launcher.Top + size.Height \ 2)
         Me._openKey = hotkey
         Me.Launcher.UpdateClipRegions()
