@@ -353,6 +353,7 @@ Public Class GraphicsUtil
         With node
             .Size = New Size(1, 1)
         End With
+        node.MarkDeleted()
         graph.PlaceNode(node, x, y)
         graph.Focus = node
         If withCaption Then

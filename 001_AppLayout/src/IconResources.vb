@@ -1,26 +1,36 @@
 ''' <summary>
 ''' What chips draw with, read from the shared settings (DiagramElement.Theme): the stock bitmaps,
 ''' the caption kind, the thumbnail size, the extensions that get an icon of their own, the icon
-''' cache and the folder corner colour. A stock bitmap the settings don't hold yet is a blank
-''' placeholder, kept in the settings so that their Dispose frees it.
+''' cache and the folder corner colour. A stock bitmap the settings don't hold yet is a plain
+''' grey placeholder (the blank one stays empty), kept in the settings so that their Dispose
+''' frees it.
 ''' </summary>
 Public Class IconResources
 
-    Private Shared Function Stock(ByVal getIcon As Func(Of AppSettings, Bitmap), ByVal setIcon As Action(Of AppSettings, Bitmap)) As Bitmap
-        If getIcon(DiagramElement.Theme) Is Nothing Then setIcon(DiagramElement.Theme, New Bitmap(32, 32))
+    Private Shared Function Stock(ByVal getIcon As Func(Of AppSettings, Bitmap), ByVal setIcon As Action(Of AppSettings, Bitmap), Optional ByVal blank As Boolean = False) As Bitmap
+        If getIcon(DiagramElement.Theme) Is Nothing Then
+            Dim placeholder As New Bitmap(32, 32)
+            If Not blank Then
+                Using g As Graphics = Graphics.FromImage(placeholder)
+                    g.FillRectangle(Brushes.Gray, 2, 2, 28, 28)
+                    g.DrawRectangle(Pens.Gainsboro, 2, 2, 27, 27)
+                End Using
+            End If
+            setIcon(DiagramElement.Theme, placeholder)
+        End If
         Return getIcon(DiagramElement.Theme)
     End Function
 
-    ''' <summary>A chip whose icons could not be loaded.</summary>
+    ''' <summary>A chip whose icons could not be loaded, as a folder's stock icons can't here.</summary>
     Public Shared ReadOnly Property cxc As Bitmap
         Get
-            Return Stock(Function(s) s.FileIcon, Sub(s, b) s.FileIcon = b)
+            Return Stock(Function(s) s.FolderIcon, Sub(s, b) s.FolderIcon = b)
         End Get
     End Property
     ''' <summary>A chip with no bitmap at all.</summary>
     Public Shared ReadOnly Property cxd As Bitmap
         Get
-            Return Stock(Function(s) s.BlankIcon, Sub(s, b) s.BlankIcon = b)
+            Return Stock(Function(s) s.BlankIcon, Sub(s, b) s.BlankIcon = b, True)
         End Get
     End Property
     ''' <summary>The ring menu's Backward command.</summary>
@@ -44,7 +54,7 @@ Public Class IconResources
     ''' <summary>The ring menu's ShowProperty command.</summary>
     Public Shared ReadOnly Property cxh As Bitmap
         Get
-            Return Stock(Function(s) s.FolderIcon, Sub(s, b) s.FolderIcon = b)
+            Return Stock(Function(s) s.FileIcon, Sub(s, b) s.FileIcon = b)
         End Get
     End Property
     ''' <summary>The ring menu's RefreshDynamicFolderIcon command.</summary>

@@ -165,6 +165,7 @@ Public Class SettingsStore
                 Next iNodeChild
             End If
         Next iNode
+        ic.MarkDeleted()
 
         Return ic
     End Function
