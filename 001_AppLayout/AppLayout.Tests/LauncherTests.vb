@@ -1,11 +1,160 @@
+Imports priterex.capture
+
 Public Class LauncherTests
+    Private Shared Function Chip(ByVal host As TrayHost, ByVal column As Integer, ByVal row As Integer) As DiagramElement
+        Return host.Launcher.CurrentState.NodeAt(column, row)
+    End Function
+
     <Fact>
     Public Sub TheMiddleButtonOpensTheLauncherOnTheHotKeysLayer()
-        Using host As TrayHost = Running.Start(Running.Tutorial)
-            host.OnTrigger(AppSettings.ShapeKind.MiddleButton)
-            Application.DoEvents()
+        Using host As TrayHost = Running.Launcher()
             Assert.True(host.Launcher.Visible)
             Assert.Same(host.Store.Layers("20260101000000"), host.Launcher.CurrentState)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AKeyTriggerNeedsTwoPressesWithinTheDoubleClickTime()
+        Using host As TrayHost = Running.Start(Running.Tutorial)
+            host.Store.Hotkeys.Add(AppSettings.ShapeKind.CtrlDouble, New ShortcutLabel With {.KeyCode = AppSettings.ShapeKind.CtrlDouble, .Caption = "20260101000001"})
+            host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyLControl))
+            Assert.False(host.Launcher.Visible)
+            host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyRControl))
+            Assert.True(host.Launcher.Visible)
+            Assert.Same(host.Store.Layers("20260101000001"), host.Launcher.CurrentState)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheWheelPatternUpDownUpOpensItsHotKey()
+        Using host As TrayHost = Running.Start(Running.Tutorial)
+            host.Store.Hotkeys.Add(AppSettings.ShapeKind.WheelUpDownUp, New ShortcutLabel With {.KeyCode = AppSettings.ShapeKind.WheelUpDownUp, .Caption = "20260101000001"})
+            host.OnMouseWheel(Nothing, Running.Input(delta:=120))
+            host.OnMouseWheel(Nothing, Running.Input(delta:=-120))
+            Assert.False(host.Launcher.Visible)
+            host.OnMouseWheel(Nothing, Running.Input(delta:=120))
+            Assert.True(host.Launcher.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MovingTheMousePansTheView()
+        Using host As TrayHost = Running.Launcher()
+            Dim panX As Double = host.Launcher.IconLayer.PanX
+            Dim anchor As Point = host.Launcher.AnchorPoint
+            host.OnMouseMove(Nothing, Running.Input(x:=anchor.X + 30, y:=anchor.Y))
+            Assert.Equal(panX + 30 * host.Launcher.CurrentState.Scale, host.Launcher.IconLayer.PanX, 3)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EscapeClosesTheLauncher()
+        Using host As TrayHost = Running.Launcher()
+            host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyEscape))
+            Assert.True(Running.Pump(Function() Not host.Launcher.Visible))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheSameHotKeyClosesTheLauncher()
+        Using host As TrayHost = Running.Launcher()
+            host.OnMouseDown(Nothing, Running.Input(MouseCapture.MouseButtons.Middle))
+            Assert.True(Running.Pump(Function() Not host.Launcher.Visible))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClickingAFolderChipExpandsItAndBackspaceGoesBack()
+        Using host As TrayHost = Running.Launcher()
+            Dim start As NodeGraph = host.Launcher.CurrentState
+            Dim folder As IconItem = CType(Chip(host, 1, 0), IconItem)
+            start.Focus = folder
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Left)
+            Assert.True(Running.Pump(Function() host.Launcher.IconLayer.CurrentItem Is folder.EndPort AndAlso folder.EndPort IsNot Nothing))
+            Assert.True(folder.EndPort.Values.OfType(Of IconItem).Any(Function(i) i.DirectoryPath.EndsWith("FirstTutorial.lys")))
+            Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
+            Running.Type(host.Launcher.IconLayer, ChrW(8))
+            Assert.True(Running.Pump(Function() host.Launcher.IconLayer.CurrentItem Is start))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClickingAGateEntersItsLayerAndHomeReturns()
+        Using host As TrayHost = Running.Launcher()
+            Dim start As NodeGraph = host.Launcher.CurrentState
+            start.Focus = Chip(host, 2, 0)
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Left)
+            Assert.True(Running.Pump(Function() host.Launcher.IconLayer.CurrentItem Is host.Store.Layers("20260101000001")))
+            Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
+            host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyHome))
+            Assert.True(Running.Pump(Function() host.Launcher.IconLayer.CurrentItem Is start))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClickingAFileChipLaunchesIt()
+        Using host As TrayHost = Running.Launcher()
+            Dim marker As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            Dim script As String = marker & ".sh"
+            IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "touch " & marker & vbLf)
+            Process.Start("chmod", "+x " & script).WaitForExit()
+            Dim chip As New IconItem(script)
+            host.Launcher.CurrentState.PlaceNode(chip, 4, 4)
+            host.Launcher.CurrentState.Focus = chip
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Left)
+            Assert.True(Running.Pump(Function() IO.File.Exists(marker)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AKeypadDigitNarrowsTheViewAndMinusWidensIt()
+        Using host As TrayHost = Running.Launcher()
+            For column As Integer = 0 To 3
+                For row As Integer = 2 To 5
+                    host.Launcher.CurrentState.PlaceNode(New IconItem(Running.Tutorial), column, row)
+                Next
+            Next
+            host.Launcher.IconLayer.RefreshView()
+            Dim partition As GridPartitioner = host.Launcher.IconLayer.ActiveViewState
+            Dim cell As GridPartitioner.GridCell = [Enum].GetValues(GetType(GridPartitioner.GridCell)).Cast(Of GridPartitioner.GridCell).OrderBy(Function(c) partition(c).Count).Last()
+            Assert.True(partition(cell).Count > 1)
+            ' The digits follow the numeric keypad: 1 is the bottom-left cell, 9 the top-right.
+            Running.Type(host.Launcher.IconLayer, CStr(CInt(cell) + 1)(0))
+            Assert.Equal(1, host.Launcher.IconLayer.ViewStateHistory.Count)
+            Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
+            Running.Type(host.Launcher.IconLayer, "-"c)
+            Assert.Equal(0, host.Launcher.IconLayer.ViewStateHistory.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheRightButtonOpensTheRingMenuWhoseBackwardClosesIt()
+        Using host As TrayHost = Running.Launcher()
+            Dim start As NodeGraph = host.Launcher.CurrentState
+            start.Focus = Chip(host, 1, 0)
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Right)
+            Dim menu As NodeGraph = host.Launcher.IconLayer.CurrentItem
+            Assert.Equal(NodeGraph.NodeMode.コンテキストメニュー, menu.Mode)
+            Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
+            menu.Focus = menu.Values.First(Function(c) c.Text = InputConstants.Backward)
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Left)
+            Assert.True(Running.Pump(Function() host.Launcher.IconLayer.CurrentItem Is start))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheRingMenusEditCommandOpensTheEditorOnTheChip()
+        Using host As TrayHost = Running.Launcher()
+            Dim folder As DiagramElement = Chip(host, 1, 0)
+            host.Launcher.CurrentState.Focus = folder
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Right)
+            Dim menu As NodeGraph = host.Launcher.IconLayer.CurrentItem
+            Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
+            menu.Focus = menu.Values.First(Function(c) c.Text = InputConstants.GotoConfig)
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Left)
+            Assert.True(Running.Pump(Function() host.Editor.Visible))
+            Assert.Same(folder, host.Editor.IconLayer.CurrentItem.Focus)
+            host.Editor.Hide()
         End Using
     End Sub
 End Class

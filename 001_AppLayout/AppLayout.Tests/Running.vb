@@ -16,6 +16,42 @@ Public Class Running
         Return host
     End Function
 
+    ''' <summary>Runs the message loop until the condition holds or three seconds pass.</summary>
+    Public Shared Function Pump(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim until As Date = Date.Now.AddSeconds(3)
+        Do Until condition() OrElse Date.Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return condition()
+    End Function
+
+    ''' <summary>A click on a form, as Windows Forms raises it from the window's mouse messages.</summary>
+    Public Shared Sub Click(ByVal form As Form, ByVal button As MouseButtons)
+        Dim e As New MouseEventArgs(button, 1, form.Width \ 2, form.Height \ 2, 0)
+        For Each name As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {e})
+        Next
+    End Sub
+
+    ''' <summary>A typed character on a form.</summary>
+    Public Shared Sub Type(ByVal form As Form, ByVal key As Char)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {New KeyPressEventArgs(key)})
+    End Sub
+
+    ''' <summary>Input as the global capture reports it.</summary>
+    Public Shared Function Input(Optional ByVal button As priterex.capture.MouseCapture.MouseButtons = 0, Optional ByVal key As Integer = 0, Optional ByVal delta As Integer = 0, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0) As priterex.capture.MouseCapture.MouseCaptureEventArgs
+        Return New priterex.capture.MouseCapture.MouseCaptureEventArgs With {.Button = button, .KeyCode = key, .Delta = delta, .X = x, .Y = y}
+    End Function
+
+    ''' <summary>Starts the program on the tutorial and opens the launcher with its middle-button hot key.</summary>
+    Public Shared Function Launcher() As TrayHost
+        Dim host As TrayHost = Start(Tutorial)
+        host.OnMouseDown(Nothing, Input(priterex.capture.MouseCapture.MouseButtons.Middle))
+        Pump(Function() host.Launcher.Visible AndAlso host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
+        Return host
+    End Function
+
     ''' <summary>The tutorial layer set the program ships.</summary>
     Public Shared ReadOnly Property Tutorial As String
         Get

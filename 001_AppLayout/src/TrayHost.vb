@@ -130,7 +130,7 @@ Public Class TrayHost
         Return True
     End Function
 
-    Private Sub OnKeyDown(ByVal sender As Object, ByVal e As MouseCapture.MouseCaptureEventArgs) Handles Capture.KeyDown
+    Public Sub OnKeyDown(ByVal sender As Object, ByVal e As MouseCapture.MouseCaptureEventArgs) Handles Capture.KeyDown
         If Me.Launcher.Visible Then
             Select Case e.KeyCode
                 Case InputConstants.KeyEscape
@@ -161,7 +161,7 @@ Public Class TrayHost
         If Me.IsDoublePress(trigger) Then Me.OnTrigger(trigger)
     End Sub
 
-    Private Sub OnMouseDown(ByVal sender As Object, ByVal e As MouseCapture.MouseCaptureEventArgs) Handles Capture.MouseDown
+    Public Sub OnMouseDown(ByVal sender As Object, ByVal e As MouseCapture.MouseCaptureEventArgs) Handles Capture.MouseDown
         Select Case e.Button
             Case MouseCapture.MouseButtons.Middle : Me.OnTrigger(AppSettings.ShapeKind.MiddleButton)
             Case MouseCapture.MouseButtons.XButton1 : Me.OnTrigger(AppSettings.ShapeKind.XButton1)
@@ -169,12 +169,12 @@ Public Class TrayHost
         End Select
     End Sub
 
-    Private Sub OnMouseMove(ByVal sender As Object, ByVal e As MouseCapture.MouseCaptureEventArgs) Handles Capture.MouseMove
+    Public Sub OnMouseMove(ByVal sender As Object, ByVal e As MouseCapture.MouseCaptureEventArgs) Handles Capture.MouseMove
         If Me.Launcher.Visible AndAlso Me._openKey IsNot Nothing Then Me.Launcher.PanView(e.X, e.Y, e.Button)
     End Sub
 
     ''' <summary>Wheel turns reach the editor, and ↑↓↑ or ↓↑↓ within the double-click time are triggers.</summary>
-    Private Sub OnMouseWheel(ByVal sender As Object, ByVal e As MouseCapture.MouseCaptureEventArgs) Handles Capture.MouseWheel
+    Public Sub OnMouseWheel(ByVal sender As Object, ByVal e As MouseCapture.MouseCaptureEventArgs) Handles Capture.MouseWheel
         If Me.Editor.Visible Then
             Me.Editor.OnGlobalMouseWheel(e)
             Return
