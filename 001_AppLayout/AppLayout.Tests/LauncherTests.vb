@@ -157,4 +157,27 @@ Public Class LauncherTests
             host.Editor.Hide()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TheWheelZooms()
+        Using host As TrayHost = Running.Launcher()
+            Dim scale As Double = host.Launcher.CurrentState.Scale
+            GetType(Control).GetMethod("OnMouseWheel", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(host.Launcher.IconLayer, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
+            Assert.NotEqual(scale, host.Launcher.CurrentState.Scale)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheMiddleButtonOnAFileChipShowsItsLocationInExplorer()
+        Using host As TrayHost = Running.Launcher()
+            Dim bin As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(bin)
+            IO.File.WriteAllText(Path.Combine(bin, "explorer.exe"), "#!/bin/sh" & vbLf & "echo ""$@"" > " & bin & "/shown" & vbLf)
+            Process.Start("chmod", "+x " & Path.Combine(bin, "explorer.exe")).WaitForExit()
+            Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+            host.Launcher.CurrentState.Focus = Chip(host, 0, 0)
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Middle)
+            Assert.True(Running.Pump(Function() IO.File.Exists(Path.Combine(bin, "shown"))))
+        End Using
+    End Sub
 End Class
