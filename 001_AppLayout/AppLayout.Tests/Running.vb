@@ -52,6 +52,27 @@ Public Class Running
         Return host
     End Function
 
+    ''' <summary>Answers the next modal dialog (a message box, an input box) as a user would.</summary>
+    Public Shared Sub Answer(ByVal result As DialogResult)
+        Dim known As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso Not known.Contains(f))
+                                   If dialog Is Nothing Then Return
+                                   timer.Stop()
+                                   dialog.DialogResult = result
+                               End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>Starts the program on the tutorial and opens the editor from the tray.</summary>
+    Public Shared Function Editor() As TrayHost
+        Dim host As TrayHost = Start(Tutorial)
+        host.Tray.ContextMenuStrip.Items(0).PerformClick()
+        Pump(Function() host.Editor.Visible AndAlso host.Editor.IconLayer.Visible)
+        Return host
+    End Function
+
     ''' <summary>The tutorial layer set the program ships.</summary>
     Public Shared ReadOnly Property Tutorial As String
         Get

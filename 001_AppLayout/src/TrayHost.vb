@@ -70,6 +70,7 @@ Public Class TrayHost
         Me.Editor.UpdateClipRegions()
     End Sub
 
+
     ''' <summary>Opens the launcher on the hot key's layer and start position (or the last view).</summary>
     Public Sub OpenLauncher(ByVal hotkey As ShortcutLabel)
         Dim anchor As ShortcutLabel = Me.Launcher.ViewAnchor

@@ -1,0 +1,84 @@
+Public Class EditorTests
+    Private Shared Function Layer(ByVal host As TrayHost, ByVal index As Integer) As NodeGraph
+        Return host.Store.Layers.Values(index)
+    End Function
+
+    <Fact>
+    Public Sub SelectingALayerInTheTreeShowsIt()
+        Using host As TrayHost = Running.Editor()
+            host.Editor.LayersControl.SelectedItem = Layer(host, 1)
+            Assert.Same(Layer(host, 1), host.Editor.IconLayer.CurrentItem)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheEmptyCellMenuMakesAGateChip()
+        Using host As TrayHost = Running.Editor()
+            Dim gates As Integer = Layer(host, 0).Values.OfType(Of GradientShape).Count
+            host.Editor.GateTipMenuItem.PerformClick()
+            Assert.Equal(gates + 1, Layer(host, 0).Values.OfType(Of GradientShape).Count)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheGatePanelLinksAGateToTheChosenLayer()
+        Using host As TrayHost = Running.Editor()
+            Dim gate As New GradientShape
+            Layer(host, 0).PlaceNode(gate, 6, 6)
+            host.Editor.LayersControl.SelectedItem = Layer(host, 0)
+            host.Editor.IconLayer.CurrentItem.Focus = gate
+            host.Editor.LinkGateTipPanel.CurrentItem = host.Editor.IconLayer.CurrentItem
+            host.Editor.LinkGateTipPanel.ItemsByName = host.Store.Layers
+            host.Editor.LinkGateTipPanel.PrepareLayout()
+            host.Editor.LinkGateTipPanel.Controls.OfType(Of ComboBox).Single().SelectedItem = Layer(host, 1)
+            Assert.True(Running.Pump(Function() gate.EndPort Is Layer(host, 1)))
+            Assert.True(Layer(host, 1).HasNodeAt(6, 6))
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddingALayerAsksItsNameAndPutsItInTheSet()
+        Using host As TrayHost = Running.Editor()
+            Dim count As Integer = host.Store.Layers.Count
+            Running.Answer(DialogResult.OK)
+            host.Editor.AddLayerMenuItem.PerformClick()
+            Assert.Equal(count + 1, host.Store.Layers.Count)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheSaveMenuWritesTheLayerSetToItsFile()
+        Using host As TrayHost = Running.Editor()
+            Dim saved As String = Path.GetTempFileName()
+            host.Settings.LayerSetFile = saved
+            host.Editor.SaveLayerSetMenuItem.PerformClick()
+            Dim again As New SettingsStore
+            Assert.True(again.LoadFile(saved))
+            Assert.Equal(host.Store.Layers.Keys, again.Layers.Keys)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheSettingsDialogsOkKeepsItsEdits()
+        Using host As TrayHost = Running.Editor()
+            Dim timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       Dim dialog As SettingsForm = Application.OpenForms.OfType(Of SettingsForm).FirstOrDefault()
+                                       If dialog Is Nothing OrElse Not dialog.Visible Then Return
+                                       timer.Stop()
+                                       dialog.ValueSlider2.Value = 9
+                                       GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog.ValueSlider2, {EventArgs.Empty})
+                                       dialog.ActionButton8.PerformClick()
+                                   End Sub
+            timer.Start()
+            host.Editor.GlobalSettingsMenuItem.PerformClick()
+            Assert.Equal(9 / 20.0, host.Settings.MouseWheelZoomRate)
+            host.Editor.Hide()
+        End Using
+    End Sub
+End Class
