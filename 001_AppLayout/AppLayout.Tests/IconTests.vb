@@ -1,0 +1,57 @@
+Public Class IconTests
+    Private Shared Function TempFile(ByVal extension As String) As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & extension)
+    End Function
+
+    Private Shared Function Loaded(ByVal path As String) As IconItem
+        Dim chip As New IconItem(path)
+        chip.MarkDeleted()
+        Return chip
+    End Function
+
+    <Fact>
+    Public Sub AnImageFileShowsAsItsOwnPicture()
+        Using host As TrayHost = Running.Start()
+            Dim png As String = TempFile(".png")
+            Using picture As New Bitmap(64, 64)
+                Using g As Graphics = Graphics.FromImage(picture)
+                    g.Clear(Color.Red)
+                End Using
+                picture.Save(png, Imaging.ImageFormat.Png)
+            End Using
+            Dim shown As Bitmap = Loaded(png)(32)
+            Assert.Equal(Color.Red.ToArgb(), shown.GetPixel(shown.Width \ 2, shown.Height \ 2).ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnyOtherFileShowsItsShellIconSharedThroughTheCache()
+        Using host As TrayHost = Running.Start()
+            Dim text As String = TempFile(".txt")
+            File.WriteAllText(text, "x")
+            Dim chip As IconItem = Loaded(text)
+            Assert.NotSame(IconResources.cxc, chip(32))
+            Assert.Contains(chip(32), IconResources.cxk.Values)
+            Dim other As String = TempFile(".txt")
+            File.WriteAllText(other, "y")
+            Assert.Same(chip(32), Loaded(other)(32))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnExtensionInTheLinkTableGetsAnIconOfItsOwn()
+        Using host As TrayHost = Running.Start()
+            Dim program As String = TempFile(".exe")
+            File.WriteAllText(program, "x")
+            Dim chip As IconItem = Loaded(program)
+            Assert.DoesNotContain(chip(32), IconResources.cxk.Values)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AMissingFileShowsThePlaceholder()
+        Using host As TrayHost = Running.Start()
+            Assert.Same(IconResources.cxc, Loaded(TempFile(".txt"))(32))
+        End Using
+    End Sub
+End Class
