@@ -63,21 +63,64 @@ Public Class EditorTests
         End Using
     End Sub
 
+    Private Shared Sub SetWheelRate(ByVal dialog As SettingsForm, ByVal value As Integer)
+        dialog.ValueSlider2.Value = value
+        GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog.ValueSlider2, {EventArgs.Empty})
+    End Sub
+
     <Fact>
-    Public Sub TheSettingsDialogsOkKeepsItsEdits()
+    Public Sub TheSettingsDialogsOkKeepsItsEditsAndCancelRestoresThem()
         Using host As TrayHost = Running.Editor()
-            Dim timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick, Sub()
-                                       Dim dialog As SettingsForm = Application.OpenForms.OfType(Of SettingsForm).FirstOrDefault()
-                                       If dialog Is Nothing OrElse Not dialog.Visible Then Return
-                                       timer.Stop()
-                                       dialog.ValueSlider2.Value = 9
-                                       GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog.ValueSlider2, {EventArgs.Empty})
-                                       dialog.ActionButton8.PerformClick()
-                                   End Sub
-            timer.Start()
+            Running.WhenShown(Of SettingsForm)(Sub(dialog)
+                                                   SetWheelRate(dialog, 9)
+                                                   dialog.ActionButton8.PerformClick()
+                                               End Sub)
             host.Editor.GlobalSettingsMenuItem.PerformClick()
             Assert.Equal(9 / 20.0, host.Settings.MouseWheelZoomRate)
+            Running.WhenShown(Of SettingsForm)(Sub(dialog)
+                                                   SetWheelRate(dialog, 3)
+                                                   Running.Answer(DialogResult.OK)
+                                                   dialog.ActionButton7.PerformClick()
+                                               End Sub)
+            host.Editor.GlobalSettingsMenuItem.PerformClick()
+            Assert.Equal(9 / 20.0, host.Settings.MouseWheelZoomRate)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheSettingsDialogRestoresTheDefaults()
+        Using host As TrayHost = Running.Editor()
+            Dim defaults As AppSettings = host.Settings.Clone()
+            defaults.ApplyGeneralDefaults()
+            host.Settings.MouseWheelZoomRate = defaults.MouseWheelZoomRate + 0.25
+            Running.WhenShown(Of SettingsForm)(Sub(dialog)
+                                                   Running.Answer(DialogResult.OK)
+                                                   dialog.ActionButton9.PerformClick()
+                                                   dialog.ActionButton8.PerformClick()
+                                               End Sub)
+            host.Editor.GlobalSettingsMenuItem.PerformClick()
+            Assert.Equal(defaults.MouseWheelZoomRate, host.Settings.MouseWheelZoomRate)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheChipDefaultsDialogKeepsOkAndRestoresOnCancel()
+        Using host As TrayHost = Running.Editor()
+            Running.WhenShown(Of TipDefaultForm)(Sub(dialog)
+                                                     dialog.GateFigureComboBox.SelectedIndex = 7
+                                                     dialog.OKButton.PerformClick()
+                                                 End Sub)
+            host.Editor.DefaultSettingsMenuItem.PerformClick()
+            Assert.Equal(AppSettings.GateFigure.Circle, host.Settings.GateChipDefaultFigure)
+            Running.WhenShown(Of TipDefaultForm)(Sub(dialog)
+                                                     dialog.GateFigureComboBox.SelectedIndex = 0
+                                                     Running.Answer(DialogResult.OK)
+                                                     dialog.CancelCloseButton.PerformClick()
+                                                 End Sub)
+            host.Editor.DefaultSettingsMenuItem.PerformClick()
+            Assert.Equal(AppSettings.GateFigure.Circle, host.Settings.GateChipDefaultFigure)
             host.Editor.Hide()
         End Using
     End Sub

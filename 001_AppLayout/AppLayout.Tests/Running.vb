@@ -65,6 +65,18 @@ Public Class Running
         timer.Start()
     End Sub
 
+    ''' <summary>Acts on a dialog of type T once it shows, as a user would.</summary>
+    Public Shared Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   timer.Stop()
+                                   act(dialog)
+                               End Sub
+        timer.Start()
+    End Sub
+
     ''' <summary>Starts the program on the tutorial and opens the editor from the tray.</summary>
     Public Shared Function Editor() As TrayHost
         Dim host As TrayHost = Start(Tutorial)
