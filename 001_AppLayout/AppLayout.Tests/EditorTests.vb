@@ -124,4 +124,24 @@ Public Class EditorTests
             host.Editor.Hide()
         End Using
     End Sub
+    <Fact>
+    Public Sub AFileDroppedOnTheCanvasBecomesAChip()
+        Using host As TrayHost = Running.Editor()
+            host.Editor.IconLayer.CurrentItem.Pinned = New DiagramElement With {.Column = 5, .Row = 5}
+            Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {Running.Tutorial}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(host.Editor.IconLayer, {drop})
+            Assert.Equal(Running.Tutorial, CType(host.Editor.IconLayer.CurrentItem.NodeAt(5, 5), IconItem).DirectoryPath)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AHotKeyChosenForALayerIsAssignedToIt()
+        Using host As TrayHost = Running.Editor()
+            host.Editor.LayersControl.SelectedItem = Layer(host, 1)
+            host.Editor.HotKeyPanel.HotKeyComboBox.SelectedIndex = 3
+            Assert.Equal(Layer(host, 1).Caption, host.Store.Hotkeys(AppSettings.ShapeKind.AltDouble).Caption)
+            host.Editor.Hide()
+        End Using
+    End Sub
 End Class
