@@ -144,4 +144,15 @@ Public Class EditorTests
             host.Editor.Hide()
         End Using
     End Sub
+    <Fact>
+    Public Sub TheWheelOverTheCanvasZoomsTheEditor()
+        Using host As TrayHost = Running.Editor()
+            Dim panel As Control = host.Editor.BackgroundPanel
+            Cursor.Position = panel.PointToScreen(New Point(panel.Width \ 2, panel.Height \ 2))
+            Dim scale As Double = host.Editor.IconLayer.CurrentItem.Scale
+            host.OnMouseWheel(Nothing, Running.Input(delta:=120))
+            Assert.NotEqual(scale, host.Editor.IconLayer.CurrentItem.Scale)
+            host.Editor.Hide()
+        End Using
+    End Sub
 End Class
