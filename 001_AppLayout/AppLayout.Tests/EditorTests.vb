@@ -65,7 +65,7 @@ Public Class EditorTests
 
     Private Shared Sub SetWheelRate(ByVal dialog As SettingsForm, ByVal value As Integer)
         dialog.ValueSlider2.Value = value
-        GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog.ValueSlider2, {EventArgs.Empty})
+        Running.Raise(dialog.ValueSlider2, "OnScroll", EventArgs.Empty)
     End Sub
 
     <Fact>
@@ -129,7 +129,7 @@ Public Class EditorTests
         Using host As TrayHost = Running.Editor()
             host.Editor.IconLayer.CurrentItem.Pinned = New DiagramElement With {.Column = 5, .Row = 5}
             Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {Running.Tutorial}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(host.Editor.IconLayer, {drop})
+            Running.Raise(host.Editor.IconLayer, "OnDragDrop", drop)
             Assert.Equal(Running.Tutorial, CType(host.Editor.IconLayer.CurrentItem.NodeAt(5, 5), IconItem).DirectoryPath)
             host.Editor.Hide()
         End Using

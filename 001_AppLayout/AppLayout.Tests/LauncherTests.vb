@@ -162,7 +162,7 @@ Public Class LauncherTests
     Public Sub TheWheelZooms()
         Using host As TrayHost = Running.Launcher()
             Dim scale As Double = host.Launcher.CurrentState.Scale
-            GetType(Control).GetMethod("OnMouseWheel", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(host.Launcher.IconLayer, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
+            Running.Raise(host.Launcher.IconLayer, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
             Assert.NotEqual(scale, host.Launcher.CurrentState.Scale)
         End Using
     End Sub

@@ -26,17 +26,22 @@ Public Class Running
         Return condition()
     End Function
 
+    ''' <summary>Runs a control's protected On… method, as Windows Forms does for the window's messages.</summary>
+    Public Shared Sub Raise(ByVal target As Control, ByVal name As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
     ''' <summary>A click on a form, as Windows Forms raises it from the window's mouse messages.</summary>
     Public Shared Sub Click(ByVal form As Form, ByVal button As MouseButtons)
         Dim e As New MouseEventArgs(button, 1, form.Width \ 2, form.Height \ 2, 0)
         For Each name As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {e})
+            Raise(form, name, e)
         Next
     End Sub
 
     ''' <summary>A typed character on a form.</summary>
     Public Shared Sub Type(ByVal form As Form, ByVal key As Char)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {New KeyPressEventArgs(key)})
+        Raise(form, "OnKeyPress", New KeyPressEventArgs(key))
     End Sub
 
     ''' <summary>Input as the global capture reports it.</summary>
