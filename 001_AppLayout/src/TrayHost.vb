@@ -41,6 +41,11 @@ Public Class TrayHost
         Me.Launcher.ViewAnchor = New ShortcutLabel
         Me.Editor = New ConfigMainForm
         Me.Editor.ViewAnchor = New ShortcutLabel
+        Me.Editor.LayerSetDocument = Me.Store
+        Me.Editor.AppConfig = Me.Settings
+        Me.Editor.SceneNodes = Me.Store.Layers
+        Me.Editor.IconLayer.CurrentItem = Me.Store.FirstLayer
+        Me.Editor.IconLayer.CurrentItem.Scale = Me.Settings.InitialZ
         Me.OnLayerSetOpened()
 
         Dim menu As New ContextMenuStrip
@@ -53,17 +58,15 @@ Public Class TrayHost
         splash.Close()
     End Sub
 
-    ''' <summary>A new or opened layer set replaces the graphs, history and hot-key state.</summary>
+    ''' <summary>
+    ''' A new or opened layer set replaces the launcher's graphs, history and hot-key state; the
+    ''' editor has already moved itself to the new set's first layer.
+    ''' </summary>
     Private Sub OnLayerSetOpened() Handles Editor.LayerSetOpened
         Me.Launcher.SceneNodes = Me.Store.Layers
         Me.Launcher.NodeHistory = New Stack(Of NodeGraph)
         Me.Launcher.CurrentState = Me.Store.FirstLayer
         Me._openKey = Nothing
-        Me.Editor.LayerSetDocument = Me.Store
-        Me.Editor.AppConfig = Me.Settings
-        Me.Editor.SceneNodes = Me.Store.Layers
-        Me.Editor.IconLayer.CurrentItem = Me.Store.FirstLayer
-        Me.Editor.IconLayer.CurrentItem.Scale = Me.Settings.InitialZ
     End Sub
 
     Public Sub ShowEditor()
