@@ -155,4 +155,53 @@ Public Class EditorTests
             host.Editor.Hide()
         End Using
     End Sub
+    <Fact>
+    Public Sub ANewLayerSetReplacesTheLauncherLayersAndTakesTheChosenFile()
+        Using host As TrayHost = Running.Editor()
+            Dim chosen As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".lys")
+            host.Editor.LayerSetSaveDialog.FileName = chosen
+            Running.Answer(DialogResult.OK, DialogResult.OK)
+            host.Editor.NewLayerSetMenuItem.PerformClick()
+            Assert.Equal(chosen, host.Settings.LayerSetFile)
+            Assert.Equal(1, host.Store.Layers.Count)
+            Assert.Same(host.Store.FirstLayer, host.Launcher.CurrentState)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpeningALayerSetLoadsItAndAnUnreadableOneShowsTheError()
+        Using host As TrayHost = Running.Editor()
+            File.WriteAllText("Broken.lys", "<root><layers>")
+            host.Settings.LayerSetFile = Path.GetFullPath("Broken.lys")
+            Dim titles As List(Of String) = Running.Answer(DialogResult.OK, DialogResult.OK, DialogResult.OK)
+            host.Editor.OpenLayerSetMenuItem.PerformClick()
+            Assert.Equal("ﾚｲﾔｰｾｯﾄの読み込み", titles.Last())
+            Assert.Equal(Path.GetFullPath("Broken.lys"), host.Settings.LayerSetFile)
+
+            File.Copy(Running.Tutorial, "Opened.lys", True)
+            host.Settings.LayerSetFile = Path.GetFullPath("Opened.lys")
+            Running.Answer(DialogResult.OK, DialogResult.OK)
+            host.Editor.OpenLayerSetMenuItem.PerformClick()
+            Assert.Equal("Opened.lys", Path.GetFileName(host.Settings.LayerSetFile))
+            Assert.Same(host.Store.FirstLayer, host.Launcher.CurrentState)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheEditorSavesTheLayerSetAndSettingsForTheNextStart()
+        Using host As TrayHost = Running.Editor()
+            host.Editor.LayersControl.SelectedItem = Layer(host, 1)
+            Running.Answer(DialogResult.OK)
+            host.Editor.AddLayerMenuItem.PerformClick()
+            host.Settings.MouseWheelZoomRate = 0.7
+            host.Editor.Close()
+            Assert.True(Running.Pump(Function() Not host.Editor.Visible))
+            Dim again As New SettingsStore
+            Assert.True(again.LoadFile(host.Settings.LayerSetFile))
+            Assert.Equal(host.Store.Layers.Keys, again.Layers.Keys)
+            Assert.Equal(0.7, New AppSettings().MouseWheelZoomRate)
+        End Using
+    End Sub
 End Class

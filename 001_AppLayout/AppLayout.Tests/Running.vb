@@ -4,13 +4,17 @@
 Public Class Running
     Public Shared Function Start(Optional ByVal layerSet As String = Nothing) As TrayHost
         Dim appData As String = Path.Combine(Path.GetTempPath(), "AppLayoutTests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(appData)
+        Directory.CreateDirectory(Path.Combine(appData, "Tutorial"))
+        Directory.CreateDirectory(Path.Combine(appData, "Prospector"))
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", appData)
         Environment.SetEnvironmentVariable("APPDATA", appData)
-        Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
-        ' The first run reads the layer set from the relative path AppSettings names.
-        If File.Exists("Tutorial\FirstTutorial.lys") Then File.Delete("Tutorial\FirstTutorial.lys")
-        If layerSet IsNot Nothing Then File.Copy(layerSet, "Tutorial\FirstTutorial.lys")
+        ' Mono takes the code's backslash paths as literal names and XmlDocument.Load reads them with
+        ' slashes, so links join the two, as 001_AppLayout/start does. The settings link is dangling
+        ' until the first save, so a first run finds no file.
+        Directory.SetCurrentDirectory(appData)
+        If layerSet IsNot Nothing Then File.Copy(layerSet, "Tutorial/FirstTutorial.lys")
+        Process.Start("ln", "-s Tutorial/FirstTutorial.lys 'Tutorial\FirstTutorial.lys'").WaitForExit()
+        Process.Start("ln", "-s '" & appData & "\Prospector\setting.xml' '" & appData & "/Prospector/setting.xml'").WaitForExit()
         Dim host As New TrayHost
         host.Start()
         Return host
@@ -57,18 +61,27 @@ Public Class Running
         Return host
     End Function
 
-    ''' <summary>Answers the next modal dialog (a message box, an input box) as a user would.</summary>
-    Public Shared Sub Answer(ByVal result As DialogResult)
+    ''' <summary>Answers the next modal dialogs (message boxes, input boxes, file dialogs) in turn as a user would, and returns their titles.</summary>
+    Public Shared Function Answer(ByVal ParamArray results As DialogResult()) As List(Of String)
         Dim known As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim titles As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso Not known.Contains(f))
                                    If dialog Is Nothing Then Return
-                                   timer.Stop()
-                                   dialog.DialogResult = result
+                                   known.Add(dialog)
+                                   titles.Add(dialog.Text)
+                                   If titles.Count = results.Length Then timer.Stop()
+                                   ' A file dialog takes the chosen name only through its own accept button.
+                                   If results(titles.Count - 1) = DialogResult.OK AndAlso dialog.AcceptButton IsNot Nothing AndAlso dialog.AcceptButton IsNot dialog.CancelButton Then
+                                       dialog.AcceptButton.PerformClick()
+                                   Else
+                                       dialog.DialogResult = results(titles.Count - 1)
+                                   End If
                                End Sub
         timer.Start()
-    End Sub
+        Return titles
+    End Function
 
     ''' <summary>Acts on a dialog of type T once it shows, as a user would.</summary>
     Public Shared Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))

@@ -121,6 +121,13 @@ Partial Public Class ConfigMainForm
             Me.LayersControl.RebuildTree()
         End If
     End Sub
+    ''' <summary>
+    ''' Closing the form validates only what the user can edit, the shown property panel. Mono's close
+    ''' validates every control, the hidden panels with no chip or an empty name too.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return Me.CurrentPropertyPanel Is Nothing OrElse Me.CurrentPropertyPanel.ValidateChildren()
+    End Function
     ''' <summary>フォームを閉じる時に閉じる動作を止めて代わりにふたつのフォームを隠す</summary>
     Private Sub _HideInsteadClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         ' Application.Exit must not be cancelled. Every other close reason is turned into hiding
