@@ -3,6 +3,32 @@ Public Class EditorTests
         Return host.Store.Layers.Values(index)
     End Function
 
+    ''' <summary>A mouse message on the editor's canvas over a cell of the current layer.</summary>
+    Private Shared Sub Mouse(ByVal host As TrayHost, ByVal name As String, ByVal button As MouseButtons, ByVal column As Integer, ByVal row As Integer)
+        Dim canvas As IconLayerForm = host.Editor.IconLayer
+        For x As Integer = 0 To canvas.ClientSize.Width Step 4
+            For y As Integer = 0 To canvas.ClientSize.Height Step 4
+                If canvas.ScreenToItem(x, y) = New Point(column, row) Then
+                    Running.Raise(canvas, name, New MouseEventArgs(button, 1, x, y, 0))
+                    Return
+                End If
+            Next
+        Next
+    End Sub
+
+    ''' <summary>The tutorial's folder chip, with the editor panned to it.</summary>
+    Private Shared Function ShownFolder(ByVal host As TrayHost) As IconItem
+        Dim folder As IconItem = CType(Layer(host, 0).NodeAt(1, 0), IconItem)
+        host.Editor.ShowChip(folder)
+        Return folder
+    End Function
+
+    ''' <summary>A click that drops the selection on an empty cell, then the right click that opens its menu.</summary>
+    Private Shared Sub OpenCellMenu(ByVal host As TrayHost, ByVal column As Integer, ByVal row As Integer)
+        Mouse(host, "OnMouseDown", MouseButtons.Left, column, row)
+        Mouse(host, "OnMouseUp", MouseButtons.Right, column, row)
+    End Sub
+
     <Fact>
     Public Sub SelectingALayerInTheTreeShowsIt()
         Using host As TrayHost = Running.Editor()
@@ -145,8 +171,12 @@ Public Class EditorTests
         End Using
     End Sub
     <Fact>
-    Public Sub TheWheelOverTheCanvasZoomsTheEditor()
+    Public Sub TheScrollBarsPanAndTheWheelOverTheCanvasZoomsTheEditor()
         Using host As TrayHost = Running.Editor()
+            Dim bar As HScrollBar = host.Editor.HorizontalScrollBar
+            bar.Value = bar.Minimum + 5
+            Running.Raise(bar, "OnScroll", New ScrollEventArgs(ScrollEventType.SmallIncrement, bar.Value))
+            Assert.Equal(bar.Minimum + 5, host.Editor.IconLayer.PanX)
             Dim panel As Control = host.Editor.BackgroundPanel
             Cursor.Position = panel.PointToScreen(New Point(panel.Width \ 2, panel.Height \ 2))
             Dim scale As Double = host.Editor.IconLayer.CurrentItem.Scale
@@ -155,6 +185,91 @@ Public Class EditorTests
             host.Editor.Hide()
         End Using
     End Sub
+    <Fact>
+    Public Sub AChipDraggedOnTheCanvasMovesToTheCellItIsDroppedOn()
+        Using host As TrayHost = Running.Editor()
+            Dim folder As IconItem = ShownFolder(host)
+            Mouse(host, "OnMouseDown", MouseButtons.Left, 1, 0)
+            Mouse(host, "OnMouseMove", MouseButtons.Left, 3, 2)
+            Mouse(host, "OnMouseUp", MouseButtons.Left, 3, 2)
+            Assert.Same(folder, Layer(host, 0).NodeAt(3, 2))
+            Assert.False(Layer(host, 0).HasNodeAt(1, 0))
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheChipMenuCopiesCutsPastesAndDeletes()
+        Using host As TrayHost = Running.Editor()
+            Dim folder As IconItem = ShownFolder(host)
+            Mouse(host, "OnMouseUp", MouseButtons.Right, 1, 0)
+            host.Editor.CopyMenuItem.PerformClick()
+            OpenCellMenu(host, 4, 4)
+            host.Editor.PasteMenuItem.PerformClick()
+            Assert.Same(folder, Layer(host, 0).NodeAt(1, 0))
+            Assert.Equal(folder.DirectoryPath, CType(Layer(host, 0).NodeAt(4, 4), IconItem).DirectoryPath)
+
+            Mouse(host, "OnMouseUp", MouseButtons.Right, 1, 0)
+            host.Editor.CutMenuItem.PerformClick()
+            OpenCellMenu(host, 5, 5)
+            host.Editor.PasteMenuItem.PerformClick()
+            Assert.Same(folder, Layer(host, 0).NodeAt(5, 5))
+            Assert.False(Layer(host, 0).HasNodeAt(1, 0))
+
+            Mouse(host, "OnMouseUp", MouseButtons.Right, 4, 4)
+            Running.Answer(DialogResult.OK)
+            host.Editor.DeleteChipMenuItem.PerformClick()
+            Assert.False(Layer(host, 0).HasNodeAt(4, 4))
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ATextChipTakesItsTextAndBindsToTheChipClickedInRelationMode()
+        Using host As TrayHost = Running.Editor()
+            Dim folder As IconItem = ShownFolder(host)
+            OpenCellMenu(host, 4, 4)
+            host.Editor.TextTipMenuItem.PerformClick()
+            Dim text As TextOverlay = CType(Layer(host, 0).NodeAt(4, 4), TextOverlay)
+            host.Editor.TextTipPanel.TextBox.Text = "メモ"
+            Assert.Equal("メモ", text.Text2)
+            host.Editor.TextTipPanel.RelationSelectCheck.Checked = True
+            Mouse(host, "OnMouseMove", MouseButtons.None, 1, 0)
+            Mouse(host, "OnMouseUp", MouseButtons.Left, 1, 0)
+            Assert.Same(folder, text.Label)
+            Assert.Same(text, folder.Label)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheFilePanelEditsTheClickedChip()
+        Using host As TrayHost = Running.Editor()
+            Dim folder As IconItem = ShownFolder(host)
+            Mouse(host, "OnMouseDown", MouseButtons.Left, 1, 0)
+            Mouse(host, "OnMouseUp", MouseButtons.Left, 1, 0)
+            host.Editor.IconTipPanel.CaptionTextBox.Text = "資料"
+            Running.Raise(host.Editor.IconTipPanel.CaptionTextBox, "OnValidated", EventArgs.Empty)
+            Assert.Equal("資料", folder.DisplayName)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheStartPositionModeTakesTheClickedChipsCell()
+        Using host As TrayHost = Running.Editor()
+            Dim hotKey As ShortcutLabel = host.Store.Hotkeys.Values.Single()
+            host.Editor.LayersControl.SelectedNode = host.Editor.LayersControl.NodeEntries.Single(Function(n) n.Value Is hotKey).Key
+            host.Editor.ShowChip(Layer(host, 0).NodeAt(2, 0))
+            host.Editor.HotKeyPanel.StartPositionCheckBox.Checked = True
+            Mouse(host, "OnMouseMove", MouseButtons.None, 2, 0)
+            Mouse(host, "OnMouseUp", MouseButtons.Left, 2, 0)
+            Assert.Equal(New Point(2, 0), hotKey.Location)
+            Assert.False(host.Editor.HotKeyPanel.IsStartPositionSelectMode)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ANewLayerSetReplacesTheLauncherLayersAndTakesTheChosenFile()
         Using host As TrayHost = Running.Editor()
