@@ -3,12 +3,12 @@ Public Class EditorTests
         Return host.Store.Layers.Values(index)
     End Function
 
-    ''' <summary>A mouse message on the editor's canvas over a cell of the current layer.</summary>
-    Private Shared Sub Mouse(ByVal host As TrayHost, ByVal name As String, ByVal button As MouseButtons, ByVal column As Integer, ByVal row As Integer)
+    ''' <summary>A mouse message on the editor's canvas over a cell of the current layer (or of the layer drawn over it).</summary>
+    Private Shared Sub Mouse(ByVal host As TrayHost, ByVal name As String, ByVal button As MouseButtons, ByVal column As Integer, ByVal row As Integer, Optional ByVal layer As NodeGraph = Nothing)
         Dim canvas As IconLayerForm = host.Editor.IconLayer
         For x As Integer = 0 To canvas.ClientSize.Width Step 4
             For y As Integer = 0 To canvas.ClientSize.Height Step 4
-                If canvas.ScreenToItem(x, y) = New Point(column, row) Then
+                If canvas.ScreenToItem(x, y, If(layer, canvas.CurrentItem)) = New Point(column, row) Then
                     Running.Raise(canvas, name, New MouseEventArgs(button, 1, x, y, 0))
                     Return
                 End If
@@ -66,12 +66,36 @@ Public Class EditorTests
     End Sub
 
     <Fact>
-    Public Sub AddingALayerAsksItsNameAndPutsItInTheSet()
+    Public Sub ALinkedGatesTargetCellIsTheCellClickedInLinkMode()
+        Using host As TrayHost = Running.Editor()
+            Dim gate As GradientShape = CType(Layer(host, 0).NodeAt(2, 0), GradientShape)
+            host.Editor.ShowChip(gate)
+            Mouse(host, "OnMouseDown", MouseButtons.Left, 2, 0)
+            Mouse(host, "OnMouseUp", MouseButtons.Left, 2, 0)
+            host.Editor.LinkGateTipPanel.ShootLinkChecked = True
+            Mouse(host, "OnMouseUp", MouseButtons.Left, 1, 1, gate.EndPort)
+            Assert.Equal(New Point(1, 1), New Point(gate.OffsetX, gate.OffsetY))
+            Assert.IsType(Of PolygonNode)(Layer(host, 1).NodeAt(1, 1))
+            Assert.False(Layer(host, 1).HasNodeAt(0, 0))
+            Assert.False(host.Editor.LinkGateTipPanel.ShootLinkChecked)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ALayerIsAddedWithTheNameAskedRenamedInItsPanelAndDeleted()
         Using host As TrayHost = Running.Editor()
             Dim count As Integer = host.Store.Layers.Count
             Running.Answer(DialogResult.OK)
             host.Editor.AddLayerMenuItem.PerformClick()
             Assert.Equal(count + 1, host.Store.Layers.Count)
+            Dim added As NodeGraph = host.Editor.LayersControl.SelectedItem
+            host.Editor.HotKeyPanel.NameTextBox.Text = "資料"
+            Running.Raise(host.Editor.HotKeyPanel.NameTextBox, "OnValidating", New ComponentModel.CancelEventArgs)
+            Assert.Equal("資料", added.Title)
+            Running.Answer(DialogResult.OK)
+            host.Editor.DeleteLayerMenuItem.PerformClick()
+            Assert.DoesNotContain(added, host.Store.Layers.Values)
             host.Editor.Hide()
         End Using
     End Sub
