@@ -23,6 +23,12 @@ Public Class EditorTests
         Return folder
     End Function
 
+    ''' <summary>A left click on a cell: it focuses the chip there, or acts in the current mode.</summary>
+    Private Shared Sub ClickCell(ByVal host As TrayHost, ByVal column As Integer, ByVal row As Integer)
+        Mouse(host, "OnMouseDown", MouseButtons.Left, column, row)
+        Mouse(host, "OnMouseUp", MouseButtons.Left, column, row)
+    End Sub
+
     ''' <summary>A click that drops the selection on an empty cell, then the right click that opens its menu.</summary>
     Private Shared Sub OpenCellMenu(ByVal host As TrayHost, ByVal column As Integer, ByVal row As Integer)
         Mouse(host, "OnMouseDown", MouseButtons.Left, column, row)
@@ -70,8 +76,7 @@ Public Class EditorTests
         Using host As TrayHost = Running.Editor()
             Dim gate As GradientShape = CType(Layer(host, 0).NodeAt(2, 0), GradientShape)
             host.Editor.ShowChip(gate)
-            Mouse(host, "OnMouseDown", MouseButtons.Left, 2, 0)
-            Mouse(host, "OnMouseUp", MouseButtons.Left, 2, 0)
+            ClickCell(host, 2, 0)
             host.Editor.LinkGateTipPanel.ShootLinkChecked = True
             Mouse(host, "OnMouseUp", MouseButtons.Left, 1, 1, gate.EndPort)
             Assert.Equal(New Point(1, 1), New Point(gate.OffsetX, gate.OffsetY))
@@ -270,8 +275,7 @@ Public Class EditorTests
     Public Sub TheFilePanelEditsTheClickedChip()
         Using host As TrayHost = Running.Editor()
             Dim folder As IconItem = ShownFolder(host)
-            Mouse(host, "OnMouseDown", MouseButtons.Left, 1, 0)
-            Mouse(host, "OnMouseUp", MouseButtons.Left, 1, 0)
+            ClickCell(host, 1, 0)
             host.Editor.IconTipPanel.CaptionTextBox.Text = "資料"
             Running.Raise(host.Editor.IconTipPanel.CaptionTextBox, "OnValidated", EventArgs.Empty)
             Assert.Equal("資料", folder.DisplayName)

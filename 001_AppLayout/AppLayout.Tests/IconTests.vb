@@ -3,6 +3,12 @@ Public Class IconTests
         Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & extension)
     End Function
 
+    Private Shared Function WrittenFile(ByVal extension As String) As String
+        Dim written As String = TempFile(extension)
+        File.WriteAllText(written, "x")
+        Return written
+    End Function
+
     Private Shared Function Loaded(ByVal path As String) As IconItem
         Dim chip As New IconItem(path)
         chip.MarkDeleted()
@@ -27,13 +33,11 @@ Public Class IconTests
     <Fact>
     Public Sub AnyOtherFileShowsItsShellIconSharedThroughTheCache()
         Using host As TrayHost = Running.Start()
-            Dim text As String = TempFile(".txt")
-            File.WriteAllText(text, "x")
+            Dim text As String = WrittenFile(".txt")
             Dim chip As IconItem = Loaded(text)
             Assert.NotSame(IconResources.cxc, chip(32))
             Assert.Contains(chip(32), IconResources.cxk.Values)
-            Dim other As String = TempFile(".txt")
-            File.WriteAllText(other, "y")
+            Dim other As String = WrittenFile(".txt")
             Assert.Same(chip(32), Loaded(other)(32))
         End Using
     End Sub
@@ -41,8 +45,7 @@ Public Class IconTests
     <Fact>
     Public Sub AnExtensionInTheLinkTableGetsAnIconOfItsOwn()
         Using host As TrayHost = Running.Start()
-            Dim program As String = TempFile(".exe")
-            File.WriteAllText(program, "x")
+            Dim program As String = WrittenFile(".exe")
             Dim chip As IconItem = Loaded(program)
             Assert.DoesNotContain(chip(32), IconResources.cxk.Values)
         End Using

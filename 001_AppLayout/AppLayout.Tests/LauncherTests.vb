@@ -5,6 +5,11 @@ Public Class LauncherTests
         Return host.Launcher.CurrentState.NodeAt(column, row)
     End Function
 
+    ''' <summary>A hot key of the given kind that opens the tutorial's second layer.</summary>
+    Private Shared Sub AddHotKey(ByVal host As TrayHost, ByVal trigger As AppSettings.ShapeKind)
+        host.Store.Hotkeys.Add(trigger, New ShortcutLabel With {.KeyCode = trigger, .Caption = "20260101000001"})
+    End Sub
+
     <Fact>
     Public Sub TheMiddleButtonOpensTheLauncherOnTheHotKeysLayer()
         Using host As TrayHost = Running.Launcher()
@@ -16,7 +21,7 @@ Public Class LauncherTests
     <Fact>
     Public Sub AKeyTriggerNeedsTwoPressesWithinTheDoubleClickTime()
         Using host As TrayHost = Running.Start(Running.Tutorial)
-            host.Store.Hotkeys.Add(AppSettings.ShapeKind.CtrlDouble, New ShortcutLabel With {.KeyCode = AppSettings.ShapeKind.CtrlDouble, .Caption = "20260101000001"})
+            AddHotKey(host, AppSettings.ShapeKind.CtrlDouble)
             host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyLControl))
             Assert.False(host.Launcher.Visible)
             host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyRControl))
@@ -28,7 +33,7 @@ Public Class LauncherTests
     <Fact>
     Public Sub TheWheelPatternUpDownUpOpensItsHotKey()
         Using host As TrayHost = Running.Start(Running.Tutorial)
-            host.Store.Hotkeys.Add(AppSettings.ShapeKind.WheelUpDownUp, New ShortcutLabel With {.KeyCode = AppSettings.ShapeKind.WheelUpDownUp, .Caption = "20260101000001"})
+            AddHotKey(host, AppSettings.ShapeKind.WheelUpDownUp)
             host.OnMouseWheel(Nothing, Running.Input(delta:=120))
             host.OnMouseWheel(Nothing, Running.Input(delta:=-120))
             Assert.False(host.Launcher.Visible)
