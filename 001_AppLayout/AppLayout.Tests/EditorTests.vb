@@ -209,8 +209,8 @@ Public Class EditorTests
             Dim panel As Control = host.Editor.BackgroundPanel
             Cursor.Position = panel.PointToScreen(New Point(panel.Width \ 2, panel.Height \ 2))
             Dim scale As Double = host.Editor.IconLayer.CurrentItem.Scale
-            host.OnMouseWheel(Nothing, Running.Input(delta:=120))
-            Assert.NotEqual(scale, host.Editor.IconLayer.CurrentItem.Scale)
+            Running.Wheel(-120)
+            Assert.True(host.Editor.IconLayer.CurrentItem.Scale > scale)
             host.Editor.Hide()
         End Using
     End Sub

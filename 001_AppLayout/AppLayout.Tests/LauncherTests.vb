@@ -34,10 +34,10 @@ Public Class LauncherTests
     Public Sub TheWheelPatternUpDownUpOpensItsHotKey()
         Using host As TrayHost = Running.Start(Running.Tutorial)
             AddHotKey(host, AppSettings.ShapeKind.WheelUpDownUp)
-            host.OnMouseWheel(Nothing, Running.Input(delta:=120))
-            host.OnMouseWheel(Nothing, Running.Input(delta:=-120))
+            Running.Wheel(120)
+            Running.Wheel(-120)
             Assert.False(host.Launcher.Visible)
-            host.OnMouseWheel(Nothing, Running.Input(delta:=120))
+            Running.Wheel(120)
             Assert.True(host.Launcher.Visible)
         End Using
     End Sub
@@ -167,8 +167,8 @@ Public Class LauncherTests
     Public Sub TheWheelZooms()
         Using host As TrayHost = Running.Launcher()
             Dim scale As Double = host.Launcher.CurrentState.Scale
-            Running.Raise(host.Launcher.IconLayer, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
-            Assert.NotEqual(scale, host.Launcher.CurrentState.Scale)
+            Running.Wheel(-120, host.Launcher.IconLayer)
+            Assert.True(host.Launcher.CurrentState.Scale > scale)
         End Using
     End Sub
 

@@ -53,6 +53,15 @@ Public Class Running
         Return New priterex.capture.MouseCapture.MouseCaptureEventArgs With {.Button = button, .KeyCode = key, .Delta = delta, .X = x, .Y = y}
     End Function
 
+    ''' <summary>
+    ''' A wheel notch as the message loop delivers it: a WM_MOUSEWHEEL through the message filters,
+    ''' the global capture's among them, then to the window it was turned over, if any.
+    ''' </summary>
+    Public Shared Sub Wheel(ByVal delta As Integer, Optional ByVal target As Control = Nothing)
+        Dim m As Message = Message.Create(IntPtr.Zero, &H20A, New IntPtr(delta << 16), IntPtr.Zero)
+        If Not Application.FilterMessage(m) AndAlso target IsNot Nothing Then target.WindowTarget.OnMessage(m)
+    End Sub
+
     ''' <summary>Starts the program on the tutorial and opens the launcher with its middle-button hot key.</summary>
     Public Shared Function Launcher() As TrayHost
         Dim host As TrayHost = Start(Tutorial)

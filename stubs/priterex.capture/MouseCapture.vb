@@ -110,7 +110,7 @@ Namespace priterex.capture
         Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
             Const WM_MOUSEWHEEL As Integer = &H20A
             If m.Msg = WM_MOUSEWHEEL Then
-                Dim delta As Integer = CShort((m.WParam.ToInt64() >> 16) And &HFFFF)
+                Dim delta As Integer = CInt(m.WParam.ToInt64() << 32 >> 48) ' the high word, signed
                 RaiseEvent MouseWheel(Me, New MouseCaptureEventArgs With {.X = Cursor.Position.X, .Y = Cursor.Position.Y, .Delta = delta})
             End If
             Return False
