@@ -19,14 +19,22 @@ Public Class LauncherTests
     End Sub
 
     <Fact>
-    Public Sub AKeyTriggerNeedsTwoPressesWithinTheDoubleClickTime()
+    Public Sub AKeyTriggerNeedsTwoPressesAndOpensOnItsStartPositionAsHomeLeavesIt()
         Using host As TrayHost = Running.Start(Running.Tutorial)
-            AddHotKey(host, AppSettings.ShapeKind.CtrlDouble)
-            host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyLControl))
+            Dim hotkey As New ShortcutLabel With {.KeyCode = AppSettings.ShapeKind.CtrlDouble, .Caption = "20260101000000", .Location = New Point(1, 0)}
+            host.Store.Hotkeys.Add(hotkey.KeyCode, hotkey)
+            Running.Press("Control_L")
+            Assert.True(Running.Pump(Function() hotkey.LastTime <> 0))
             Assert.False(host.Launcher.Visible)
-            host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyRControl))
-            Assert.True(host.Launcher.Visible)
-            Assert.Same(host.Store.Layers("20260101000001"), host.Launcher.CurrentState)
+            Running.Press("Control_R")
+            Assert.True(Running.Pump(Function() host.Launcher.Visible AndAlso host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None))
+            Assert.True(Running.Pump(Function() Chip(host, 1, 0) Is host.Launcher.CurrentState.Focus))
+            Dim panX As Double = host.Launcher.IconLayer.PanX, panY As Double = host.Launcher.IconLayer.PanY
+            Running.Press("Home")
+            Assert.True(Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.StartPosCancelled))
+            Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
+            Assert.Equal(panX, host.Launcher.IconLayer.PanX, 1.0)
+            Assert.Equal(panY, host.Launcher.IconLayer.PanY, 1.0)
         End Using
     End Sub
 

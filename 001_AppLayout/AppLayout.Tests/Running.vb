@@ -53,6 +53,11 @@ Public Class Running
         Return New priterex.capture.MouseCapture.MouseCaptureEventArgs With {.Button = button, .KeyCode = key, .Delta = delta, .X = x, .Y = y}
     End Function
 
+    ''' <summary>Presses and releases a key on the X display, where the global capture's poll sees it.</summary>
+    Public Shared Sub Press(ByVal key As String)
+        Process.Start("xdotool", "keydown " & key & " sleep 0.1 keyup " & key)
+    End Sub
+
     ''' <summary>
     ''' A wheel notch as the message loop delivers it: a WM_MOUSEWHEEL through the message filters,
     ''' the global capture's among them, then to the window it was turned over, if any.

@@ -83,6 +83,13 @@ Public Class TrayHost
         anchor.Location = hotkey.Location
         anchor.IsDoubled = hotkey.IsDoubled
         Me.Launcher.NodeHistory.Clear()
+        ' The layer is laid out at the launcher's bounds before the start position's pan is taken
+        ' from it; the editor shares the layout's anchors.
+        Dim area As Rectangle = Screen.FromPoint(Cursor.Position).WorkingArea
+        Dim size As New Size(CInt(area.Width * Me.Settings.BackgroundSizeWidth), CInt(area.Height * Me.Settings.BackgroundSizeHeight))
+        Me.Launcher.Bounds = New Rectangle(area.X + (area.Width - size.Width) \ 2, area.Y + (area.Height - size.Height) \ 2, size.Width, size.Height)
+        Me.Launcher.IconLayer.Bounds = Me.Launcher.Bounds
+        Me.Launcher.IconLayer.RefreshLayout()
         If keep Then
             Me.Launcher.CurrentState = anchor.Current
             Me.Launcher.IconLayer.PanX = anchor.PanX
@@ -90,15 +97,13 @@ Public Class TrayHost
         Else
             Me.Launcher.CurrentState = Me.Store.Layers(hotkey.Caption)
             Me.Launcher.CurrentState.Scale = Me.Settings.InitialZ
-            Dim start As Point = Me.Launcher.CurrentState.GetNodePosition(New DiagramElement With {.Column = hotkey.Location.X, .Row = hotkey.Location.Y})
+            Dim layer As NodeGraph = Me.Launcher.CurrentState
+            ' The start position's chip, as FocusShortcut pans to it; an empty start cell as a cell.
+            Dim start As Point = layer.GetNodePosition(If(layer.HasNodeAt(anchor.Location.X, anchor.Location.Y), layer.NodeAt(anchor.Location.X, anchor.Location.Y), New DiagramElement With {.Column = anchor.Location.X, .Row = anchor.Location.Y}))
             Me.Launcher.IconLayer.PanX = start.X
             Me.Launcher.IconLayer.PanY = start.Y
         End If
         Me.Launcher.IsIconActive = hotkey.IsDoubled
-        Dim area As Rectangle = Screen.FromPoint(Cursor.Position).WorkingArea
-        Dim size As New Size(CInt(area.Width * Me.Settings.BackgroundSizeWidth), CInt(area.Height * Me.Settings.BackgroundSizeHeight))
-        Me.Launcher.Bounds = New Rectangle(area.X + (area.Width - size.Width) \ 2, area.Y + (area.Height - size.Height) \ 2, size.Width, size.Height)
-        Me.Launcher.IconLayer.Bounds = Me.Launcher.Bounds
         Me.Launcher.AnchorPoint = New Point(Me.Launcher.Left + size.Width \ 2, Me.Launcher.Top + size.Height \ 2)
         Me._openKey = hotkey
         Me.Launcher.UpdateClipRegions()
