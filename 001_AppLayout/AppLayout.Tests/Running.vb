@@ -49,8 +49,8 @@ Public Class Running
     End Sub
 
     ''' <summary>Input as the global capture reports it.</summary>
-    Public Shared Function Input(Optional ByVal button As priterex.capture.MouseCapture.MouseButtons = 0, Optional ByVal key As Integer = 0, Optional ByVal delta As Integer = 0, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0) As priterex.capture.MouseCapture.MouseCaptureEventArgs
-        Return New priterex.capture.MouseCapture.MouseCaptureEventArgs With {.Button = button, .KeyCode = key, .Delta = delta, .X = x, .Y = y}
+    Public Shared Function Input(Optional ByVal button As priterex.capture.MouseCapture.MouseButtons = 0, Optional ByVal key As Integer = 0, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0) As priterex.capture.MouseCapture.MouseCaptureEventArgs
+        Return New priterex.capture.MouseCapture.MouseCaptureEventArgs With {.Button = button, .KeyCode = key, .X = x, .Y = y}
     End Function
 
     ''' <summary>Presses and releases a key on the X display, where the global capture's poll sees it.</summary>
