@@ -118,6 +118,34 @@ Public Class EditorTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AGateLinkedToAFolderTheLauncherOpenedIsSavedWithoutThatLink()
+        Using host As TrayHost = Running.Launcher()
+            Dim folder As IconItem = CType(host.Launcher.CurrentState.NodeAt(1, 0), IconItem)
+            host.Launcher.CurrentState.Focus = folder
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Left)
+            Assert.True(Running.Pump(Function() folder.EndPort IsNot Nothing))
+            host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyEscape))
+            Assert.True(Running.Pump(Function() Not host.Launcher.Visible))
+            host.Tray.ContextMenuStrip.Items(0).PerformClick()
+            Dim gate As GradientShape = CType(Layer(host, 0).NodeAt(2, 0), GradientShape)
+            host.Editor.LayersControl.SelectedItem = Layer(host, 0)
+            host.Editor.IconLayer.CurrentItem.Focus = gate
+            host.Editor.LinkGateTipPanel.CurrentItem = host.Editor.IconLayer.CurrentItem
+            host.Editor.LinkGateTipPanel.ItemsByName = host.Store.Layers
+            host.Editor.LinkGateTipPanel.PrepareLayout()
+            host.Editor.LinkGateTipPanel.Controls.OfType(Of ComboBox).Single().SelectedItem = folder.EndPort
+            Assert.True(Running.Pump(Function() gate.EndPort Is folder.EndPort))
+            Dim saved As String = Path.GetTempFileName()
+            host.Settings.LayerSetFile = saved
+            host.Editor.SaveLayerSetMenuItem.PerformClick()
+            Dim again As New SettingsStore
+            Assert.True(again.LoadFile(saved))
+            Assert.Null(again.Layers.Values(0).NodeAt(2, 0).EndPort)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
     Private Shared Sub SetWheelRate(ByVal dialog As SettingsForm, ByVal value As Integer)
         dialog.ValueSlider2.Value = value
         Running.Raise(dialog.ValueSlider2, "OnScroll", EventArgs.Empty)
@@ -139,6 +167,17 @@ Public Class EditorTests
                                                End Sub)
             host.Editor.GlobalSettingsMenuItem.PerformClick()
             Assert.Equal(9 / 20.0, host.Settings.MouseWheelZoomRate)
+            ' A new key guidance pattern is an edit too: Cancel asks before it restores.
+            Dim pattern As ShortcutLabel.HintState = host.Settings.TenkeyGuidanceType
+            Dim titles As List(Of String) = Nothing
+            Running.WhenShown(Of SettingsForm)(Sub(dialog)
+                                                   dialog.ThemeComboBox.SelectedIndex = (dialog.ThemeComboBox.SelectedIndex + 1) Mod dialog.ThemeComboBox.Items.Count
+                                                   titles = Running.Answer(DialogResult.OK)
+                                                   dialog.ActionButton7.PerformClick()
+                                               End Sub)
+            host.Editor.GlobalSettingsMenuItem.PerformClick()
+            Assert.Equal({"全体設定取り消し確認"}, titles)
+            Assert.Equal(pattern, host.Settings.TenkeyGuidanceType)
             host.Editor.Hide()
         End Using
     End Sub
@@ -149,13 +188,16 @@ Public Class EditorTests
             Dim defaults As AppSettings = host.Settings.Clone()
             defaults.ApplyGeneralDefaults()
             host.Settings.MouseWheelZoomRate = defaults.MouseWheelZoomRate + 0.25
+            Dim shown As Integer = 0
             Running.WhenShown(Of SettingsForm)(Sub(dialog)
                                                    Running.Answer(DialogResult.OK)
                                                    dialog.ActionButton9.PerformClick()
+                                                   shown = dialog.ValueSlider2.Value
                                                    dialog.ActionButton8.PerformClick()
                                                End Sub)
             host.Editor.GlobalSettingsMenuItem.PerformClick()
             Assert.Equal(defaults.MouseWheelZoomRate, host.Settings.MouseWheelZoomRate)
+            Assert.Equal(CInt(defaults.MouseWheelZoomRate * 20), shown)
             host.Editor.Hide()
         End Using
     End Sub
@@ -179,6 +221,49 @@ Public Class EditorTests
             host.Editor.Hide()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TheChipDefaultsDialogKeepsItsEditsWhenTheCancelPromptIsCancelled()
+        Using host As TrayHost = Running.Editor()
+            Dim caption As AppSettings.CaptionKind = host.Settings.CaptionDefaultType
+            Running.WhenShown(Of TipDefaultForm)(Sub(dialog)
+                                                     dialog.GateFigureComboBox.SelectedIndex = 1
+                                                     dialog.TextTipDefaultCreateTextKindComboBox.SelectedIndex = 2
+                                                     Running.Answer(DialogResult.Cancel)
+                                                     dialog.CancelCloseButton.PerformClick()
+                                                     dialog.OKButton.PerformClick()
+                                                 End Sub)
+            host.Editor.DefaultSettingsMenuItem.PerformClick()
+            Assert.Equal(CType(1, AppSettings.GateFigure), host.Settings.GateChipDefaultFigure)
+            Assert.Equal(AppSettings.CaptionKind.Outline, host.Settings.TextChipDefaultCreateTextType)
+            Assert.Equal(caption, host.Settings.CaptionDefaultType)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheChipDefaultsDialogShowsTheRestoredDefaultsAndCountsThemAsAnEdit()
+        Using host As TrayHost = Running.Editor()
+            Dim shownWidth As Integer = 0
+            Dim titles As List(Of String) = Nothing
+            Running.WhenShown(Of TipDefaultForm)(Sub(dialog)
+                                                     dialog.TextTipDefaultCreateSizeXPieceCombo.SelectedIndex = 4
+                                                     dialog.OKButton.PerformClick()
+                                                 End Sub)
+            host.Editor.DefaultSettingsMenuItem.PerformClick()
+            Running.WhenShown(Of TipDefaultForm)(Sub(dialog)
+                                                     titles = Running.Answer(DialogResult.OK, DialogResult.OK)
+                                                     dialog.RestoreDefaultButton.PerformClick()
+                                                     shownWidth = dialog.TextTipDefaultCreateSizeXPieceCombo.SelectedIndex + 1
+                                                     dialog.CancelCloseButton.PerformClick()
+                                                 End Sub)
+            host.Editor.DefaultSettingsMenuItem.PerformClick()
+            Assert.Equal(2, shownWidth)
+            Assert.Equal({"既定値の設定値の復元確認", "既定の設定取り消し確認"}, titles)
+            Assert.Equal(5, host.Settings.TextChipDefaultCreateSize.Width)
+            host.Editor.Hide()
+        End Using
+    End Sub
     <Fact>
     Public Sub AFileDroppedOnTheCanvasBecomesAChip()
         Using host As TrayHost = Running.Editor()
@@ -196,6 +281,12 @@ Public Class EditorTests
             host.Editor.LayersControl.SelectedItem = Layer(host, 1)
             host.Editor.HotKeyPanel.HotKeyComboBox.SelectedIndex = 3
             Assert.Equal(Layer(host, 1).Caption, host.Store.Hotkeys(AppSettings.ShapeKind.AltDouble).Caption)
+            ' The same layer, chosen through the gate below the first layer's hot key, takes a second one.
+            Dim firstKey As TreeNode = host.Editor.LayersControl.NodeEntries.Single(Function(n) n.Value.KeyCode = AppSettings.ShapeKind.MiddleButton).Key
+            host.Editor.LayersControl.SelectedNode = firstKey.Nodes.Cast(Of TreeNode).Single(Function(n) n.Tag Is Layer(host, 1))
+            host.Editor.HotKeyPanel.HotKeyComboBox.SelectedIndex = 4
+            Assert.Equal(Layer(host, 1).Caption, host.Store.Hotkeys(AppSettings.ShapeKind.CtrlDouble).Caption)
+            Assert.Equal(2, host.Editor.LayersControl.NodeEntries.Keys.Where(Function(n) n.Tag Is Layer(host, 1)).Count())
             host.Editor.Hide()
         End Using
     End Sub
@@ -249,6 +340,10 @@ Public Class EditorTests
             Running.Answer(DialogResult.OK)
             host.Editor.DeleteChipMenuItem.PerformClick()
             Assert.False(Layer(host, 0).HasNodeAt(4, 4))
+            ' The deleted chip leaves the selection, so a right click on an empty cell opens its menu.
+            Mouse(host, "OnMouseUp", MouseButtons.Right, 6, 6)
+            Assert.True(host.Editor.LeftClickMenu.Visible)
+            host.Editor.LeftClickMenu.Close()
             host.Editor.Hide()
         End Using
     End Sub
@@ -267,6 +362,9 @@ Public Class EditorTests
             Mouse(host, "OnMouseUp", MouseButtons.Left, 1, 0)
             Assert.Same(folder, text.Label)
             Assert.Same(text, folder.Label)
+            OpenCellMenu(host, 5, 5)
+            host.Editor.TextTipMenuItem.PerformClick()
+            Assert.Equal("", host.Editor.TextTipPanel.RelationTipLabel.Text)
             host.Editor.Hide()
         End Using
     End Sub
@@ -279,6 +377,14 @@ Public Class EditorTests
             host.Editor.IconTipPanel.CaptionTextBox.Text = "資料"
             Running.Raise(host.Editor.IconTipPanel.CaptionTextBox, "OnValidated", EventArgs.Empty)
             Assert.Equal("資料", folder.DisplayName)
+            ' Choosing the same program again keeps a file chip a file.
+            Dim file As New IconItem(Running.Tutorial)
+            Layer(host, 0).PlaceNode(file, 4, 4)
+            ClickCell(host, 4, 4)
+            Running.Answer(DialogResult.OK)
+            host.Editor.IconTipPanel.CallFileExeButton.PerformClick()
+            Assert.Equal(Running.Tutorial, file.DirectoryPath)
+            Assert.False(file.IsFolder)
             host.Editor.Hide()
         End Using
     End Sub
@@ -346,5 +452,28 @@ Public Class EditorTests
             Assert.Equal(host.Store.Layers.Keys, again.Layers.Keys)
             Assert.Equal(0.7, New AppSettings().MouseWheelZoomRate)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub FractionalFontSizesSavedUnderADecimalCommaLoadBackTheSame()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Using host As TrayHost = Running.Editor()
+                host.Settings.CaptionFont = New Font(host.Settings.CaptionFont.FontFamily, 10.5F, FontStyle.Bold)
+                Dim text As TextOverlay = CType(Layer(host, 0).NodeAt(0, 1), TextOverlay)
+                text.TextFont = New Font(text.TextFont.FontFamily, 12.5F)
+                host.Editor.Close()
+                Assert.True(Running.Pump(Function() Not host.Editor.Visible))
+                Dim font As Font = New AppSettings().CaptionFont
+                Assert.Equal(10.5F, font.Size)
+                Assert.Equal(FontStyle.Bold, font.Style)
+                Dim again As New SettingsStore
+                Assert.True(again.LoadFile(host.Settings.LayerSetFile))
+                Assert.Equal(12.5F, CType(again.Layers.Values(0).NodeAt(0, 1), TextOverlay).TextFont.Size)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 End Class

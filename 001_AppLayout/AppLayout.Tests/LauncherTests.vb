@@ -101,6 +101,8 @@ Public Class LauncherTests
             Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
             host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyHome))
             Assert.True(Running.Pump(Function() host.Launcher.IconLayer.CurrentItem Is start))
+            ' The step back ends by moving to the start position, which runs as an effect of its own.
+            Assert.True(Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.StartPosCancelled))
         End Using
     End Sub
 
@@ -177,6 +179,30 @@ Public Class LauncherTests
             Dim scale As Double = host.Launcher.CurrentState.Scale
             Running.Wheel(-120, host.Launcher.IconLayer)
             Assert.True(host.Launcher.CurrentState.Scale > scale)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SmallChipsZoomedFarOutStillPaint()
+        Using host As TrayHost = Running.Launcher()
+            host.Launcher.CurrentState.RemoveNodeAt(2, 0)
+            host.Settings.IconSize = 4
+            host.Settings.IconMargin = 0
+            host.Settings.LayerSpanZ = 3
+            host.Settings.PerspectivePower = 2
+            For notch As Integer = 1 To 25
+                Running.Wheel(-120, host.Launcher.IconLayer)
+            Next
+            Assert.True(host.Launcher.CurrentState.Scale > 8)
+            ' A paint that never ends would hang the program, so it runs on a thread of its own here.
+            Dim layer As IconLayerForm = host.Launcher.IconLayer
+            Dim painter As New Threading.Thread(Sub()
+                                                    Using picture As New Bitmap(layer.Width, layer.Height), g As Graphics = Graphics.FromImage(picture)
+                                                        Running.Raise(layer, "OnPaint", New PaintEventArgs(g, layer.ClientRectangle))
+                                                    End Using
+                                                End Sub) With {.IsBackground = True}
+            painter.Start()
+            Assert.True(painter.Join(5000))
         End Using
     End Sub
 

@@ -10,6 +10,17 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub AnUnreadableSettingFileStartsOnTheDefaults()
+        Using host As TrayHost = Running.Start()
+            File.WriteAllText("Prospector/setting.xml", "<root><control>")
+            Dim titles As List(Of String) = Running.Answer(DialogResult.OK)
+            Dim settings As New AppSettings
+            Assert.Equal({"設定取得エラー"}, titles)
+            Assert.Equal(0.1, settings.MouseWheelZoomRate)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheTrayMenuExitRaisesExit()
         Using host As TrayHost = Running.Start()
             Dim exited As Boolean = False

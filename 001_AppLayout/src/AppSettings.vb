@@ -71,9 +71,13 @@ Public Class AppSettings
 
         ' A missing file is reported as FileNotFound, which the constructor treats as a first run.
         If System.IO.File.Exists(m_SettingFilePath) Then
-            ' Only ReadFromXml catches exceptions. A file that is not well-formed XML makes Load
-            ' throw, and that exception passes out of LoadFromFile and the constructor.
-            l_serialzeObject.Load(m_SettingFilePath)
+            ' A file that is not well-formed XML is read as an empty document, which ReadFromXml
+            ' rejects like any other unreadable file.
+            Try
+                l_serialzeObject.Load(m_SettingFilePath)
+            Catch ex As Xml.XmlException
+                l_serialzeObject.RemoveAll()
+            End Try
             If (Not ReadFromXml(l_serialzeObject)) Then
                 ' The dialog is modal and shown while the constructor runs, so construction waits
                 ' until the user closes it.
@@ -500,7 +504,7 @@ Public Class AppSettings
     ''' other one still holds.
     ''' </summary>
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Dim l_obj As New AppSettings
+        Dim l_obj As AppSettings
         l_obj = Me.MemberwiseClone()
         Return l_obj
     End Function
@@ -1785,6 +1789,10 @@ Public Class AppSettings
         If Me.TenkeyFont IsNot Nothing Then
             Me.TenkeyFont.Dispose()
             Me.TenkeyFont = Nothing
+        End If
+        If Me.GuidanceFont IsNot Nothing Then
+            Me.GuidanceFont.Dispose()
+            Me.GuidanceFont = Nothing
         End If
 
         If Me.BlankIcon IsNot Nothing Then

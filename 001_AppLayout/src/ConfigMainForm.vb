@@ -379,7 +379,7 @@ Partial Public Class ConfigMainForm
             Return
         End If
 
-        Dim objectLocation As Point = Me.BackgroundPanel.Parent.PointToClient(New Point(e.X, e.Y))
+        Dim objectLocation As Point = Me.BackgroundPanel.PointToClient(New Point(e.X, e.Y))
         Call Me._SetScreenPoint(objectLocation.X, objectLocation.Y)
         ' Pinned was just set by _SetScreenPoint with useNoChip False, so it is never Nothing
         ' here. Any chip other than a link marker refuses the drop.
@@ -944,6 +944,8 @@ Partial Public Class ConfigMainForm
                 asked = asked Or Me.DeleteObject(Me.IconLayer.CurrentItem, chip, Not asked, deleteLabel)
             End If
         Next
+        ' The deleted chips leave the selection, so later moves, copies and menus do not act on them.
+        Me.CopyAndPasteQueue.ClearSelection()
         Me.IconLayer.Invalidate()
     End Sub
     ''' <summary>チップの種類に合わせて削除する。関連チップの削除を尋ねたらTrueを返す</summary>
@@ -1046,10 +1048,10 @@ Partial Public Class ConfigMainForm
 #Region "Layer Operation -- レイヤーの操作"
     ''' <summary>レイヤーを追加する</summary>
     Private Sub _AddLayer(ByVal sender As Object, ByVal e As EventArgs) Handles AddLayerMenuItem.Click
-        ' The caption is the key in Layers, built from local time to the second with a 12-hour
-        ' hour field. For example, 14:05:09 ends in "020509". Two layers added within the same
+        ' The caption is the key in Layers, built from local time to the second with a 24-hour
+        ' hour field. For example, 14:05:09 ends in "140509". Two layers added within the same
         ' second get the same caption.
-        Dim newLayerGuid As String = Now.ToString("yyyyMMddhhmmss")
+        Dim newLayerGuid As String = Now.ToString("yyyyMMddHHmmss")
         Dim newLayer As NodeGraph = New NodeGraph()
         newLayer.Caption = newLayerGuid
 

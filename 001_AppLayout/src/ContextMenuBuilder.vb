@@ -88,9 +88,9 @@ Public Class ContextMenuBuilder
         ' Config, back and start-position items are rebuilt on every call.
         CreateBackItem(settings)
         CreateStartPositionItem(settings)
-        ' Explorer and refresh items are created only once per builder, the first time target is
-        ' an IconItem. Later calls reuse them along with the Title taken from that first target.
-        If _explorerItem Is Nothing AndAlso TypeOf (target) Is IconItem Then
+        ' Explorer and refresh items are rebuilt for every IconItem target, so the explorer item's
+        ' Title is always the argument for this target.
+        If TypeOf (target) Is IconItem Then
             CreateExplorerItem(settings, CType(target, IconItem))
             CreateRefreshItem(settings)
         End If
@@ -164,8 +164,7 @@ Public Class ContextMenuBuilder
     Private Sub CreateExplorerItem(ByVal settings As AppSettings, ByVal target As IconItem)
         _explorerItem = New IconItem("explorer.exe")
         _explorerItem.Text = InputConstants.Explorer
-        ' The explorer item carries its command-line argument in Title, built from the target it
-        ' was first created for.
+        ' The explorer item carries its command-line argument in Title, built from the target.
         _explorerItem.Title = GraphicsUtil.GetExplorerArgument(target)
         _explorerItem.UseSmallIcon = False
         _explorerItem.UseMediumIcon = False

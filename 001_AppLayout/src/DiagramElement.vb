@@ -204,8 +204,10 @@ Public Class DiagramElement
     Private Sub PaintDefault(ByVal e As PaintEventArgs)
         ' Fills with the inverted background at alpha 100 and adds a 1-pixel border in the same
         ' colour.
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(100, GraphicsUtil.Invert(Theme.BackgroundColor))), Me.Bounds)
-        e.Graphics.DrawRectangle(New Pen(GraphicsUtil.Invert(Theme.BackgroundColor), 1), Me.Bounds)
+        Using fill As New SolidBrush(Color.FromArgb(100, GraphicsUtil.Invert(Theme.BackgroundColor))), border As New Pen(GraphicsUtil.Invert(Theme.BackgroundColor), 1)
+            e.Graphics.FillRectangle(fill, Me.Bounds)
+            e.Graphics.DrawRectangle(border, Me.Bounds)
+        End Using
     End Sub
 
     ''' <summary>
@@ -220,8 +222,10 @@ Public Class DiagramElement
         re = New Rectangle(rect.X - gldblThickness, rect.Y - gldblThickness,
             rect.Width + gldblThickness * 2, rect.Height + gldblThickness * 2)
 
-        Dim pn1 As Pen = New Pen(New Drawing2D.LinearGradientBrush(re, Theme.SelectColor1, Theme.SelectColor2, Drawing2D.LinearGradientMode.Vertical))
-        Dim pn2 As Pen = New Pen(New Drawing2D.LinearGradientBrush(re, GraphicsUtil.AdjustBrightness(Theme.SelectColor1, -90), GraphicsUtil.AdjustBrightness(Theme.SelectColor2, -90), Drawing2D.LinearGradientMode.Vertical))
+        Dim br1 As New Drawing2D.LinearGradientBrush(re, Theme.SelectColor1, Theme.SelectColor2, Drawing2D.LinearGradientMode.Vertical)
+        Dim br2 As New Drawing2D.LinearGradientBrush(re, GraphicsUtil.AdjustBrightness(Theme.SelectColor1, -90), GraphicsUtil.AdjustBrightness(Theme.SelectColor2, -90), Drawing2D.LinearGradientMode.Vertical)
+        Dim pn1 As Pen = New Pen(br1)
+        Dim pn2 As Pen = New Pen(br2)
         pn1.Width = 2
         pn2.Width = 2
         pn2.LineJoin = Drawing2D.LineJoin.Round
@@ -237,6 +241,8 @@ Public Class DiagramElement
         pn1 = Nothing
         pn2.Dispose()
         pn2 = Nothing
+        br1.Dispose()
+        br2.Dispose()
     End Sub
 
     Public Sub PaintEdgeGradient(ByVal e As PaintEventArgs)
@@ -271,10 +277,12 @@ Public Class DiagramElement
 
         ' The corner radius is the mean side length divided by 10, so 100x60 gives 8. When
         ' width+height is under 20, the radius would be 0 and nothing is drawn.
-        If Int((Bounds.Width + Bounds.Height) / 2 / 10) = 0 Then Exit Sub
+        If Int((Bounds.Width + Bounds.Height) / 2 / 10) = 0 Then gs.Dispose() : Exit Sub
         gp = GraphicsUtil.CreateRoundedRectPath(Bounds, CInt((Bounds.Width + Bounds.Height) / 2 / 10))
         e.Graphics.FillPath(gs, gp)
-        e.Graphics.DrawPath(New Pen(GraphicsUtil.AdjustBrightness(Me.BaseColor, 90), 1), gp)
+        Using edgePen As New Pen(GraphicsUtil.AdjustBrightness(Me.BaseColor, 90), 1)
+            e.Graphics.DrawPath(edgePen, gp)
+        End Using
         gp.Dispose()
         gp.Dispose()
 

@@ -20,7 +20,7 @@ Public Class FileSystemScanner
         Public FileSizeLow As Integer
         Public Reserved0 As Integer
         Public Reserved1 As Integer
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=256)> Public FileName As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> Public FileName As String
         <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=14)> Public AlternateFileName As String
 
     End Class
@@ -46,6 +46,7 @@ Public Class FileSystemScanner
     ''' </summary>
     Public Declare Function FindFirstFile Lib "kernel32" Alias "FindFirstFileA" (ByVal fileName As String, ByVal findData As FileSystemScanner.FindData) As Integer
     Public Declare Function FindNextFile Lib "kernel32" Alias "FindNextFileA" (ByVal findHandle As Integer, ByVal findData As FileSystemScanner.FindData) As Integer
+    Public Declare Function FindClose Lib "kernel32" (ByVal findHandle As Integer) As Integer
 
     ''' <summary>
     ''' Fills entries with folders first, then files, each sorted separately, and returns the folder
@@ -94,8 +95,9 @@ Public Class FileSystemScanner
             separator = "\"
         End If
 
-        ' FindFirstFile already returned the first entry, so it is handled before the loop.
-        If findData.FileName <> "." AndAlso findData.FileName <> ".." Then
+        ' FindFirstFile already returned the first entry, so it is handled before the loop. A
+        ' failed search (a missing folder) returns no entry.
+        If findHandle <> -1 AndAlso findData.FileName <> "." AndAlso findData.FileName <> ".." Then
             paths.Add(folderPath & separator & findData.FileName)
         End If
         result = -1
@@ -104,11 +106,13 @@ Public Class FileSystemScanner
 
             result = FindNextFile(findHandle, findData)
 
-            If findData.FileName <> "." AndAlso findData.FileName <> ".." Then
+            ' The call that ends the enumeration fails and leaves the previous entry in findData.
+            If result <> 0 AndAlso findData.FileName <> "." AndAlso findData.FileName <> ".." Then
                 paths.Add(folderPath & "\" & findData.FileName)
             End If
 
         End While
+        If findHandle <> -1 Then FindClose(findHandle)
         entries = paths.ToArray
 
     End Sub

@@ -50,15 +50,17 @@ Public Class GradientShape
         MyBase.Paint(e)
 
         Dim brush As PathGradientBrush
-        ' One pen outlines all three polygons and is disposed at the end.
-        Dim pen As New Pen(New SolidBrush(GraphicsUtil.AdjustBrightness(OutlineColor, -100)), 2)
+        ' One pen outlines all three polygons and one brush fills the two inner ones; both are
+        ' disposed at the end.
+        Dim pen As New Pen(GraphicsUtil.AdjustBrightness(OutlineColor, -100), 2)
+        Dim ringBrush As New SolidBrush(Color.FromArgb(100, OutlineColor))
         Dim points() As Point = GraphicsUtil.GetPolygonPoints(_innerBounds, Transform)
         ' Polygons are filled only while EndPort is set. Outlines are always drawn.
-        If EndPort IsNot Nothing Then e.Graphics.FillPolygon(New SolidBrush(Color.FromArgb(100, OutlineColor)), points)
+        If EndPort IsNot Nothing Then e.Graphics.FillPolygon(ringBrush, points)
         e.Graphics.DrawPolygon(pen, points)
 
         points = GraphicsUtil.GetPolygonPoints(_middleBounds, Transform)
-        If EndPort IsNot Nothing Then e.Graphics.FillPolygon(New SolidBrush(Color.FromArgb(100, OutlineColor)), points)
+        If EndPort IsNot Nothing Then e.Graphics.FillPolygon(ringBrush, points)
         e.Graphics.DrawPolygon(pen, points)
 
         points = GraphicsUtil.GetPolygonPoints(Bounds, Transform)
@@ -75,6 +77,8 @@ Public Class GradientShape
 
         brush.Dispose()
         brush = Nothing
+        ringBrush.Dispose()
+        ringBrush = Nothing
         pen.Dispose()
         pen = Nothing
     End Sub

@@ -309,11 +309,11 @@ Public Class GraphicsUtil
         Return Color.FromArgb(CInt(SplitField(text, 0)), CInt(SplitField(text, 1)), CInt(SplitField(text, 2)), CInt(SplitField(text, 3)))
     End Function
     ''' <summary>
-    ''' Expects "family,size,style", the order SerializeFont writes. A family name containing a
-    ''' comma would shift the fields.
+    ''' Expects "family,size,style", the order SerializeFont writes, with the size in invariant
+    ''' notation. A family name containing a comma would shift the fields.
     ''' </summary>
     Public Shared Function ParseFont(ByVal text As String) As Font
-        Return New Font(SplitField(text, 0), CSng(SplitField(text, 1)), CType(CInt(SplitField(text, 2)), FontStyle))
+        Return New Font(SplitField(text, 0), Single.Parse(SplitField(text, 1), Globalization.CultureInfo.InvariantCulture), CType(CInt(SplitField(text, 2)), FontStyle))
     End Function
 
     Public Shared Function SerializeColor(ByVal value As Color) As String
@@ -328,7 +328,7 @@ Public Class GraphicsUtil
     Public Shared Function SerializeFont(ByVal value As Font) As String
         Dim fields(2) As String
         fields(0) = value.FontFamily.Name
-        fields(1) = CStr(value.Size)
+        fields(1) = value.Size.ToString(Globalization.CultureInfo.InvariantCulture)
         fields(2) = CStr(CInt(value.Style))
         Return JoinFields(fields)
     End Function

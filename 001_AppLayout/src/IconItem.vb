@@ -56,8 +56,9 @@ Public Class IconItem
         Set(value As String)
             ' A value that is an existing directory or a drive root marks the item as a folder.
             ' Any other new value clears the flag.
-            If _directoryPath <> value AndAlso
-               Not System.IO.Directory.Exists(value) AndAlso
+            If _directoryPath = value Then
+                ' The same value keeps the flag it has.
+            ElseIf Not System.IO.Directory.Exists(value) AndAlso
                value <> System.IO.Directory.GetDirectoryRoot(value) Then
                 _isFolder = False
 
@@ -487,7 +488,7 @@ Public Class IconItem
                 ' The scaled rectangle is centered in Bounds. Width 100 at scale 0.8 moves X by 10
                 ' and gives width 80.
                 r.X = r.X + (r.Width - r.Width * IconScale) / 2
-                r.Y = r.Y + (r.Width - r.Width * IconScale) / 2
+                r.Y = r.Y + (r.Height - r.Height * IconScale) / 2
                 r.Width = r.Width * IconScale
                 r.Height = r.Height * IconScale
             End If
@@ -506,7 +507,7 @@ Public Class IconItem
 
             i = Nothing
         Catch ex As Exception
-            System.Diagnostics.Debugger.Break()
+            ErrorLogger.LogError(ex.ToString())
         End Try
     End Sub
 

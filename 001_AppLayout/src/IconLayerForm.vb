@@ -402,14 +402,16 @@ NoDraw:
         startX = nextX Mod cellSize + Settings.IconMargin / (depthScale * Settings.PerspectivePower) / 2
         startY = nextY Mod cellSize + Settings.IconMargin / (depthScale * Settings.PerspectivePower) / 2
         gridPen = New Pen(gridBrush)
-        ' The step of two cells draws one-cell-wide bands on every other cell. cellSize × 2
-        ' must round to at least 1, because a For step of 0 never advances.
-        For lineX As Integer = CInt(startX) To Me.Width Step CInt(cellSize * 2)
-            e.Graphics.DrawRectangle(gridPen, lineX, 0, CInt(cellSize), Me.Height)
-        Next
-        For lineY As Integer = CInt(startY) To Me.Height Step CInt(cellSize * 2)
-            e.Graphics.DrawRectangle(gridPen, 0, lineY, Me.Width, CInt(cellSize))
-        Next
+        ' The step of two cells draws one-cell-wide bands on every other cell. A For step of 0
+        ' never advances, so bands closer than that are not drawn.
+        If CInt(cellSize * 2) <> 0 Then
+            For lineX As Integer = CInt(startX) To Me.Width Step CInt(cellSize * 2)
+                e.Graphics.DrawRectangle(gridPen, lineX, 0, CInt(cellSize), Me.Height)
+            Next
+            For lineY As Integer = CInt(startY) To Me.Height Step CInt(cellSize * 2)
+                e.Graphics.DrawRectangle(gridPen, 0, lineY, Me.Width, CInt(cellSize))
+            Next
+        End If
         gridPen.Dispose()
         gridPen = Nothing
         gridBrush.Dispose()
@@ -475,7 +477,9 @@ NoDraw:
         ' bottom right.
         e.Graphics.FillPath(shadowBrush, shadowPath)
         e.Graphics.FillPath(fillBrush, innerPath)
-        e.Graphics.DrawString(caption, Settings.CaptionFont, New SolidBrush(foreClr), New PointF(CSng(x + pad), CSng(y + pad)))
+        Using textBrush As New SolidBrush(foreClr)
+            e.Graphics.DrawString(caption, Settings.CaptionFont, textBrush, New PointF(CSng(x + pad), CSng(y + pad)))
+        End Using
         If fmt IsNot Nothing Then
             fmt.Dispose()
             fmt = Nothing
@@ -662,13 +666,17 @@ NoDraw:
             dragRect.Height = startPoint.Y - endPoint.Y
         End If
 
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(80, GraphicsUtil.Invert(clr))), dragRect)
-        e.Graphics.DrawRectangle(New Pen(GraphicsUtil.Invert(clr), 1), dragRect)
+        Using dragBrush As New SolidBrush(Color.FromArgb(80, GraphicsUtil.Invert(clr))), dragPen As New Pen(GraphicsUtil.Invert(clr), 1)
+            e.Graphics.FillRectangle(dragBrush, dragRect)
+            e.Graphics.DrawRectangle(dragPen, dragRect)
+        End Using
 
     End Sub
 
     Private Sub DrawDragRectangle(ByVal e As PaintEventArgs)
-        e.Graphics.DrawRectangle(New Pen(GraphicsUtil.Invert(Me.BackColor)), Me.SelectionRect)
+        Using selectionPen As New Pen(GraphicsUtil.Invert(Me.BackColor))
+            e.Graphics.DrawRectangle(selectionPen, Me.SelectionRect)
+        End Using
     End Sub
 
     ''' <summary>

@@ -52,7 +52,8 @@ Module IconLoader
     End Function
 
     ''' <summary>
-    ''' Cache keyed "Which::size", e.g. Which -30 at size 32 gives "-30::32".
+    ''' Cache keyed "File::Which::size", e.g. Which -30 at size 32 in shell32.dll gives
+    ''' "shell32.dll::-30::32".
     ''' </summary>
     Private dict As New Dictionary(Of String, Icon)
     ''' <summary>
@@ -65,7 +66,7 @@ Module IconLoader
             pdata.Found = True
             ' save the ID of this icon resource. Resource ID's must be positive so if
             ' the high-word isn't zero, what we have is a pointer to a string.
-            pdata.IsIntegerId = ((lpszName.ToInt32() And &HFFFF0000) = 0)
+            pdata.IsIntegerId = ((lpszName.ToInt64() And &HFFFF0000) = 0)
             If Not pdata.IsIntegerId Then
                 ' if it's a string, save a copy of the string rather than the pointer we are given
                 Dim s As String = Marshal.PtrToStringAnsi(lpszName)
@@ -159,13 +160,12 @@ Module IconLoader
 
     Public Function LoadIcon(ByVal File As String, ByVal Which As Integer, ByVal size As Integer) As Icon
 
-        ' File is not part of the key, so a cached icon for the same Which and size is returned
-        ' whatever file is asked for.
-        If dict.ContainsKey(CStr(Which) & "::" & CStr(size)) Then
-            Return dict(CStr(Which) & "::" & CStr(size))
+        ' The file is part of the key, so each file keeps its own icons.
+        Dim key As String = File & "::" & CStr(Which) & "::" & CStr(size)
+        If dict.ContainsKey(key) Then
+            Return dict(key)
         End If
 
-        ' Checked after the cache lookup, so File only matters on a first load.
         If File = Nothing OrElse File = "" Then
             File = "shell32.dll"
         End If
@@ -178,7 +178,7 @@ Module IconLoader
         i = CType(i.Clone, Icon)
         DestroyIcon(h)
 
-        dict.Add(CStr(Which) & "::" & CStr(size), i)
+        dict.Add(key, i)
         Return i
     End Function
 

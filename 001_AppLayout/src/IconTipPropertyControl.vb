@@ -8,8 +8,9 @@ Public Class IconTipPropertyControl
 
     Private targetItem As IconItem
     ''' <summary>
-    ''' True while PrepareLayout copies item values into the controls. The checkbox handlers return
-    ''' early on it, so loading does not write values back, mark the item or raise OnChanged.
+    ''' True while PrepareLayout copies item values into the controls. The checkbox, size and window
+    ''' style handlers return early on it, so loading does not write values back, mark the item or
+    ''' raise OnChanged.
     ''' </summary>
     Private isLoading As Boolean = False
     Public Sub New()
@@ -55,11 +56,13 @@ Public Class IconTipPropertyControl
         End Set
     End Property
     Private Sub SizeXPieceCombo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeXPieceCombo.SelectedIndexChanged
+        If Me.isLoading Then Return
         ' Only the width changes here; the height comes from the item, not from the other combo.
         Me.targetItem.Size = New Size(Me.SizeXPieceCombo.SelectedIndex + 1, Me.targetItem.Size.Height)
         MyBase.OnChanged()
     End Sub
     Private Sub SizeYPieceCombo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeYPieceCombo.SelectedIndexChanged
+        If Me.isLoading Then Return
         Me.targetItem.Size = New Size(Me.targetItem.Size.Width, Me.SizeYPieceCombo.SelectedIndex + 1)
         MyBase.OnChanged()
     End Sub
@@ -301,6 +304,7 @@ Public Class IconTipPropertyControl
     End Sub
 
     Private Sub WindowStateComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles WindowStateComboBox.SelectedIndexChanged
+        If Me.isLoading Then Return
         Me.targetItem.WindowStyle = Me.ToWindowStyle(Me.WindowStateComboBox.SelectedIndex)
     End Sub
 End Class

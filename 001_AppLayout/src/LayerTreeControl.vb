@@ -80,6 +80,7 @@ Public Class LayerTreeControl
             selectedPath = LayerTree.SelectedNode.FullPath
         End If
         LayerTree.Nodes.Clear()
+        NodeEntries.Clear()
         Dim addedNode As System.Windows.Forms.TreeNode
         For Each s In Catalog.Hotkeys.Values
             addedNode = Write_LayerNode(LayerTree.Nodes, _
@@ -102,8 +103,10 @@ Public Class LayerTreeControl
         addedNode = Nothing
     End Sub
     Private Function Write_LayerNode(ByVal node As System.Windows.Forms.TreeNodeCollection, ByVal value As NodeGraph, ByVal vs As String) As System.Windows.Forms.TreeNode
+        ' Only a plain node is skipped for a sibling of the same graph, so each hotkey of a
+        ' graph gets a node of its own.
         For Each ownNode As System.Windows.Forms.TreeNode In node
-            If ownNode.Tag Is value Then Return Nothing
+            If ownNode.Tag Is value AndAlso vs = "" Then Return Nothing
         Next
         Dim layerNode = node.Add(value.Title & vs)
         layerNode.Tag = value

@@ -55,12 +55,6 @@ Public Class MainFormBase
     Protected SavedCursor As Point
 
     ''' <summary>
-    ''' Handed to the launch thread. It is set before the thread starts and cleared in LaunchItem's
-    ''' Finally block.
-    ''' </summary>
-    Private _launchItem As IconItem
-
-    ''' <summary>
     ''' Raised once when BigToSmall finishes, with the link queued in QueuedLink.
     ''' </summary>
     Public Delegate Sub ConfigTipHandler(ByVal GotoConfigTip As DiagramElement)
@@ -107,12 +101,16 @@ Public Class MainFormBase
 
     Public Sub LoadBackdrop()
 
-        ' An empty file name leaves Backdrop as Nothing, and OnPaint then skips the backdrop.
+        ' An empty file name leaves Backdrop as Nothing, and OnPaint then skips the backdrop. The
+        ' previous backdrop is released first.
+        If Me.Backdrop IsNot Nothing Then Me.Backdrop.Dispose() : Me.Backdrop = Nothing
         If App.PictureFileName <> "" Then
 
             ' The picture is resized to the current form size so that drawing it at 0,0 covers the
-            ' whole form.
-            Me.Backdrop = New Bitmap(New Bitmap(App.PictureFileName), Me.Width, Me.Height)
+            ' whole form. The file is released as soon as the copy is made.
+            Using picture As New Bitmap(App.PictureFileName)
+                Me.Backdrop = New Bitmap(picture, Me.Width, Me.Height)
+            End Using
 
         Else
 
@@ -386,7 +384,9 @@ Public Class MainFormBase
                 partitioner = Nothing
 
             Case DisplaySettings.ZoomLevel.ZoomOut, DisplaySettings.ZoomLevel.ReturnStep
+                ' With nothing to return to, no effect starts, so none is left set as running.
                 If NodeHistory.Count = 0 Then
+                    CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None
                     Return
                 End If
                 previousRoot = IconLayer.CurrentItem.Root
@@ -698,9 +698,8 @@ Public Class MainFormBase
                 item = DirectCast(_pendingLink, IconItem)
                 OnEffectStarting()
                 ' The process starts on a separate thread so Process.Start does not block the UI.
-                ' _launchItem must be set before Start, because the thread reads it.
-                launcher = New Thread(AddressOf LaunchItem)
-                _launchItem = item
+                ' Each thread gets its own item, so a second launch cannot change the first one's.
+                launcher = New Thread(Sub() LaunchItem(item))
                 launcher.Start()
                 If App.MouseRestore Then
                     System.Windows.Forms.Cursor.Position = SavedCursor
@@ -739,13 +738,15 @@ Public Class MainFormBase
                 IconLayer.PanY = CurrentEffect.Gap
                 IconLayer.Invalidate()
                 ' CurrentZoom is cleared first so that StartEffect does not call FinishEffect
-                ' again. Steps repeat until the history is empty, and then ReturnFocus runs.
+                ' again. Steps repeat until the history is empty, and then ReturnFocus runs; either
+                ' way the new effect is left running, past the shared reset below.
                 CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None
                 If NodeHistory.Count > 0 Then
                     StartEffect(DisplaySettings.ZoomLevel.ReturnStep)
                     Return
                 End If
                 StartEffect(DisplaySettings.ZoomLevel.ReturnFocus)
+                Return
 
             Case DisplaySettings.ZoomLevel.ZoomFit
                 IconLayer.CurrentItem.Scale = GetFitZoom()
@@ -841,24 +842,20 @@ Public Class MainFormBase
     ''' Title and ParentDirectory. A failure is logged with all three values and then shown to the
     ''' user.
     ''' </summary>
-    Private Sub LaunchItem()
+    Private Sub LaunchItem(ByVal item As IconItem)
         Try
             Dim proc As Process = New Process()
-            proc.StartInfo.WorkingDirectory = _launchItem.ParentDirectory
-            proc.StartInfo.Arguments = _launchItem.Title
-            proc.StartInfo.FileName = _launchItem.DirectoryPath
-            proc.StartInfo.WindowStyle = _launchItem.WindowStyle
+            proc.StartInfo.WorkingDirectory = item.ParentDirectory
+            proc.StartInfo.Arguments = item.Title
+            proc.StartInfo.FileName = item.DirectoryPath
+            proc.StartInfo.WindowStyle = item.WindowStyle
             proc.Start()
             proc.Dispose()
             proc = Nothing
         Catch ex As Exception
-            ErrorLogger.LogError("exeFilename=" & _launchItem.DirectoryPath & ":Argument=" & _launchItem.Title & ":WorkingDirectory=" & _launchItem.ParentDirectory)
+            ErrorLogger.LogError("exeFilename=" & item.DirectoryPath & ":Argument=" & item.Title & ":WorkingDirectory=" & item.ParentDirectory)
             ErrorLogger.LogError(ex.ToString())
             MessageBox.Show(ex.Message, "Prospector", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        Finally
-            ' The item is cleared whether the start failed or not, so each launch must assign it
-            ' again.
-            _launchItem = Nothing
         End Try
     End Sub
 
@@ -878,8 +875,10 @@ Public Class MainFormBase
         If App.UseScreenshot OrElse App.PictureFileName <> "" Then
             If Backdrop IsNot Nothing AndAlso EffectProgress < 1 AndAlso EffectProgress >= 0 Then
                 e.Graphics.DrawImage(Backdrop, 0, 0)
-                e.Graphics.FillPath(New SolidBrush(Color.FromArgb(CInt(255 * EffectProgress), BackColor.R, BackColor.G, BackColor.B)), OuterPath)
-                e.Graphics.DrawPath(New Pen(GraphicsUtil.AdjustBrightness(BackColor, 60), 2), InnerPath)
+                Using tint As New SolidBrush(Color.FromArgb(CInt(255 * EffectProgress), BackColor.R, BackColor.G, BackColor.B)), border As New Pen(GraphicsUtil.AdjustBrightness(BackColor, 60), 2)
+                    e.Graphics.FillPath(tint, OuterPath)
+                    e.Graphics.DrawPath(border, InnerPath)
+                End Using
             End If
         End If
     End Sub

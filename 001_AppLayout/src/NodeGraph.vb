@@ -579,7 +579,9 @@ Public Class NodeGraph
                         ' A non-gradient parent gets a straight line between the two centres.
                         childCenter = New Point(CInt(node.Bounds.X + node.Bounds.Width / 2.0), CInt(node.Bounds.Y + node.Bounds.Height / 2.0))
                         parentCenter = New Point(CInt(node.Parent.Bounds.X + node.Parent.Bounds.Width / 2.0), CInt(node.Parent.Bounds.Y + node.Parent.Bounds.Height / 2.0))
-                        e.Graphics.DrawLine(New Pen(Settings.GateChipDefaultColor), parentCenter, childCenter)
+                        Using linePen As New Pen(Settings.GateChipDefaultColor)
+                            e.Graphics.DrawLine(linePen, parentCenter, childCenter)
+                        End Using
                     End If
                 End If
             End If

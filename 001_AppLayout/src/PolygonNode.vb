@@ -33,16 +33,19 @@ Public Class PolygonNode
         MyBase.Paint(e)
 
 
-        Dim outline As Pen = New Pen(New SolidBrush(GraphicsUtil.AdjustBrightness(Me.FillColor, -100)), 2)
+        Dim outline As Pen = New Pen(GraphicsUtil.AdjustBrightness(Me.FillColor, -100), 2)
         Dim shapePoints As Point(), shadowPoints As Point()
         Dim shadowRect As Rectangle = New Rectangle(Me._shapeRect.X + 3, Me._shapeRect.Y + 3, Me._shapeRect.Width, Me._shapeRect.Height)
 
         shadowPoints = GraphicsUtil.GetPolygonPoints(shadowRect, Me.ShapeKind)
-        e.Graphics.FillPolygon(
-            New SolidBrush(Color.FromArgb(150, Color.Black)), shadowPoints)
+        Using shadowBrush As New SolidBrush(Color.FromArgb(150, Color.Black))
+            e.Graphics.FillPolygon(shadowBrush, shadowPoints)
+        End Using
 
         shapePoints = GraphicsUtil.GetPolygonPoints(Me._shapeRect, Me.ShapeKind)
-        e.Graphics.FillPolygon(New SolidBrush(Me.FillColor), shapePoints)
+        Using fillBrush As New SolidBrush(Me.FillColor)
+            e.Graphics.FillPolygon(fillBrush, shapePoints)
+        End Using
         e.Graphics.DrawPolygon(outline, shapePoints)
         outline.Dispose()
         outline = Nothing

@@ -22,7 +22,7 @@ e.Graphics.DrawRectangle(thickPen, e.Graphics.VisibleClipBounds.Width / 2, e.Gra
 ' the center.
 Dim thinPen As New Pen(brush, 1)
 e.Graphics.DrawRectangle(thinPen, 0, e.Graphics.VisibleClipBounds.Height / 2, e.Graphics.VisibleClipBounds.Width / 3, 1)
-e.Graphics.DrawRectangle(thinPen, e.Graphics.VisibleClipBounds.Right - e.Graphics.VisibleClipBounds.Width / 3, e.Graphics.VisibleClipBounds.Height / 2, e.Graphics.VisibleClipBounds.Right, 1)
+e.Graphics.DrawRectangle(thinPen, e.Graphics.VisibleClipBounds.Right - e.Graphics.VisibleClipBounds.Width / 3, e.Graphics.VisibleClipBounds.Height / 2, e.Graphics.VisibleClipBounds.Width / 3, 1)
 e.Graphics.DrawRectangle(thinPen, e.Graphics.VisibleClipBounds.Width / 2, 0, 1, e.Graphics.VisibleClipBounds.Height / 3)
 e.Graphics.DrawRectangle(thinPen, e.Graphics.VisibleClipBounds.Width / 2, e.Graphics.VisibleClipBounds.Bottom - e.Graphics.VisibleClipBounds.Height / 3, 1, e.Graphics.VisibleClipBounds.Height / 3)
 thinPen.Dispose() : thinPen = Nothing
@@ -51,13 +51,17 @@ Next element
 ' The viewport uses the same offset and scale as the dots, so its outline lines up with them.
 Dim viewRect As New Rectangle(CInt(((viewport.X - bounds.X) * scaleX) + mapOrigin.X), _
 CInt(((viewport.Y - bounds.Y) * scaleY) + mapOrigin.Y), CInt(viewport.Width * scaleX), CInt(viewport.Height * scaleY))
-e.Graphics.FillRectangle(New SolidBrush(fillColor), mapOrigin.X, mapOrigin.Y, mapSize.Width, mapSize.Height)
-e.Graphics.DrawRectangle(New Pen(GraphicsUtil.AdjustBrightness(fillColor, 100), 2), mapOrigin.X, mapOrigin.Y, mapSize.Width, mapSize.Height)
+Using fillBrush As New SolidBrush(fillColor), framePen As New Pen(GraphicsUtil.AdjustBrightness(fillColor, 100), 2)
+e.Graphics.FillRectangle(fillBrush, mapOrigin.X, mapOrigin.Y, mapSize.Width, mapSize.Height)
+e.Graphics.DrawRectangle(framePen, mapOrigin.X, mapOrigin.Y, mapSize.Width, mapSize.Height)
+End Using
 Dim dotPen As Pen = New Pen(dotColor, 1)
 For Each pt As Point In points.Keys
 e.Graphics.DrawRectangle(dotPen, pt.X, pt.Y, 1, 1)
 Next pt
-e.Graphics.DrawRectangle(New Pen(viewColor), viewRect)
+Dim viewPen As New Pen(viewColor)
+e.Graphics.DrawRectangle(viewPen, viewRect)
+viewPen.Dispose() : viewPen = Nothing
 dotPen.Dispose() : dotPen = Nothing
 End Sub
 Private Sub ComputeLayout(ByVal anchor As AppSettings.RadarAnchor, ByVal width As Integer, ByVal areaWidth As Single, ByVal areaHeight As Single)

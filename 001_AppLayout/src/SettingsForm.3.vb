@@ -610,6 +610,7 @@ Partial Public Class SettingsForm
 
     Private Sub OnKeyPatternChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThemeComboBox.SelectedIndexChanged
         ExtraSettings.TenkeyGuidanceType = CType(Me.ThemeComboBox.SelectedIndex, ShortcutLabel.HintState)
+        RaiseChanged(False)
     End Sub
 
     Private Sub PickTitleFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click
@@ -747,8 +748,10 @@ Partial Public Class SettingsForm
         ' Button2 (Cancel) is the default, so Enter leaves the settings unchanged.
         If MessageBox.Show("全体設定をインストール時の状態に戻しますか？", "全体設定値の復元確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Cancel Then Exit Sub
         ' Only ExtraSettings changes here; the snapshot is untouched, so closing in Discard mode
-        ' still restores the values from before the dialog opened.
+        ' still restores the values from before the dialog opened. The controls then show the
+        ' defaults.
         ExtraSettings.ApplyGeneralDefaults()
+        Me.LoadSettingsIntoControls()
         RaiseChanged(False)
     End Sub
 

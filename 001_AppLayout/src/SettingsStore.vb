@@ -174,7 +174,7 @@ Public Class SettingsStore
         tx.Column = GraphicsUtil.SplitField(node.Attributes("position").Value, 0)
         tx.Row = GraphicsUtil.SplitField(node.Attributes("position").Value, 1)
         tx.Size = New System.Drawing.Size(GraphicsUtil.SplitField(node.Attributes("size").Value, 0), GraphicsUtil.SplitField(node.Attributes("size").Value, 1))
-        tx.TextFont = New System.Drawing.Font(GraphicsUtil.SplitField(node.Attributes("font").Value, 0), CSng(GraphicsUtil.SplitField(node.Attributes("font").Value, 1)), CType(CInt(GraphicsUtil.SplitField(node.Attributes("font").Value, 2)), System.Drawing.FontStyle))
+        tx.TextFont = New System.Drawing.Font(GraphicsUtil.SplitField(node.Attributes("font").Value, 0), Single.Parse(GraphicsUtil.SplitField(node.Attributes("font").Value, 1), Globalization.CultureInfo.InvariantCulture), CType(CInt(GraphicsUtil.SplitField(node.Attributes("font").Value, 2)), System.Drawing.FontStyle))
         tx.TextColor = System.Drawing.Color.FromArgb(GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 0), GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 1), GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 2), GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 3))
         tx.OutlineColor = System.Drawing.Color.FromArgb(GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 0), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 1), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 2), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 3))
         tx.Alignment = node.Attributes("align").Value
@@ -278,7 +278,7 @@ Public Class SettingsStore
 
         For Each lr As NodeGraph In Me.Layers.Values
             ' Only layers in AUTOMATIC mode are written. Layers in any other mode are absent from
-            ' the saved file and gone after the next load.
+            ' the saved file and gone after the next load, and SaveGate writes no link to them.
             If lr.Mode = NodeGraph.NodeMode.AUTOMATIC Then
                 Me.SaveLayer(xdoc, lsNode, lr)
             End If
@@ -356,8 +356,9 @@ Public Class SettingsStore
         Me.AddAttribute(xdoc, txNode, "position", Me.JoinValues(tx.Column, tx.Row))
         Me.AddAttribute(xdoc, txNode, "size", Me.JoinValues(tx.Size.Width, tx.Size.Height))
         ' Written as family,size,style and read back by SplitField indexes 0, 1 and 2 into the
-        ' Font constructor, e.g. "Arial,9,1".
-        Me.AddAttribute(xdoc, txNode, "font", Me.JoinValues(tx.TextFont.FontFamily.Name, tx.TextFont.Size, tx.TextFont.Style))
+        ' Font constructor, e.g. "Arial,9.5,1". The size is in invariant notation, so a decimal
+        ' comma cannot add a field.
+        Me.AddAttribute(xdoc, txNode, "font", Me.JoinValues(tx.TextFont.FontFamily.Name, tx.TextFont.Size.ToString(Globalization.CultureInfo.InvariantCulture), tx.TextFont.Style))
         ' Order is A,R,G,B to match Color.FromArgb(a, r, g, b) on load, e.g. "255,0,0,0" for
         ' opaque black.
         Me.AddAttribute(xdoc, txNode, "forecolor", Me.JoinValues(tx.TextColor.A, tx.TextColor.R, tx.TextColor.G, tx.TextColor.B))
@@ -376,7 +377,7 @@ Public Class SettingsStore
         pnode.AppendChild(gtNode)
         Me.AddAttribute(xdoc, gtNode, "position", Me.JoinValues(gt.Column, gt.Row))
         Me.AddAttribute(xdoc, gtNode, "size", Me.JoinValues(gt.Size.Width, gt.Size.Height))
-        If gt.EndPort Is Nothing Then
+        If gt.EndPort Is Nothing OrElse gt.EndPort.Mode <> NodeGraph.NodeMode.AUTOMATIC Then
             Me.AddAttribute(xdoc, gtNode, "tolayer", "")
         Else
             ' The layer's Caption is written because LoadLayers keys Layers by Caption, and

@@ -85,11 +85,13 @@ Public Class StartPositionOverlayPainter
 
         ' A translucent fill (alpha 50) with a lighter outline one pixel up-left and a darker one
         ' one pixel down-right. The frame drawn last sits between them, giving a raised look.
-        e.Graphics.FillRectangle(New Drawing.SolidBrush(Drawing.Color.FromArgb(50, (GraphicsUtil.AdjustBrightness(baseColor, 40 + brightnessOffset)))), drawBounds.X - 1, drawBounds.Y - 1, drawBounds.Width, drawBounds.Height)
-        e.Graphics.DrawRectangle(New Drawing.Pen(GraphicsUtil.AdjustBrightness(baseColor, 40 + brightnessOffset)), drawBounds.X - 1, drawBounds.Y - 1, drawBounds.Width, drawBounds.Height)
-        e.Graphics.DrawRectangle(New Drawing.Pen(GraphicsUtil.AdjustBrightness(baseColor, -75 + brightnessOffset)), drawBounds.X + 1, drawBounds.Y + 1, drawBounds.Width, drawBounds.Height)
+        Using fill As New Drawing.SolidBrush(Drawing.Color.FromArgb(50, (GraphicsUtil.AdjustBrightness(baseColor, 40 + brightnessOffset)))), light As New Drawing.Pen(GraphicsUtil.AdjustBrightness(baseColor, 40 + brightnessOffset)), dark As New Drawing.Pen(GraphicsUtil.AdjustBrightness(baseColor, -75 + brightnessOffset)), frame As New Drawing.Pen(frameColor)
+            e.Graphics.FillRectangle(fill, drawBounds.X - 1, drawBounds.Y - 1, drawBounds.Width, drawBounds.Height)
+            e.Graphics.DrawRectangle(light, drawBounds.X - 1, drawBounds.Y - 1, drawBounds.Width, drawBounds.Height)
+            e.Graphics.DrawRectangle(dark, drawBounds.X + 1, drawBounds.Y + 1, drawBounds.Width, drawBounds.Height)
 
-        e.Graphics.DrawRectangle(New Drawing.Pen(frameColor), drawBounds)
+            e.Graphics.DrawRectangle(frame, drawBounds)
+        End Using
 
         Select Case (hint)
             Case ShortcutLabel.HintState.Numbers
@@ -180,7 +182,9 @@ Public Class StartPositionOverlayPainter
                 position.Y = CInt(bounds.Y + (bounds.Height - textSize.Height) / 2)
         End Select
 
-        e.Graphics.DrawString(text, font, New Drawing.SolidBrush(color), position)
+        Using textBrush As New Drawing.SolidBrush(color)
+            e.Graphics.DrawString(text, font, textBrush, position)
+        End Using
 
         font = Nothing
     End Sub

@@ -162,6 +162,8 @@ Public Class TextOverlay
 
         scaledGraphics.Dispose() : scaledGraphics = Nothing
         scaledBitmap = Nothing
+        stringBrush.Dispose() : stringBrush = Nothing
+        viewFont.Dispose() : viewFont = Nothing
 
     End Sub
     ''' <summary>
@@ -228,6 +230,7 @@ Public Class TextOverlay
         With e.Graphics
             Dim cr As New Pen(Me.TextColor)
             .DrawRectangle(cr, Me.Bounds.X, Me.Bounds.Y + Me.Bounds.Height \ 2, Me.Bounds.Width, 1)
+            cr.Dispose() : cr = Nothing
         End With
     End Sub
 
@@ -251,18 +254,22 @@ Public Class TextOverlay
 
         ' Every shape except RoundedRectangle is built from polygon points. The rounded one
         ' uses a path with corner radius 10.
+        ' The border is drawn 160 brighter than the fill so that the edge stands out from the
+        ' gradient.
+        Dim borderPen As New Pen(GraphicsUtil.AdjustBrightness(Me.OutlineColor, 160), 1)
         If Not Shape = OutlineShape.RoundedRectangle Then
             Dim p As Point() = Me.GetOutlinePoints(outlineRect)
             e.Graphics.FillPolygon(borderLine, p)
-            ' The border is drawn 160 brighter than the fill so that the edge stands out from
-            ' the gradient.
-            e.Graphics.DrawPolygon(New Pen(GraphicsUtil.AdjustBrightness(Me.OutlineColor, 160), 1), p)
+            e.Graphics.DrawPolygon(borderPen, p)
         Else
-            e.Graphics.FillPath(borderLine, GraphicsUtil.CreateRoundedRectPath(outlineRect, 10))
-            e.Graphics.DrawPath(New Pen(GraphicsUtil.AdjustBrightness(Me.OutlineColor, 160), 1), GraphicsUtil.CreateRoundedRectPath(outlineRect, 10))
+            Using roundPath As GraphicsPath = GraphicsUtil.CreateRoundedRectPath(outlineRect, 10)
+                e.Graphics.FillPath(borderLine, roundPath)
+                e.Graphics.DrawPath(borderPen, roundPath)
+            End Using
         End If
 
 
+        borderPen.Dispose() : borderPen = Nothing
         borderLine.Dispose() : borderLine = Nothing
     End Sub
 

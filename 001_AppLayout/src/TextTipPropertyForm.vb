@@ -81,6 +81,8 @@ Public Class TextTipPropertyForm
         TextBox.Text = CastedTarget.Text2
         If CastedTarget.Label IsNot Nothing Then
             RelationTipLabel.Text = GraphicsUtil.FormatCoordinates(CastedTarget.Label.Column, CastedTarget.Label.Row)
+        Else
+            RelationTipLabel.Text = ""
         End If
         TextBox.Focus()
     End Sub

@@ -130,7 +130,7 @@ Public Class TipDefaultForm
         TextTipDefaultCreateSizeXPieceCombo.SelectedIndex = MySetting.TextChipDefaultCreateSize.Width - 1
         TextTipDefaultCreateSizeYPieceCombo.SelectedIndex = MySetting.TextChipDefaultCreateSize.Height - 1
 
-        TextTipDefaultCreateTextKindComboBox.SelectedIndex = MySetting.CaptionDefaultType
+        TextTipDefaultCreateTextKindComboBox.SelectedIndex = MySetting.TextChipDefaultCreateTextType
         TextTipDefaultAlignComboBox.SelectedIndex = MySetting.TextChipDefaultCreateAlign
 
         '色をセット
@@ -161,8 +161,10 @@ Public Class TipDefaultForm
         TextTipGroup.Location = FileTipGroup.Location
 
         TipSelectList.SelectedIndex = 0
-        ' Starts as Cancel so closing by any route other than OK reverts the changes.
+        ' Starts as Cancel so closing by any route other than OK reverts the changes, and with no
+        ' edit yet, so the close prompt counts only this showing's edits.
         _EndStatus = DialogOutcome.Cancel
+        Close_Called = False
         ShowDialog(ParentForm)
     End Sub
 
@@ -187,11 +189,15 @@ Public Class TipDefaultForm
         End If
 
         MySetting.ApplyChipDefaults()
+        ' The controls show the defaults, and the reset counts as an edit for the close prompt.
+        LoadSettings()
+        CheckChange()
     End Sub
 
     Private Sub CancelCloseButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelCloseButton.Click
+        ' FormClosing restores the settings once the close prompt is answered; a prompt answered
+        ' with Cancel keeps the dialog and its edits.
         _EndStatus = DialogOutcome.Cancel
-        MySetting.CopyChipsFrom(PreSettings)
         Close()
     End Sub
 
@@ -260,7 +266,7 @@ Public Class TipDefaultForm
     End Sub
 
     Private Sub TextTipDefaultCreateTextKindComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextTipDefaultCreateTextKindComboBox.SelectedIndexChanged
-        MySetting.CaptionDefaultType = CType(TextTipDefaultCreateTextKindComboBox.SelectedIndex, AppSettings.CaptionKind)
+        MySetting.TextChipDefaultCreateTextType = CType(TextTipDefaultCreateTextKindComboBox.SelectedIndex, AppSettings.CaptionKind)
         CheckChange()
     End Sub
 
