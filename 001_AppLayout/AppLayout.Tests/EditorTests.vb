@@ -29,6 +29,16 @@ Public Class EditorTests
         Mouse(host, "OnMouseUp", MouseButtons.Left, column, row)
     End Sub
 
+    ''' <summary>The gate panel for a gate on the first layer, with a layer chosen in its list.</summary>
+    Private Shared Sub ChooseGateLayer(ByVal host As TrayHost, ByVal gate As GradientShape, ByVal target As NodeGraph)
+        host.Editor.LayersControl.SelectedItem = Layer(host, 0)
+        host.Editor.IconLayer.CurrentItem.Focus = gate
+        host.Editor.LinkGateTipPanel.CurrentItem = host.Editor.IconLayer.CurrentItem
+        host.Editor.LinkGateTipPanel.ItemsByName = host.Store.Layers
+        host.Editor.LinkGateTipPanel.PrepareLayout()
+        host.Editor.LinkGateTipPanel.Controls.OfType(Of ComboBox).Single().SelectedItem = target
+    End Sub
+
     ''' <summary>A click that drops the selection on an empty cell, then the right click that opens its menu.</summary>
     Private Shared Sub OpenCellMenu(ByVal host As TrayHost, ByVal column As Integer, ByVal row As Integer)
         Mouse(host, "OnMouseDown", MouseButtons.Left, column, row)
@@ -59,12 +69,7 @@ Public Class EditorTests
         Using host As TrayHost = Running.Editor()
             Dim gate As New GradientShape
             Layer(host, 0).PlaceNode(gate, 6, 6)
-            host.Editor.LayersControl.SelectedItem = Layer(host, 0)
-            host.Editor.IconLayer.CurrentItem.Focus = gate
-            host.Editor.LinkGateTipPanel.CurrentItem = host.Editor.IconLayer.CurrentItem
-            host.Editor.LinkGateTipPanel.ItemsByName = host.Store.Layers
-            host.Editor.LinkGateTipPanel.PrepareLayout()
-            host.Editor.LinkGateTipPanel.Controls.OfType(Of ComboBox).Single().SelectedItem = Layer(host, 1)
+            ChooseGateLayer(host, gate, Layer(host, 1))
             Assert.True(Running.Pump(Function() gate.EndPort Is Layer(host, 1)))
             Assert.True(Layer(host, 1).HasNodeAt(6, 6))
             host.Editor.Hide()
@@ -129,12 +134,7 @@ Public Class EditorTests
             Assert.True(Running.Pump(Function() Not host.Launcher.Visible))
             host.Tray.ContextMenuStrip.Items(0).PerformClick()
             Dim gate As GradientShape = CType(Layer(host, 0).NodeAt(2, 0), GradientShape)
-            host.Editor.LayersControl.SelectedItem = Layer(host, 0)
-            host.Editor.IconLayer.CurrentItem.Focus = gate
-            host.Editor.LinkGateTipPanel.CurrentItem = host.Editor.IconLayer.CurrentItem
-            host.Editor.LinkGateTipPanel.ItemsByName = host.Store.Layers
-            host.Editor.LinkGateTipPanel.PrepareLayout()
-            host.Editor.LinkGateTipPanel.Controls.OfType(Of ComboBox).Single().SelectedItem = folder.EndPort
+            ChooseGateLayer(host, gate, folder.EndPort)
             Assert.True(Running.Pump(Function() gate.EndPort Is folder.EndPort))
             Dim saved As String = Path.GetTempFileName()
             host.Settings.LayerSetFile = saved
