@@ -174,7 +174,7 @@ Public Class SettingsStore
         tx.Column = GraphicsUtil.SplitField(node.Attributes("position").Value, 0)
         tx.Row = GraphicsUtil.SplitField(node.Attributes("position").Value, 1)
         tx.Size = New System.Drawing.Size(GraphicsUtil.SplitField(node.Attributes("size").Value, 0), GraphicsUtil.SplitField(node.Attributes("size").Value, 1))
-        tx.TextFont = New System.Drawing.Font(GraphicsUtil.SplitField(node.Attributes("font").Value, 0), Single.Parse(GraphicsUtil.SplitField(node.Attributes("font").Value, 1), Globalization.CultureInfo.InvariantCulture), CType(CInt(GraphicsUtil.SplitField(node.Attributes("font").Value, 2)), System.Drawing.FontStyle))
+        tx.TextFont = GraphicsUtil.ParseFont(node.Attributes("font").Value)
         tx.TextColor = System.Drawing.Color.FromArgb(GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 0), GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 1), GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 2), GraphicsUtil.SplitField(node.Attributes("forecolor").Value, 3))
         tx.OutlineColor = System.Drawing.Color.FromArgb(GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 0), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 1), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 2), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 3))
         tx.Alignment = node.Attributes("align").Value
@@ -355,10 +355,9 @@ Public Class SettingsStore
         pnode.AppendChild(txNode)
         Me.AddAttribute(xdoc, txNode, "position", Me.JoinValues(tx.Column, tx.Row))
         Me.AddAttribute(xdoc, txNode, "size", Me.JoinValues(tx.Size.Width, tx.Size.Height))
-        ' Written as family,size,style and read back by SplitField indexes 0, 1 and 2 into the
-        ' Font constructor, e.g. "Arial,9.5,1". The size is in invariant notation, so a decimal
-        ' comma cannot add a field.
-        Me.AddAttribute(xdoc, txNode, "font", Me.JoinValues(tx.TextFont.FontFamily.Name, tx.TextFont.Size.ToString(Globalization.CultureInfo.InvariantCulture), tx.TextFont.Style))
+        ' Written as family,size,style by SerializeFont and read back by ParseFont, e.g.
+        ' "Arial,9.5,1". The size is in invariant notation, so a decimal comma cannot add a field.
+        Me.AddAttribute(xdoc, txNode, "font", GraphicsUtil.SerializeFont(tx.TextFont))
         ' Order is A,R,G,B to match Color.FromArgb(a, r, g, b) on load, e.g. "255,0,0,0" for
         ' opaque black.
         Me.AddAttribute(xdoc, txNode, "forecolor", Me.JoinValues(tx.TextColor.A, tx.TextColor.R, tx.TextColor.G, tx.TextColor.B))
