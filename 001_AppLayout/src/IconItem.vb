@@ -486,7 +486,7 @@ Public Class IconItem
                 r = Bounds
 
                 ' The scaled rectangle is centered in Bounds. Width 100 at scale 0.8 moves X by 10
-                ' and gives width 80.
+                ' and gives width 80; height 50 moves Y by 5 and gives height 40.
                 r.X = r.X + (r.Width - r.Width * IconScale) / 2
                 r.Y = r.Y + (r.Height - r.Height * IconScale) / 2
                 r.Width = r.Width * IconScale
