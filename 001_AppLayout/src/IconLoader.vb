@@ -10,27 +10,27 @@ Module IconLoader
     Public Const ResourceConstant04 As Integer = 2
     Public Const ResourceConstant05 As Integer = 8
     Public Const ResourceConstant06 As Integer = 16
-    Public Const ResourceConstant07 As Integer = 1
-    Public Const ResourceConstant08 As Integer = 2
-    Public Const ResourceConstant09 As Integer = 3
-    Public Const ResourceConstant10 As Integer = 4
-    Public Const ResourceConstant11 As Integer = 5
-    Public Const ResourceConstant12 As Integer = 6
-    Public Const ResourceConstant13 As Integer = 7
-    Public Const ResourceConstant14 As Integer = 8
-    Public Const ResourceConstant15 As Integer = 9
-    Public Const ResourceConstant16 As Integer = 10
-    Public Const ResourceConstant17 As Integer = 11
-    Public Const ResourceConstant18 As Integer = 12
-    Public Const ResourceConstant19 As Integer = 14
-    Public Const ResourceConstant20 As Integer = 16
-    Public Const ResourceConstant21 As Integer = 17
-    Public Const ResourceConstant22 As Integer = 19
-    Public Const ResourceConstant23 As Integer = 20
-    Public Const ResourceConstant24 As Integer = 21
-    Public Const ResourceConstant25 As Integer = 22
-    Public Const ResourceConstant26 As Integer = 23
-    Public Const ResourceConstant27 As Integer = 24
+    Public Const RT_CURSOR As Integer = 1
+    Public Const RT_BITMAP As Integer = 2
+    Public Const RT_ICON As Integer = 3
+    Public Const RT_MENU As Integer = 4
+    Public Const RT_DIALOG As Integer = 5
+    Public Const RT_STRING As Integer = 6
+    Public Const RT_FONTDIR As Integer = 7
+    Public Const RT_FONT As Integer = 8
+    Public Const RT_ACCELERATOR As Integer = 9
+    Public Const RT_RCDATA As Integer = 10
+    Public Const RT_MESSAGETABLE As Integer = 11
+    Public Const RT_GROUP_CURSOR As Integer = 12
+    Public Const RT_GROUP_ICON As Integer = 14
+    Public Const RT_VERSION As Integer = 16
+    Public Const RT_DLGINCLUDE As Integer = 17
+    Public Const RT_PLUGPLAY As Integer = 19
+    Public Const RT_VXD As Integer = 20
+    Public Const RT_ANICURSOR As Integer = 21
+    Public Const RT_ANIICON As Integer = 22
+    Public Const RT_HTML As Integer = 23
+    Public Const RT_MANIFEST As Integer = 24
 
     Declare Function LoadLibraryEx Lib "kernel32.dll" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As IntPtr, ByVal dwFlags As Integer) As IntPtr
     Declare Function FreeLibrary Lib "kernel32.dll" (ByVal hLibModule As IntPtr) As Boolean
@@ -57,12 +57,12 @@ Module IconLoader
     ''' </summary>
     Private dict As New Dictionary(Of String, Icon)
     ''' <summary>
-    ''' Counts icon groups from zero. When CurrentIndex reaches TargetType (the requested position),
+    ''' Counts icon groups from zero. When CurrentIndex reaches TargetIndex, the requested position,
     ''' it records that group's id or name in the shared state.
     ''' </summary>
     Function CollectResourceName(ByVal hInst As IntPtr, ByVal lpszType As IntPtr, ByVal lpszName As IntPtr, ByVal lParam As IntPtr) As Boolean
         Dim pdata As ResourceSearchState = GCHandle.FromIntPtr(lParam).Target ' Throws an exception if an invalid GCHandle was passed
-        If pdata.CurrentIndex = pdata.TargetType Then
+        If pdata.CurrentIndex = pdata.TargetIndex Then
             pdata.Found = True
             ' save the ID of this icon resource. Resource ID's must be positive so if
             ' the high-word isn't zero, what we have is a pointer to a string.
@@ -106,13 +106,13 @@ Module IconLoader
             nid.IntegerId = CUInt(-Which)
             nid.Found = True
         Else
-            nid.TargetType = Which
+            nid.TargetIndex = Which
             nid.CurrentIndex = 0
             nid.Found = False
 
             ' go through the list of group icons calling our callback for each one.
             Dim gch As GCHandle = GCHandle.Alloc(nid)
-            EnumResourceNames(hMod, New IntPtr(ResourceConstant19), AddressOf CollectResourceName, GCHandle.ToIntPtr(gch))
+            EnumResourceNames(hMod, New IntPtr(RT_GROUP_ICON), AddressOf CollectResourceName, GCHandle.ToIntPtr(gch))
 
             ' don't need the GCHandle any more
             gch.Free()
@@ -127,9 +127,9 @@ Module IconLoader
 
         ' now that we have its Name/ID, look for the resource
         If nid.IsIntegerId Then
-            hResInfo = FindResource(hMod, New IntPtr(nid.IntegerId), New IntPtr(ResourceConstant19))
+            hResInfo = FindResource(hMod, New IntPtr(nid.IntegerId), New IntPtr(RT_GROUP_ICON))
         Else
-            hResInfo = FindResource(hMod, nid.StringId, New IntPtr(ResourceConstant19))
+            hResInfo = FindResource(hMod, nid.StringId, New IntPtr(RT_GROUP_ICON))
         End If
 
         ' only go on if the resource was found
@@ -141,7 +141,7 @@ Module IconLoader
             nid.IntegerId = CUInt(LookupIconIdFromDirectoryEx(pResData, True, size, size, 0))
             If nid.IntegerId <> 0 Then
                 ' find the data for the icon
-                hResInfo = FindResource(hMod, New IntPtr(nid.IntegerId), New IntPtr(ResourceConstant09))
+                hResInfo = FindResource(hMod, New IntPtr(nid.IntegerId), New IntPtr(RT_ICON))
                 hResData = LoadResource(hMod, hResInfo)
                 ' pResData points into the loaded module, so the icon is created from it before
                 ' the FreeLibrary below releases the module.
@@ -199,7 +199,7 @@ Module IconLoader
     ''' changes would never reach nid.
     ''' </summary>
     Public Class ResourceSearchState
-        Public TargetType As Integer
+        Public TargetIndex As Integer
         Public CurrentIndex As Integer
         Public Found As Boolean
         Public IsIntegerId As Boolean
