@@ -35,8 +35,8 @@ Public Class IconTests
         Using host As TrayHost = Running.Start()
             Dim text As String = WrittenFile(".txt")
             Dim chip As IconItem = Loaded(text)
-            Assert.NotSame(IconResources.cxc, chip(32))
-            Assert.Contains(chip(32), IconResources.cxk.Values)
+            Assert.NotSame(IconResources.FolderIcon, chip(32))
+            Assert.Contains(chip(32), IconResources.ThumbnailCache.Values)
             Dim other As String = WrittenFile(".txt")
             Assert.Same(chip(32), Loaded(other)(32))
         End Using
@@ -47,14 +47,14 @@ Public Class IconTests
         Using host As TrayHost = Running.Start()
             Dim program As String = WrittenFile(".exe")
             Dim chip As IconItem = Loaded(program)
-            Assert.DoesNotContain(chip(32), IconResources.cxk.Values)
+            Assert.DoesNotContain(chip(32), IconResources.ThumbnailCache.Values)
         End Using
     End Sub
 
     <Fact>
     Public Sub AMissingFileShowsThePlaceholder()
         Using host As TrayHost = Running.Start()
-            Assert.Same(IconResources.cxc, Loaded(TempFile(".txt"))(32))
+            Assert.Same(IconResources.FolderIcon, Loaded(TempFile(".txt"))(32))
         End Using
     End Sub
 End Class

@@ -34,17 +34,17 @@ Public Class IconItem
             ' Only these command names get a bitmap. Any other text adds none.
             Select Case MyBase.Text
                 Case "Backward"
-                    Bitmaps.Add(IconResources.cxe)
+                    Bitmaps.Add(IconResources.BackwardIcon)
                 Case "Explorer"
-                    Bitmaps.Add(IconResources.cxf)
+                    Bitmaps.Add(IconResources.ExplorerIcon)
                 Case "GotoConfig"
-                    Bitmaps.Add(IconResources.cxg)
+                    Bitmaps.Add(IconResources.ContextIcon)
                 Case "ShowProperty"
-                    Bitmaps.Add(IconResources.cxh)
+                    Bitmaps.Add(IconResources.FileIcon)
                 Case "RefreshDynamicFolderIcon"
-                    Bitmaps.Add(IconResources.cxi)
+                    Bitmaps.Add(IconResources.ExtendIcon)
                 Case "MoveStartPosition"
-                    Bitmaps.Add(IconResources.cxj)
+                    Bitmaps.Add(IconResources.VanishIcon)
             End Select
         End Set
     End Property
@@ -177,7 +177,7 @@ Public Class IconItem
 
     Default Public ReadOnly Property BitmapForSize(ByVal requestedSize As Object) As Bitmap
         Get
-            If Bitmaps.Count = 0 Then Return IconResources.cxd
+            If Bitmaps.Count = 0 Then Return IconResources.BlankIcon
             For i As Integer = 0 To Bitmaps.Count - 1
                 If i = Bitmaps.Count - 1 Then Return Bitmaps(i)
 
@@ -198,12 +198,10 @@ Public Class IconItem
         End Get
     End Property
 
-    Public Function __n5feceb66ffc86f38d952786c() As DiagramElement
+    Public Overrides Function Clone() As DiagramElement
         ' MemberwiseClone copies the Bitmaps reference, so the clone and the original share one
         ' list, and releasing either empties both.
-        Dim obj As IconItem = MemberwiseClone()
-
-        Return obj
+        Return MemberwiseClone()
     End Function
 
     Public Sub New()
@@ -225,7 +223,7 @@ Public Class IconItem
 
         Bitmaps = New List(Of Bitmap)
 
-        Dim displayName = CStr(GraphicsUtil.GetFileNameForDisplay(path, IconResources.cvu))
+        Dim displayName = CStr(GraphicsUtil.GetFileNameForDisplay(path, IconResources.CaptionDefaultType))
 
         InitializeItem(path, displayName, GraphicsUtil.NodeKind.e子アイテムを展開しない)
     End Sub
@@ -239,7 +237,7 @@ Public Class IconItem
 
         Bitmaps = New List(Of Bitmap)
 
-        Dim displayName = CStr(GraphicsUtil.GetFileNameForDisplay(path, IconResources.cvu))
+        Dim displayName = CStr(GraphicsUtil.GetFileNameForDisplay(path, IconResources.CaptionDefaultType))
 
         InitializeItem(path, displayName, kind)
     End Sub
@@ -306,14 +304,14 @@ Public Class IconItem
            UseMediumIcon AndAlso
            Not TryLoadImageFile(MediumIconPath, 48) Then LoadShellIcon(MediumIconPath, 48)
 
-        ' The large thumbnail is sized by cvn, while the large shell icon is 256.
+        ' The large thumbnail is sized by BitmapThumbnailMaxSize, while the large shell icon is 256.
         If LargeIconPath <> "" AndAlso
            UseLargeIcon AndAlso
-           Not TryLoadImageFile(LargeIconPath, IconResources.cvn) Then LoadShellIcon(LargeIconPath, 256)
+           Not TryLoadImageFile(LargeIconPath, IconResources.BitmapThumbnailMaxSize) Then LoadShellIcon(LargeIconPath, 256)
 
-        ' If every size was skipped or failed, the cxc placeholder keeps the list from being
+        ' If every size was skipped or failed, the FolderIcon placeholder keeps the list from being
         ' empty.
-        If Bitmaps.Count = 0 Then Bitmaps.Add(IconResources.cxc)
+        If Bitmaps.Count = 0 Then Bitmaps.Add(IconResources.FolderIcon)
     End Sub
 
     Private Function IsImageFile(ByVal path As String) As Boolean
@@ -417,24 +415,24 @@ Public Class IconItem
             ' ".txt" share an entry.
             Dim iKey = CInt(sp) & System.IO.Path.GetExtension(path).ToLower()
 
-            ' Extensions listed in cxb never read or fill the cache, so each such file gets its
-            ' own extracted icon. All other extensions share one bitmap per size mode and
+            ' Extensions listed in LinkExtensions never read or fill the cache, so each such file
+            ' gets its own extracted icon. All other extensions share one bitmap per size mode and
             ' extension.
-            If Not IconResources.cxb.ContainsKey(System.IO.Path.GetExtension(path).ToLower) AndAlso
-               IconResources.cxk.ContainsKey(iKey) Then
+            If Not IconResources.LinkExtensions.ContainsKey(System.IO.Path.GetExtension(path).ToLower) AndAlso
+               IconResources.ThumbnailCache.ContainsKey(iKey) Then
 
-                Bitmaps.Add(IconResources.cxk(iKey))
+                Bitmaps.Add(IconResources.ThumbnailCache(iKey))
 
                 Exit Sub
             End If
 
             Using f As New ShellIconExtractor(sp)
-                Bitmaps.Add(f.bfe(f.bff(path)).ToBitmap)
+                Bitmaps.Add(f.GetIcon(f.AddIcon(path)).ToBitmap)
 
-                If Not IconResources.cxb.ContainsKey(System.IO.Path.GetExtension(path).ToLower) Then
+                If Not IconResources.LinkExtensions.ContainsKey(System.IO.Path.GetExtension(path).ToLower) Then
                     ' From here the bitmap belongs to the cache, and ReleaseBitmaps will leave it
                     ' undisposed.
-                    IconResources.cxk.Add(iKey, Bitmaps(Bitmaps.Count - 1))
+                    IconResources.ThumbnailCache.Add(iKey, Bitmaps(Bitmaps.Count - 1))
                 End If
             End Using
         Catch ex As Exception
@@ -452,10 +450,10 @@ Public Class IconItem
         If Text <> "" Then Exit Sub
 
         For Each i In Bitmaps
-            ' Bitmaps in the cxk cache and the cxc fallback are shared by many items, so only
-            ' bitmaps this item owns are disposed.
-            If i IsNot IconResources.cxc AndAlso
-               Not IconResources.cxk.ContainsValue(i) Then
+            ' Bitmaps in the ThumbnailCache and the FolderIcon fallback are shared by many items, so
+            ' only bitmaps this item owns are disposed.
+            If i IsNot IconResources.FolderIcon AndAlso
+               Not IconResources.ThumbnailCache.ContainsValue(i) Then
                 i.Dispose()
             End If
 
@@ -560,7 +558,7 @@ Public Class IconItem
            path.Substring(0, 1) = "\" AndAlso
            path <> System.IO.Directory.GetDirectoryRoot(path) Then
 
-            iResourceIndex = ids.daf
+            iResourceIndex = ids.Folder
         End If
 
         If iResourceIndex = 0 Then
@@ -571,31 +569,31 @@ Public Class IconItem
                 ' same id as a network drive.
                 Case path = System.IO.Directory.GetDirectoryRoot(path)
                     If path.Substring(0, 1) = "\" Then
-                        iResourceIndex = ids.daj
+                        iResourceIndex = ids.NetworkDrive
 
                     Else
                         di = New System.IO.DriveInfo(path.Substring(0, 1))
 
                         Select Case di.DriveType
                             Case IO.DriveType.Fixed
-                                ' Only the fixed drive that holds the system folder gets dag.
+                                ' Only the fixed drive that holds the system folder gets SystemDrive.
                                 If path = System.IO.Directory.GetDirectoryRoot(Environment.GetFolderPath(Environment.SpecialFolder.System)) Then
-                                    iResourceIndex = ids.dag
+                                    iResourceIndex = ids.SystemDrive
                                 Else
-                                    iResourceIndex = ids.dah
+                                    iResourceIndex = ids.FixedDrive
                                 End If
 
                             Case IO.DriveType.CDRom
-                                iResourceIndex = ids.dai
+                                iResourceIndex = ids.CDDrive
 
                             Case IO.DriveType.Network
-                                iResourceIndex = ids.daj
+                                iResourceIndex = ids.NetworkDrive
 
                             Case IO.DriveType.Removable
-                                iResourceIndex = ids.dak
+                                iResourceIndex = ids.RemovableDrive
 
                             Case Else
-                                iResourceIndex = ids.daf
+                                iResourceIndex = ids.Folder
                         End Select
                     End If
 
@@ -606,26 +604,26 @@ Public Class IconItem
 
                     Select Case True
                         ' Known folders match only on exact string equality, so a difference in
-                        ' case or a trailing separator falls through to daf.
+                        ' case or a trailing separator falls through to Folder.
                         Case path = Environment.GetFolderPath(Environment.SpecialFolder.MyMusic)
-                            iResourceIndex = ids.dal
+                            iResourceIndex = ids.MusicFolder
                         Case path = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
-                            iResourceIndex = ids.dam
+                            iResourceIndex = ids.DocumentsFolder
                         Case path = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
-                            iResourceIndex = ids.dan
+                            iResourceIndex = ids.PicturesFolder
                         Case path = Environment.GetFolderPath(Environment.SpecialFolder.Favorites)
-                            iResourceIndex = ids.dao
+                            iResourceIndex = ids.FavoritesFolder
                         Case path = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
-                            iResourceIndex = ids.dap
+                            iResourceIndex = ids.DesktopFolder
                         Case Else
-                            iResourceIndex = ids.daf
+                            iResourceIndex = ids.Folder
                     End Select
             End Select
         End If
 
         ' Zero means nothing matched, which covers plain files, and the caller then gets Nothing.
         If iResourceIndex <> 0 Then
-            Return IconLoader.LoadIcon(ids.daq, iResourceIndex, iconSize).ToBitmap
+            Return IconLoader.LoadIcon(ids.ResourcePath, iResourceIndex, iconSize).ToBitmap
         Else
             Return Nothing
         End If
@@ -636,7 +634,7 @@ Public Class IconItem
         ' Bounds.Width / Size.Width / 6 long, so width 120 with a Size.Width of 2 gives 10 pixels.
         ' The bottom corners use the width for their vertical leg too.
         Dim points(2) As Point
-        Dim bg As Color = IconResources.cuk
+        Dim bg As Color = IconResources.ExtendFolderSymbolColor
 
         With points(0)
             .X = Bounds.X

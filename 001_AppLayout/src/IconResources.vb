@@ -22,79 +22,79 @@ Public Class IconResources
     End Function
 
     ''' <summary>A chip whose icons could not be loaded, as a folder's stock icons can't here.</summary>
-    Public Shared ReadOnly Property cxc As Bitmap
+    Public Shared ReadOnly Property FolderIcon As Bitmap
         Get
             Return Stock(Function(s) s.FolderIcon, Sub(s, b) s.FolderIcon = b)
         End Get
     End Property
     ''' <summary>A chip with no bitmap at all.</summary>
-    Public Shared ReadOnly Property cxd As Bitmap
+    Public Shared ReadOnly Property BlankIcon As Bitmap
         Get
             Return Stock(Function(s) s.BlankIcon, Sub(s, b) s.BlankIcon = b, True)
         End Get
     End Property
     ''' <summary>The ring menu's Backward command.</summary>
-    Public Shared ReadOnly Property cxe As Bitmap
+    Public Shared ReadOnly Property BackwardIcon As Bitmap
         Get
             Return Stock(Function(s) s.BackwardIcon, Sub(s, b) s.BackwardIcon = b)
         End Get
     End Property
     ''' <summary>The ring menu's Explorer command.</summary>
-    Public Shared ReadOnly Property cxf As Bitmap
+    Public Shared ReadOnly Property ExplorerIcon As Bitmap
         Get
             Return Stock(Function(s) s.ExplorerIcon, Sub(s, b) s.ExplorerIcon = b)
         End Get
     End Property
     ''' <summary>The ring menu's GotoConfig command.</summary>
-    Public Shared ReadOnly Property cxg As Bitmap
+    Public Shared ReadOnly Property ContextIcon As Bitmap
         Get
             Return Stock(Function(s) s.ContextIcon, Sub(s, b) s.ContextIcon = b)
         End Get
     End Property
     ''' <summary>The ring menu's ShowProperty command.</summary>
-    Public Shared ReadOnly Property cxh As Bitmap
+    Public Shared ReadOnly Property FileIcon As Bitmap
         Get
             Return Stock(Function(s) s.FileIcon, Sub(s, b) s.FileIcon = b)
         End Get
     End Property
     ''' <summary>The ring menu's RefreshDynamicFolderIcon command.</summary>
-    Public Shared ReadOnly Property cxi As Bitmap
+    Public Shared ReadOnly Property ExtendIcon As Bitmap
         Get
             Return Stock(Function(s) s.ExtendIcon, Sub(s, b) s.ExtendIcon = b)
         End Get
     End Property
     ''' <summary>The ring menu's MoveStartPosition command.</summary>
-    Public Shared ReadOnly Property cxj As Bitmap
+    Public Shared ReadOnly Property VanishIcon As Bitmap
         Get
             Return Stock(Function(s) s.VanishIcon, Sub(s, b) s.VanishIcon = b)
         End Get
     End Property
 
-    Public Shared ReadOnly Property cvu As AppSettings.CaptionKind
+    Public Shared ReadOnly Property CaptionDefaultType As AppSettings.CaptionKind
         Get
             Return DiagramElement.Theme.CaptionDefaultType
         End Get
     End Property
 
-    Public Shared ReadOnly Property cvn As Integer
+    Public Shared ReadOnly Property BitmapThumbnailMaxSize As Integer
         Get
             Return DiagramElement.Theme.BitmapThumbnailMaxSize
         End Get
     End Property
 
-    Public Shared ReadOnly Property cxb As Dictionary(Of String, String)
+    Public Shared ReadOnly Property LinkExtensions As Dictionary(Of String, String)
         Get
             Return DiagramElement.Theme.LinkExtensions
         End Get
     End Property
 
-    Public Shared ReadOnly Property cxk As Dictionary(Of String, Bitmap)
+    Public Shared ReadOnly Property ThumbnailCache As Dictionary(Of String, Bitmap)
         Get
             Return DiagramElement.Theme.ThumbnailCache
         End Get
     End Property
 
-    Public Shared ReadOnly Property cuk As Color
+    Public Shared ReadOnly Property ExtendFolderSymbolColor As Color
         Get
             Return DiagramElement.Theme.ExtendFolderSymbolColor
         End Get

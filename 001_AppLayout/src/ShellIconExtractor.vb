@@ -2,7 +2,6 @@ Imports App.Interop
 
 ''' <summary>
 ''' Extracts the icons the shell associates with files into an image list of one icon size.
-''' bff adds a file's icon and returns its index; bfe returns the icon at an index.
 ''' </summary>
 Public Class ShellIconExtractor
     Implements IDisposable
@@ -30,7 +29,7 @@ Public Class ShellIconExtractor
     End Property
 
     ''' <summary>Adds the icon associated with path and returns its index.</summary>
-    Public Function bff(ByVal path As String) As Integer
+    Public Function AddIcon(ByVal path As String) As Integer
         Using icon As Icon = Icon.ExtractAssociatedIcon(path)
             _images.Images.Add(icon)
         End Using
@@ -38,7 +37,7 @@ Public Class ShellIconExtractor
     End Function
 
     ''' <summary>Returns the icon at index, at this extractor's size.</summary>
-    Public Function bfe(ByVal index As Integer) As Icon
+    Public Function GetIcon(ByVal index As Integer) As Icon
         Return Icon.FromHandle(CType(_images.Images(index), Bitmap).GetHicon())
     End Function
 
