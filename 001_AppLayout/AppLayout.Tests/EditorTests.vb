@@ -147,8 +147,8 @@ Public Class EditorTests
     End Sub
 
     Private Shared Sub SetWheelRate(ByVal dialog As SettingsForm, ByVal value As Integer)
-        dialog.ValueSlider2.Value = value
-        Running.Raise(dialog.ValueSlider2, "OnScroll", EventArgs.Empty)
+        dialog.MouseWheelZoomBar.Value = value
+        Running.Raise(dialog.MouseWheelZoomBar, "OnScroll", EventArgs.Empty)
     End Sub
 
     <Fact>
@@ -156,14 +156,14 @@ Public Class EditorTests
         Using host As TrayHost = Running.Editor()
             Running.WhenShown(Of SettingsForm)(Sub(dialog)
                                                    SetWheelRate(dialog, 9)
-                                                   dialog.ActionButton8.PerformClick()
+                                                   dialog.OKButton.PerformClick()
                                                End Sub)
             host.Editor.GlobalSettingsMenuItem.PerformClick()
             Assert.Equal(9 / 20.0, host.Settings.MouseWheelZoomRate)
             Running.WhenShown(Of SettingsForm)(Sub(dialog)
                                                    SetWheelRate(dialog, 3)
                                                    Running.Answer(DialogResult.OK)
-                                                   dialog.ActionButton7.PerformClick()
+                                                   dialog.CancelCloseButton.PerformClick()
                                                End Sub)
             host.Editor.GlobalSettingsMenuItem.PerformClick()
             Assert.Equal(9 / 20.0, host.Settings.MouseWheelZoomRate)
@@ -171,9 +171,9 @@ Public Class EditorTests
             Dim pattern As ShortcutLabel.HintState = host.Settings.TenkeyGuidanceType
             Dim titles As List(Of String) = Nothing
             Running.WhenShown(Of SettingsForm)(Sub(dialog)
-                                                   dialog.ThemeComboBox.SelectedIndex = (dialog.ThemeComboBox.SelectedIndex + 1) Mod dialog.ThemeComboBox.Items.Count
+                                                   dialog.TenkeyGuideTypeComboBox.SelectedIndex = (dialog.TenkeyGuideTypeComboBox.SelectedIndex + 1) Mod dialog.TenkeyGuideTypeComboBox.Items.Count
                                                    titles = Running.Answer(DialogResult.OK)
-                                                   dialog.ActionButton7.PerformClick()
+                                                   dialog.CancelCloseButton.PerformClick()
                                                End Sub)
             host.Editor.GlobalSettingsMenuItem.PerformClick()
             Assert.Equal({"全体設定取り消し確認"}, titles)
@@ -191,9 +191,9 @@ Public Class EditorTests
             Dim shown As Integer = 0
             Running.WhenShown(Of SettingsForm)(Sub(dialog)
                                                    Running.Answer(DialogResult.OK)
-                                                   dialog.ActionButton9.PerformClick()
-                                                   shown = dialog.ValueSlider2.Value
-                                                   dialog.ActionButton8.PerformClick()
+                                                   dialog.RestoreDefaultButton.PerformClick()
+                                                   shown = dialog.MouseWheelZoomBar.Value
+                                                   dialog.OKButton.PerformClick()
                                                End Sub)
             host.Editor.GlobalSettingsMenuItem.PerformClick()
             Assert.Equal(defaults.MouseWheelZoomRate, host.Settings.MouseWheelZoomRate)

@@ -29,116 +29,116 @@ Partial Public Class SettingsForm
         Me._loading = True
         ' The items must exist before the SelectedIndex assignments below, because an index past
         ' the item count throws.
-        Me.FillFileNameFormatItems(Me.EncodingComboBox)
-        Me.FillCornerItems(Me.LayoutComboBox)
-        Me.FillKeyPatternItems(Me.ThemeComboBox)
-        Me.FillEightPositionItems(Me.ChoiceCombo1)
-        Me.FillSixPositionItems(Me.ChoiceCombo2)
-        Me.FillMouseButtonItems(Me.ChoiceCombo8)
-        Me.FillMouseButtonItems(Me.ChoiceCombo7)
-        Me.FillMouseButtonItems(Me.ChoiceCombo6)
-        Me.FillMouseButtonItems(Me.ChoiceCombo5)
-        Me.FillMouseButtonItems(Me.ChoiceCombo4)
-        Me.FillMouseButtonItems(Me.ChoiceCombo3)
-        Me.FillMouseButtonItems(Me.ChoiceCombo11)
-        Me.FillMouseButtonItems(Me.ChoiceCombo10)
+        Me.FillFileNameFormatItems(Me.CaptionDefaultKindComboBox)
+        Me.FillCornerItems(Me.LayerTitleDirectionComboBox)
+        Me.FillKeyPatternItems(Me.TenkeyGuideTypeComboBox)
+        Me.FillEightPositionItems(Me.RadarPositionComboBox)
+        Me.FillSixPositionItems(Me.GuidanceDirectionComboBox)
+        Me.FillMouseButtonItems(Me.FileExecuteTriggerComboBox)
+        Me.FillMouseButtonItems(Me.FileExplorerTriggerComboBox)
+        Me.FillMouseButtonItems(Me.FolderExtendTriggerComboBox)
+        Me.FillMouseButtonItems(Me.FolderExplorerTriggerComboBox)
+        Me.FillMouseButtonItems(Me.ContextMenuTriggerComboBox)
+        Me.FillMouseButtonItems(Me.BackwardTriggerComboBox)
+        Me.FillMouseButtonItems(Me.BlankVanishTriggerComboBox)
+        Me.FillMouseButtonItems(Me.BlankBackwardTriggerComboBox)
 
         ' The bar handlers listen only to Scroll, which fires on user movement, so these
         ' assignments write nothing back. The stored value times the factor has to lie within the
         ' bar's Minimum and Maximum, or the assignment throws. For example, a rate of 1.5 sets 15,
         ' and 15 read back gives 1.5, so the bar moves in steps of 0.1.
-        Me.DepthTrackBar.Value = ExtraSettings.MouseMoveRateX * 10
-        Me.CaptionLabel25.Text = ExtraSettings.MouseMoveRateX.ToString("F1")
-        Me.SpeedTrackBar.Value = ExtraSettings.MouseMoveRateY * 10
-        Me.CaptionLabel24.Text = ExtraSettings.MouseMoveRateY.ToString("F1")
+        Me.MouseMoveXBar.Value = ExtraSettings.MouseMoveRateX * 10
+        Me.MouseMoveXLabel.Text = ExtraSettings.MouseMoveRateX.ToString("F1")
+        Me.MouseMoveYBar.Value = ExtraSettings.MouseMoveRateY * 10
+        Me.MouseMoveYLabel.Text = ExtraSettings.MouseMoveRateY.ToString("F1")
         ' Factor 20 gives steps of 0.05: a zoom rate of 0.25 sets 5.
-        Me.ValueSlider2.Value = ExtraSettings.MouseWheelZoomRate * 20
-        Me.CaptionLabel64.Text = ExtraSettings.MouseWheelZoomRate.ToString("F2")
-        Me.LoopCheckBox.Checked = (ExtraSettings.MouseInvertX = AppSettings.InvertMode.Inverted)
-        Me.WrapCheckBox.Checked = (ExtraSettings.MouseInvertY = AppSettings.InvertMode.Inverted)
-        Me.SnapCheckBox.Checked = (ExtraSettings.MouseInvertWheel = AppSettings.InvertMode.Inverted)
-        Me.ShowGridCheckBox.Checked = ExtraSettings.MouseRestore
-        Me.OptionCheck4.Checked = ExtraSettings.KeepLastLayer
-        Me.ContrastTrackBar.Value = ExtraSettings.BackgroundSizeWidth * 10
-        Me.CaptionLabel28.Text = ExtraSettings.BackgroundSizeWidth.ToString("F1")
-        Me.BrightnessTrackBar.Value = ExtraSettings.BackgroundSizeHeight * 10
-        Me.CaptionLabel27.Text = ExtraSettings.BackgroundSizeHeight.ToString("F1")
+        Me.MouseWheelZoomBar.Value = ExtraSettings.MouseWheelZoomRate * 20
+        Me.MouseWheelZoomLabel.Text = ExtraSettings.MouseWheelZoomRate.ToString("F2")
+        Me.MouseInvertedXCheckBox.Checked = (ExtraSettings.MouseInvertX = AppSettings.InvertMode.Inverted)
+        Me.MouseInvertedYCheckBox.Checked = (ExtraSettings.MouseInvertY = AppSettings.InvertMode.Inverted)
+        Me.MouseInvertedWheelCheckBox.Checked = (ExtraSettings.MouseInvertWheel = AppSettings.InvertMode.Inverted)
+        Me.MouseRestoreAxisCheckBox.Checked = ExtraSettings.MouseRestore
+        Me.KeepLastLayerCheckBox.Checked = ExtraSettings.KeepLastLayer
+        Me.BackGroundSizeXBar.Value = ExtraSettings.BackgroundSizeWidth * 10
+        Me.BackGroundSizeXLabel.Text = ExtraSettings.BackgroundSizeWidth.ToString("F1")
+        Me.BackGroundSizeYBar.Value = ExtraSettings.BackgroundSizeHeight * 10
+        Me.BackGroundSizeYLabel.Text = ExtraSettings.BackgroundSizeHeight.ToString("F1")
         ' Factor 50 gives opacity steps of 0.02: 0.5 sets 25.
-        Me.VolumeTrackBar.Value = ExtraSettings.BackgroundOpacity * 50
-        Me.CaptionLabel26.Text = ExtraSettings.BackgroundOpacity.ToString("F2")
-        GraphicsUtil.StyleLabel(Me.TitleLabel, ExtraSettings.BackgroundColor)
-        Me.EnableCheckBox.Checked = ExtraSettings.UseScreenshot
-        Me.NameTextBox.Text = ExtraSettings.PictureFileName
+        Me.BackGroundOpacityBar.Value = ExtraSettings.BackgroundOpacity * 50
+        Me.BackGroundOpacityLabel.Text = ExtraSettings.BackgroundOpacity.ToString("F2")
+        GraphicsUtil.StyleLabel(Me.BackGroundBackColorLabel, ExtraSettings.BackgroundColor)
+        Me.BackGroundUseScreenshotCheckBox.Checked = ExtraSettings.UseScreenshot
+        Me.BackGroundPictureFileNameTextBox.Text = ExtraSettings.PictureFileName
         ' A stored trigger the mapping does not list, such as a combination of buttons, shows as
         ' index 0. The SelectedIndexChanged handler then writes None back into the setting.
-        Me.ChoiceCombo8.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerFileExecute)
-        Me.ChoiceCombo7.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerFileExplorer)
-        Me.ChoiceCombo6.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerFolderExtend)
-        Me.ChoiceCombo5.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerFolderExplorer)
-        Me.ChoiceCombo4.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerContextMenu)
-        Me.ChoiceCombo3.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerBackward)
-        Me.ChoiceCombo11.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerBlankVanish)
-        Me.ChoiceCombo10.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerBlankBackward)
+        Me.FileExecuteTriggerComboBox.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerFileExecute)
+        Me.FileExplorerTriggerComboBox.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerFileExplorer)
+        Me.FolderExtendTriggerComboBox.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerFolderExtend)
+        Me.FolderExplorerTriggerComboBox.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerFolderExplorer)
+        Me.ContextMenuTriggerComboBox.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerContextMenu)
+        Me.BackwardTriggerComboBox.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerBackward)
+        Me.BlankVanishTriggerComboBox.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerBlankVanish)
+        Me.BlankBackwardTriggerComboBox.SelectedIndex = Me.MouseButtonsToIndex(ExtraSettings.LauncherTriggerBlankBackward)
         ' NumericUpDown.Value throws when the stored number is outside the control's Minimum and
         ' Maximum. The same holds for the other up-down controls below.
-        Me.PreviewUpDown.Value = ExtraSettings.IconSize
-        Me.TintTrackBar.Value = ExtraSettings.IconMargin
-        Me.CaptionLabel34.Text = ExtraSettings.IconMargin
-        Me.WidthTrackBar.Value = ExtraSettings.LayerSpanZ * 10
-        Me.CaptionLabel33.Text = ExtraSettings.LayerSpanZ.ToString("F1")
+        Me.TipSizePixelNumericUpDown.Value = ExtraSettings.IconSize
+        Me.IconMerginPixelBar.Value = ExtraSettings.IconMargin
+        Me.IconMerginPixelLabel.Text = ExtraSettings.IconMargin
+        Me.TipSpanZBar.Value = ExtraSettings.LayerSpanZ * 10
+        Me.TipSpanZLabel.Text = ExtraSettings.LayerSpanZ.ToString("F1")
         ' Perspective values use factor 20: a power of 0.75 sets 15.
-        Me.GainTrackBar.Value = ExtraSettings.PerspectivePower * 20
-        Me.CaptionLabel32.Text = ExtraSettings.PerspectivePower.ToString("F2")
-        Me.OffsetTrackBar.Value = ExtraSettings.PerspectiveXRatio * 20
-        Me.CaptionLabel31.Text = ExtraSettings.PerspectiveXRatio.ToString("F2")
-        Me.ScaleTrackBar.Value = ExtraSettings.PerspectiveYRatio * 20
-        Me.CaptionLabel30.Text = ExtraSettings.PerspectiveYRatio.ToString("F2")
+        Me.PerspectivePowerBar.Value = ExtraSettings.PerspectivePower * 20
+        Me.PerspectivePowerLabel.Text = ExtraSettings.PerspectivePower.ToString("F2")
+        Me.PerspectiveXRatioBar.Value = ExtraSettings.PerspectiveXRatio * 20
+        Me.PerspectiveXRatioLabel.Text = ExtraSettings.PerspectiveXRatio.ToString("F2")
+        Me.PerspectiveYRatioBar.Value = ExtraSettings.PerspectiveYRatio * 20
+        Me.PerspectiveYRatioLabel.Text = ExtraSettings.PerspectiveYRatio.ToString("F2")
         ' The bar holds a quarter of the fog density, and VB rounds the quotient to the nearest
         ' even integer. A density of 30 sets 8 (from 7.5), and a later scroll writes 32, so
         ' densities that are not multiples of 4 do not survive a scroll.
-        Me.LimitTrackBar.Value = ExtraSettings.FogDensity / 4
-        Me.CaptionLabel29.Text = ExtraSettings.FogDensity
-        Me.CountUpDown.Value = ExtraSettings.RenderingDepth
-        GraphicsUtil.StyleLabel(Me.PreviewLabel, ExtraSettings.SelectColor1)
-        GraphicsUtil.StyleLabel(Me.ModeLabel, ExtraSettings.SelectColor2)
-        Me.QualityUpDown.Value = ExtraSettings.BitmapThumbnailMaxSize
-        Me.ValueSlider1.Value = ExtraSettings.AnimationEffectSpeedRate * 10
+        Me.FogDensityBar.Value = ExtraSettings.FogDensity / 4
+        Me.FogDensityLabel.Text = ExtraSettings.FogDensity
+        Me.RenderingDepthNumericUpDown.Value = ExtraSettings.RenderingDepth
+        GraphicsUtil.StyleLabel(Me.SelectedRectColor1Label, ExtraSettings.SelectColor1)
+        GraphicsUtil.StyleLabel(Me.SelectedRectColor2Label, ExtraSettings.SelectColor2)
+        Me.BitmapThumbnailMaxSizeNumericUpDown.Value = ExtraSettings.BitmapThumbnailMaxSize
+        Me.AnimationEffectSpeedRateBar.Value = ExtraSettings.AnimationEffectSpeedRate * 10
         ' Unlike the other labels this one uses the default number format, so 1.0 shows as "1" and
         ' 1.5 as "1.5".
-        Me.CaptionLabel35.Text = ExtraSettings.AnimationEffectSpeedRate
-        Me.OptionCheck3.Checked = ExtraSettings.ExtendFolderLayer
-        GraphicsUtil.StyleLabel(Me.CaptionLabel22, ExtraSettings.ExtendFolderSymbolColor)
-        Me.AutoSizeCheckBox.Checked = ExtraSettings.GridVisible
+        Me.AnimationEffectSpeedRateLabel.Text = ExtraSettings.AnimationEffectSpeedRate
+        Me.ExtendFolderLayerCheckBox.Checked = ExtraSettings.ExtendFolderLayer
+        GraphicsUtil.StyleLabel(Me.ExtendFolderSymbolColorLabel, ExtraSettings.ExtendFolderSymbolColor)
+        Me.GridVisibleCheckBox.Checked = ExtraSettings.GridVisible
         ' Here and in the matching handlers, a combo index and an enum value are used
         ' interchangeably. Each Fill method's item order must therefore follow the numeric order
         ' of its enum, starting at 0.
-        Me.ChoiceCombo9.SelectedIndex = CInt(ExtraSettings.ExtendFolderFileDeployOrder)
-        GraphicsUtil.StyleLabel(Me.PathLabel, ExtraSettings.GridColor)
-        Me.PrintLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.CaptionFont)
-        GraphicsUtil.StyleLabel(Me.CopyrightLabel, ExtraSettings.CaptionBackColor)
-        GraphicsUtil.StyleLabel(Me.VersionLabel, ExtraSettings.CaptionForeColor)
-        Me.EncodingComboBox.SelectedIndex = CInt(ExtraSettings.CaptionDefaultType)
-        Me.ConfirmCheckBox.Checked = ExtraSettings.TitleVisible
-        Me.ExportLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TitleFont)
-        GraphicsUtil.StyleLabel(Me.RateLabel, ExtraSettings.TitleForeColor)
-        Me.LayoutComboBox.SelectedIndex = CInt(ExtraSettings.TitleDirection)
-        GraphicsUtil.StyleLabel(Me.HistoryLabel, ExtraSettings.TenkeyOddColor)
-        GraphicsUtil.StyleLabel(Me.ColorLabel, ExtraSettings.TenkeyEvenColor)
-        Me.ThemeComboBox.SelectedIndex = CInt(ExtraSettings.TenkeyGuidanceType)
-        Me.LanguageLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TenkeyFont)
-        Me.PreserveCheckBox.Checked = ExtraSettings.CenterGuideVisible
-        GraphicsUtil.StyleLabel(Me.ImportLabel, ExtraSettings.CenterGuideColor)
-        Me.OptionCheck1.Checked = ExtraSettings.RadarVisible
-        GraphicsUtil.StyleLabel(Me.CaptionLabel7, ExtraSettings.RadarBlipColor)
-        GraphicsUtil.StyleLabel(Me.CaptionLabel5, ExtraSettings.RadarBackColor)
-        GraphicsUtil.StyleLabel(Me.CaptionLabel3, ExtraSettings.RadarVisibleAreaColor)
-        Me.ChoiceCombo1.SelectedIndex = CInt(ExtraSettings.RadarPosition)
-        Me.NumericSpinner.Value = ExtraSettings.RadarWidth
-        Me.OptionCheck2.Checked = ExtraSettings.GuidanceVisible
-        Me.CaptionLabel14.Text = GraphicsUtil.DescribeFont(ExtraSettings.GuidanceFont)
-        GraphicsUtil.StyleLabel(Me.CaptionLabel12, ExtraSettings.GuidanceForeColor)
-        GraphicsUtil.StyleLabel(Me.CaptionLabel10, ExtraSettings.GuidanceBackColor)
-        Me.ChoiceCombo2.SelectedIndex = CInt(ExtraSettings.GuidanceDirection)
+        Me.ExtendFolderFileDeployOrderComboBox.SelectedIndex = CInt(ExtraSettings.ExtendFolderFileDeployOrder)
+        GraphicsUtil.StyleLabel(Me.GridColorLabel, ExtraSettings.GridColor)
+        Me.CaptionFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.CaptionFont)
+        GraphicsUtil.StyleLabel(Me.CaptionBackColorLabel, ExtraSettings.CaptionBackColor)
+        GraphicsUtil.StyleLabel(Me.CaptionForeColorLabel, ExtraSettings.CaptionForeColor)
+        Me.CaptionDefaultKindComboBox.SelectedIndex = CInt(ExtraSettings.CaptionDefaultType)
+        Me.LayerTitleVisibleCheckBox.Checked = ExtraSettings.TitleVisible
+        Me.LayerTitleFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TitleFont)
+        GraphicsUtil.StyleLabel(Me.LayerTitleForeColorLabel, ExtraSettings.TitleForeColor)
+        Me.LayerTitleDirectionComboBox.SelectedIndex = CInt(ExtraSettings.TitleDirection)
+        GraphicsUtil.StyleLabel(Me.TenkeyOddNumberColorLabel, ExtraSettings.TenkeyOddColor)
+        GraphicsUtil.StyleLabel(Me.TenkeyEvenNumberColorLabel, ExtraSettings.TenkeyEvenColor)
+        Me.TenkeyGuideTypeComboBox.SelectedIndex = CInt(ExtraSettings.TenkeyGuidanceType)
+        Me.TenkeyGuideFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TenkeyFont)
+        Me.CenterGuideVisibleCheckBox.Checked = ExtraSettings.CenterGuideVisible
+        GraphicsUtil.StyleLabel(Me.CenterGuideColorLabel, ExtraSettings.CenterGuideColor)
+        Me.RadarVisibleCheckBox.Checked = ExtraSettings.RadarVisible
+        GraphicsUtil.StyleLabel(Me.RadarBlipColorLabel, ExtraSettings.RadarBlipColor)
+        GraphicsUtil.StyleLabel(Me.RadarBackColorLabel, ExtraSettings.RadarBackColor)
+        GraphicsUtil.StyleLabel(Me.RadarVisibleAreaColorLabel, ExtraSettings.RadarVisibleAreaColor)
+        Me.RadarPositionComboBox.SelectedIndex = CInt(ExtraSettings.RadarPosition)
+        Me.RadarWidthPixelNumericUpDown.Value = ExtraSettings.RadarWidth
+        Me.GuidanceVisibleCheckBox.Checked = ExtraSettings.GuidanceVisible
+        Me.GuidanceFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.GuidanceFont)
+        GraphicsUtil.StyleLabel(Me.GuidanceForeColorLabel, ExtraSettings.GuidanceForeColor)
+        GraphicsUtil.StyleLabel(Me.GuidanceBackColorLabel, ExtraSettings.GuidanceBackColor)
+        Me.GuidanceDirectionComboBox.SelectedIndex = CInt(ExtraSettings.GuidanceDirection)
         Me._loading = False
     End Sub
 
@@ -238,7 +238,7 @@ Partial Public Class SettingsForm
     End Sub
 
     ''' <summary>
-    ''' The item index is cast to and from AppSettings.CaptionKind for EncodingComboBox.
+    ''' The item index is cast to and from AppSettings.CaptionKind for CaptionDefaultKindComboBox.
     ''' </summary>
     Private Sub FillFileNameFormatItems(ByVal e As System.Windows.Forms.ComboBox)
         With e
@@ -250,7 +250,7 @@ Partial Public Class SettingsForm
     End Sub
 
     ''' <summary>
-    ''' The item index is cast to and from AppSettings.TitlePlacement for LayoutComboBox.
+    ''' The item index is cast to and from AppSettings.TitlePlacement for LayerTitleDirectionComboBox.
     ''' </summary>
     Private Sub FillCornerItems(ByVal e As System.Windows.Forms.ComboBox)
         With e
@@ -265,7 +265,7 @@ Partial Public Class SettingsForm
     End Sub
 
     ''' <summary>
-    ''' The item index is cast to and from ShortcutLabel.HintState for ThemeComboBox.
+    ''' The item index is cast to and from ShortcutLabel.HintState for TenkeyGuideTypeComboBox.
     ''' </summary>
     Private Sub FillKeyPatternItems(ByVal e As System.Windows.Forms.ComboBox)
         With e
@@ -278,7 +278,7 @@ Partial Public Class SettingsForm
     End Sub
 
     ''' <summary>
-    ''' The item index is cast to and from AppSettings.RadarAnchor for ChoiceCombo1. The eight items
+    ''' The item index is cast to and from AppSettings.RadarAnchor for RadarPositionComboBox. The eight items
     ''' go round clockwise.
     ''' </summary>
     Private Sub FillEightPositionItems(ByVal e As System.Windows.Forms.ComboBox)
@@ -296,7 +296,7 @@ Partial Public Class SettingsForm
     End Sub
 
     ''' <summary>
-    ''' The item index is cast to and from AppSettings.GuidancePlacement for ChoiceCombo2.
+    ''' The item index is cast to and from AppSettings.GuidancePlacement for GuidanceDirectionComboBox.
     ''' </summary>
     Private Sub FillSixPositionItems(ByVal e As System.Windows.Forms.ComboBox)
         With e
@@ -311,74 +311,74 @@ Partial Public Class SettingsForm
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnIntervalChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TintTrackBar.Scroll
-        ExtraSettings.IconMargin = TintTrackBar.Value
-        CaptionLabel34.Text = ExtraSettings.IconMargin
+    Private Sub OnIntervalChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles IconMerginPixelBar.Scroll
+        ExtraSettings.IconMargin = IconMerginPixelBar.Value
+        IconMerginPixelLabel.Text = ExtraSettings.IconMargin
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnRatioChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles WidthTrackBar.Scroll
+    Private Sub OnRatioChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TipSpanZBar.Scroll
         ' The inverse of the load scaling: position 25 stores 2.5.
-        ExtraSettings.LayerSpanZ = WidthTrackBar.Value / 10.0
-        CaptionLabel33.Text = ExtraSettings.LayerSpanZ.ToString("F1")
+        ExtraSettings.LayerSpanZ = TipSpanZBar.Value / 10.0
+        TipSpanZLabel.Text = ExtraSettings.LayerSpanZ.ToString("F1")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnFactorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GainTrackBar.Scroll
-        ExtraSettings.PerspectivePower = GainTrackBar.Value / 20.0
-        CaptionLabel32.Text = ExtraSettings.PerspectivePower.ToString("F2")
+    Private Sub OnFactorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerspectivePowerBar.Scroll
+        ExtraSettings.PerspectivePower = PerspectivePowerBar.Value / 20.0
+        PerspectivePowerLabel.Text = ExtraSettings.PerspectivePower.ToString("F2")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnSpeedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VolumeTrackBar.Scroll
+    Private Sub OnSpeedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundOpacityBar.Scroll
         ' Position 37 stores 0.74.
-        ExtraSettings.BackgroundOpacity = VolumeTrackBar.Value / 50.0
-        CaptionLabel26.Text = ExtraSettings.BackgroundOpacity.ToString("F2")
+        ExtraSettings.BackgroundOpacity = BackGroundOpacityBar.Value / 50.0
+        BackGroundOpacityLabel.Text = ExtraSettings.BackgroundOpacity.ToString("F2")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnWeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OffsetTrackBar.Scroll
+    Private Sub OnWeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerspectiveXRatioBar.Scroll
         ' Raises ImmediateChange instead of ValueChanged; only this bar and the Y ratio bar do so.
-        ExtraSettings.PerspectiveXRatio = OffsetTrackBar.Value / 20.0
-        CaptionLabel31.Text = ExtraSettings.PerspectiveXRatio.ToString("F2")
+        ExtraSettings.PerspectiveXRatio = PerspectiveXRatioBar.Value / 20.0
+        PerspectiveXRatioLabel.Text = ExtraSettings.PerspectiveXRatio.ToString("F2")
         RaiseChanged(True)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnDensityChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScaleTrackBar.Scroll
-        ExtraSettings.PerspectiveYRatio = ScaleTrackBar.Value / 20.0
-        CaptionLabel30.Text = ExtraSettings.PerspectiveYRatio.ToString("F2")
+    Private Sub OnDensityChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerspectiveYRatioBar.Scroll
+        ExtraSettings.PerspectiveYRatio = PerspectiveYRatioBar.Value / 20.0
+        PerspectiveYRatioLabel.Text = ExtraSettings.PerspectiveYRatio.ToString("F2")
         RaiseChanged(True)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnWidthChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DepthTrackBar.Scroll
-        ExtraSettings.MouseMoveRateX = DepthTrackBar.Value / 10.0
-        CaptionLabel25.Text = ExtraSettings.MouseMoveRateX.ToString("F1")
+    Private Sub OnWidthChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseMoveXBar.Scroll
+        ExtraSettings.MouseMoveRateX = MouseMoveXBar.Value / 10.0
+        MouseMoveXLabel.Text = ExtraSettings.MouseMoveRateX.ToString("F1")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnHeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SpeedTrackBar.Scroll
-        ExtraSettings.MouseMoveRateY = SpeedTrackBar.Value / 10.0
-        CaptionLabel24.Text = ExtraSettings.MouseMoveRateY.ToString("F1")
+    Private Sub OnHeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseMoveYBar.Scroll
+        ExtraSettings.MouseMoveRateY = MouseMoveYBar.Value / 10.0
+        MouseMoveYLabel.Text = ExtraSettings.MouseMoveRateY.ToString("F1")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnScaleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ValueSlider2.Scroll
-        ExtraSettings.MouseWheelZoomRate = ValueSlider2.Value / 20.0
-        CaptionLabel64.Text = ExtraSettings.MouseWheelZoomRate.ToString("F2")
+    Private Sub OnScaleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseWheelZoomBar.Scroll
+        ExtraSettings.MouseWheelZoomRate = MouseWheelZoomBar.Value / 20.0
+        MouseWheelZoomLabel.Text = ExtraSettings.MouseWheelZoomRate.ToString("F2")
         RaiseChanged(False)
     End Sub
 
     'チェック変更
-    Private Sub OnInvertXChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LoopCheckBox.CheckedChanged
-        If Me.LoopCheckBox.Checked Then
+    Private Sub OnInvertXChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseInvertedXCheckBox.CheckedChanged
+        If Me.MouseInvertedXCheckBox.Checked Then
             ExtraSettings.MouseInvertX = AppSettings.InvertMode.Inverted
         Else
             ExtraSettings.MouseInvertX = AppSettings.InvertMode.Normal
@@ -387,8 +387,8 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnInvertYChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles WrapCheckBox.CheckedChanged
-        If Me.WrapCheckBox.Checked Then
+    Private Sub OnInvertYChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseInvertedYCheckBox.CheckedChanged
+        If Me.MouseInvertedYCheckBox.Checked Then
             ExtraSettings.MouseInvertY = AppSettings.InvertMode.Inverted
         Else
             ExtraSettings.MouseInvertY = AppSettings.InvertMode.Normal
@@ -397,8 +397,8 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnInvertZChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SnapCheckBox.CheckedChanged
-        If Me.SnapCheckBox.Checked Then
+    Private Sub OnInvertZChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseInvertedWheelCheckBox.CheckedChanged
+        If Me.MouseInvertedWheelCheckBox.Checked Then
             ExtraSettings.MouseInvertWheel = AppSettings.InvertMode.Inverted
         Else
             ExtraSettings.MouseInvertWheel = AppSettings.InvertMode.Normal
@@ -407,301 +407,301 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnUseDefaultChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowGridCheckBox.CheckedChanged
-        ExtraSettings.MouseRestore = Me.ShowGridCheckBox.Checked
+    Private Sub OnUseDefaultChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseRestoreAxisCheckBox.CheckedChanged
+        ExtraSettings.MouseRestore = Me.MouseRestoreAxisCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnMarginChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContrastTrackBar.Scroll
-        ExtraSettings.BackgroundSizeWidth = Me.ContrastTrackBar.Value / 10.0
-        Me.CaptionLabel28.Text = ExtraSettings.BackgroundSizeWidth.ToString("F1")
+    Private Sub OnMarginChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundSizeXBar.Scroll
+        ExtraSettings.BackgroundSizeWidth = Me.BackGroundSizeXBar.Value / 10.0
+        Me.BackGroundSizeXLabel.Text = ExtraSettings.BackgroundSizeWidth.ToString("F1")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnPaddingChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrightnessTrackBar.Scroll
-        ExtraSettings.BackgroundSizeHeight = Me.BrightnessTrackBar.Value / 10.0
-        Me.CaptionLabel27.Text = ExtraSettings.BackgroundSizeHeight.ToString("F1")
+    Private Sub OnPaddingChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundSizeYBar.Scroll
+        ExtraSettings.BackgroundSizeHeight = Me.BackGroundSizeYBar.Value / 10.0
+        Me.BackGroundSizeYLabel.Text = ExtraSettings.BackgroundSizeHeight.ToString("F1")
         RaiseChanged(False)
     End Sub
 
     'ボタンクリック
-    Private Sub PickAccentColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetButton.Click
+    Private Sub PickAccentColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundBackColorButton.Click
         If ChooseColor(ExtraSettings.BackgroundColor) Then
-            GraphicsUtil.StyleLabel(Me.TitleLabel, ExtraSettings.BackgroundColor)
+            GraphicsUtil.StyleLabel(Me.BackGroundBackColorLabel, ExtraSettings.BackgroundColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub OnFirstButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo8.SelectedIndexChanged
-        ExtraSettings.LauncherTriggerFileExecute = Me.IndexToMouseButtons(Me.ChoiceCombo8.SelectedIndex)
+    Private Sub OnFirstButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileExecuteTriggerComboBox.SelectedIndexChanged
+        ExtraSettings.LauncherTriggerFileExecute = Me.IndexToMouseButtons(Me.FileExecuteTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnSecondButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo7.SelectedIndexChanged
-        ExtraSettings.LauncherTriggerFileExplorer = Me.IndexToMouseButtons(Me.ChoiceCombo7.SelectedIndex)
+    Private Sub OnSecondButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileExplorerTriggerComboBox.SelectedIndexChanged
+        ExtraSettings.LauncherTriggerFileExplorer = Me.IndexToMouseButtons(Me.FileExplorerTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnThirdButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo6.SelectedIndexChanged
-        ExtraSettings.LauncherTriggerFolderExtend = Me.IndexToMouseButtons(Me.ChoiceCombo6.SelectedIndex)
+    Private Sub OnThirdButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderExtendTriggerComboBox.SelectedIndexChanged
+        ExtraSettings.LauncherTriggerFolderExtend = Me.IndexToMouseButtons(Me.FolderExtendTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnFourthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo5.SelectedIndexChanged
-        ExtraSettings.LauncherTriggerFolderExplorer = Me.IndexToMouseButtons(Me.ChoiceCombo5.SelectedIndex)
+    Private Sub OnFourthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderExplorerTriggerComboBox.SelectedIndexChanged
+        ExtraSettings.LauncherTriggerFolderExplorer = Me.IndexToMouseButtons(Me.FolderExplorerTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnFifthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo4.SelectedIndexChanged
-        ExtraSettings.LauncherTriggerContextMenu = Me.IndexToMouseButtons(Me.ChoiceCombo4.SelectedIndex)
+    Private Sub OnFifthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextMenuTriggerComboBox.SelectedIndexChanged
+        ExtraSettings.LauncherTriggerContextMenu = Me.IndexToMouseButtons(Me.ContextMenuTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnSixthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo3.SelectedIndexChanged
-        ExtraSettings.LauncherTriggerBackward = Me.IndexToMouseButtons(Me.ChoiceCombo3.SelectedIndex)
+    Private Sub OnSixthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackwardTriggerComboBox.SelectedIndexChanged
+        ExtraSettings.LauncherTriggerBackward = Me.IndexToMouseButtons(Me.BackwardTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnSeventhButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo11.SelectedIndexChanged
-        ExtraSettings.LauncherTriggerBlankVanish = Me.IndexToMouseButtons(Me.ChoiceCombo11.SelectedIndex)
+    Private Sub OnSeventhButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BlankVanishTriggerComboBox.SelectedIndexChanged
+        ExtraSettings.LauncherTriggerBlankVanish = Me.IndexToMouseButtons(Me.BlankVanishTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnEighthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo10.SelectedIndexChanged
-        ExtraSettings.LauncherTriggerBlankBackward = Me.IndexToMouseButtons(Me.ChoiceCombo10.SelectedIndex)
+    Private Sub OnEighthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BlankBackwardTriggerComboBox.SelectedIndexChanged
+        ExtraSettings.LauncherTriggerBlankBackward = Me.IndexToMouseButtons(Me.BlankBackwardTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnDelayChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewUpDown.ValueChanged
+    Private Sub OnDelayChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TipSizePixelNumericUpDown.ValueChanged
         ' Returns without effect while ExtraSettings is Nothing, which would otherwise throw on
         ' the next line.
         If ExtraSettings Is Nothing Then Exit Sub
-        ExtraSettings.IconSize = Convert.ToInt32(Me.PreviewUpDown.Value)
+        ExtraSettings.IconSize = Convert.ToInt32(Me.TipSizePixelNumericUpDown.Value)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnStepChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LimitTrackBar.Scroll
+    Private Sub OnStepChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FogDensityBar.Scroll
         ' The inverse of the load: position 8 stores 32.
-        ExtraSettings.FogDensity = Me.LimitTrackBar.Value * 4
-        Me.CaptionLabel29.Text = ExtraSettings.FogDensity
+        ExtraSettings.FogDensity = Me.FogDensityBar.Value * 4
+        Me.FogDensityLabel.Text = ExtraSettings.FogDensity
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnLimitChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountUpDown.ValueChanged
+    Private Sub OnLimitChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenderingDepthNumericUpDown.ValueChanged
         If ExtraSettings Is Nothing Then Exit Sub
-        ExtraSettings.RenderingDepth = Convert.ToInt32(Me.CountUpDown.Value)
+        ExtraSettings.RenderingDepth = Convert.ToInt32(Me.RenderingDepthNumericUpDown.Value)
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickBorderColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub PickBorderColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectedRectColor1Button.Click
         If ChooseColor(ExtraSettings.SelectColor1) Then
-            GraphicsUtil.StyleLabel(Me.PreviewLabel, ExtraSettings.SelectColor1)
+            GraphicsUtil.StyleLabel(Me.SelectedRectColor1Label, ExtraSettings.SelectColor1)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickShadowColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub PickShadowColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectedRectColor2Button.Click
         If ChooseColor(ExtraSettings.SelectColor2) Then
-            GraphicsUtil.StyleLabel(Me.ModeLabel, ExtraSettings.SelectColor2)
+            GraphicsUtil.StyleLabel(Me.SelectedRectColor2Label, ExtraSettings.SelectColor2)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub OnGapChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QualityUpDown.ValueChanged
+    Private Sub OnGapChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BitmapThumbnailMaxSizeNumericUpDown.ValueChanged
         If ExtraSettings Is Nothing Then Exit Sub
-        ExtraSettings.BitmapThumbnailMaxSize = Convert.ToInt32(Me.QualityUpDown.Value)
+        ExtraSettings.BitmapThumbnailMaxSize = Convert.ToInt32(Me.BitmapThumbnailMaxSizeNumericUpDown.Value)
         RaiseChanged(False)
     End Sub
 
     'チェック変更
-    Private Sub OnEnableHintChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionCheck3.CheckedChanged
-        ExtraSettings.ExtendFolderLayer = Me.OptionCheck3.Checked
+    Private Sub OnEnableHintChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtendFolderLayerCheckBox.CheckedChanged
+        ExtraSettings.ExtendFolderLayer = Me.ExtendFolderLayerCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickHighlightColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton10.Click
+    Private Sub PickHighlightColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtendFolderFileDeployOrderButton.Click
         If ChooseColor(ExtraSettings.ExtendFolderSymbolColor) Then
-            GraphicsUtil.StyleLabel(Me.CaptionLabel22, ExtraSettings.ExtendFolderSymbolColor)
+            GraphicsUtil.StyleLabel(Me.ExtendFolderSymbolColorLabel, ExtraSettings.ExtendFolderSymbolColor)
             RaiseChanged(False)
         End If
     End Sub
 
     'チェック変更
-    Private Sub OnRepeatChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoSizeCheckBox.CheckedChanged
-        ExtraSettings.GridVisible = Me.AutoSizeCheckBox.Checked
+    Private Sub OnRepeatChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridVisibleCheckBox.CheckedChanged
+        ExtraSettings.GridVisible = Me.GridVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickBackgroundColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
+    Private Sub PickBackgroundColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridColorButton.Click
         If ChooseColor(ExtraSettings.GridColor) Then
-            GraphicsUtil.StyleLabel(Me.PathLabel, ExtraSettings.GridColor)
+            GraphicsUtil.StyleLabel(Me.GridColorLabel, ExtraSettings.GridColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickMainFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintButton.Click
+    Private Sub PickMainFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionFontButton.Click
         If ChooseFont(ExtraSettings.CaptionFont) Then
             ExtraSettings.CaptionFont = Me.FontPicker.Font
-            Me.PrintLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.CaptionFont)
+            Me.CaptionFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.CaptionFont)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickTextColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+    Private Sub PickTextColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionBackColorButton.Click
         If ChooseColor(ExtraSettings.CaptionBackColor) Then
-            GraphicsUtil.StyleLabel(Me.CopyrightLabel, ExtraSettings.CaptionBackColor)
+            GraphicsUtil.StyleLabel(Me.CaptionBackColorLabel, ExtraSettings.CaptionBackColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickSecondaryColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpButton.Click
+    Private Sub PickSecondaryColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionForeColorButton.Click
         If ChooseColor(ExtraSettings.CaptionForeColor) Then
-            GraphicsUtil.StyleLabel(Me.VersionLabel, ExtraSettings.CaptionForeColor)
+            GraphicsUtil.StyleLabel(Me.CaptionForeColorLabel, ExtraSettings.CaptionForeColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub OnFileNameFormatChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles EncodingComboBox.SelectedIndexChanged
-        ExtraSettings.CaptionDefaultType = CType(Me.EncodingComboBox.SelectedIndex, AppSettings.CaptionKind)
+    Private Sub OnFileNameFormatChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionDefaultKindComboBox.SelectedIndexChanged
+        ExtraSettings.CaptionDefaultType = CType(Me.CaptionDefaultKindComboBox.SelectedIndex, AppSettings.CaptionKind)
         RaiseChanged(False)
     End Sub
 
     'チェック変更
-    Private Sub OnShowIconChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfirmCheckBox.CheckedChanged
-        ExtraSettings.TitleVisible = Me.ConfirmCheckBox.Checked
+    Private Sub OnShowIconChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleVisibleCheckBox.CheckedChanged
+        ExtraSettings.TitleVisible = Me.LayerTitleVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickSecondaryFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportButton.Click
+    Private Sub PickSecondaryFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleFontButton.Click
         If ChooseFont(ExtraSettings.TitleFont) Then
             ExtraSettings.TitleFont = Me.FontPicker.Font
-            Me.ExportLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TitleFont)
+            Me.LayerTitleFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TitleFont)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickIconColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshButton.Click
+    Private Sub PickIconColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleForeColorButton.Click
         If ChooseColor(ExtraSettings.TitleForeColor) Then
-            GraphicsUtil.StyleLabel(Me.RateLabel, ExtraSettings.TitleForeColor)
+            GraphicsUtil.StyleLabel(Me.LayerTitleForeColorLabel, ExtraSettings.TitleForeColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub OnCornerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutComboBox.SelectedIndexChanged
-        ExtraSettings.TitleDirection = CType(Me.LayoutComboBox.SelectedIndex, AppSettings.TitlePlacement)
+    Private Sub OnCornerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleDirectionComboBox.SelectedIndexChanged
+        ExtraSettings.TitleDirection = CType(Me.LayerTitleDirectionComboBox.SelectedIndex, AppSettings.TitlePlacement)
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickFrameColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles UndoButton.Click
+    Private Sub PickFrameColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyOddNumberColorButton.Click
         If ChooseColor(ExtraSettings.TenkeyOddColor) Then
-            GraphicsUtil.StyleLabel(Me.HistoryLabel, ExtraSettings.TenkeyOddColor)
+            GraphicsUtil.StyleLabel(Me.TenkeyOddNumberColorLabel, ExtraSettings.TenkeyOddColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickGridColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles FontButton.Click
+    Private Sub PickGridColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyEvenNumberColorButton.Click
         If ChooseColor(ExtraSettings.TenkeyEvenColor) Then
-            GraphicsUtil.StyleLabel(Me.ColorLabel, ExtraSettings.TenkeyEvenColor)
+            GraphicsUtil.StyleLabel(Me.TenkeyEvenNumberColorLabel, ExtraSettings.TenkeyEvenColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub OnKeyPatternChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThemeComboBox.SelectedIndexChanged
-        ExtraSettings.TenkeyGuidanceType = CType(Me.ThemeComboBox.SelectedIndex, ShortcutLabel.HintState)
+    Private Sub OnKeyPatternChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyGuideTypeComboBox.SelectedIndexChanged
+        ExtraSettings.TenkeyGuidanceType = CType(Me.TenkeyGuideTypeComboBox.SelectedIndex, ShortcutLabel.HintState)
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickTitleFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click
+    Private Sub PickTitleFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyGuideFontButton.Click
         If ChooseFont(ExtraSettings.TenkeyFont) Then
             ExtraSettings.TenkeyFont = Me.FontPicker.Font
-            Me.LanguageLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TenkeyFont)
+            Me.TenkeyGuideFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TenkeyFont)
             RaiseChanged(False)
         End If
     End Sub
 
     'チェック変更
-    Private Sub OnAntialiasChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PreserveCheckBox.CheckedChanged
-        ExtraSettings.CenterGuideVisible = Me.PreserveCheckBox.Checked
+    Private Sub OnAntialiasChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CenterGuideVisibleCheckBox.CheckedChanged
+        ExtraSettings.CenterGuideVisible = Me.CenterGuideVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickShadeColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImportButton.Click
+    Private Sub PickShadeColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CenterGuideColorButton.Click
         If ChooseColor(ExtraSettings.CenterGuideColor) Then
-            GraphicsUtil.StyleLabel(Me.ImportLabel, ExtraSettings.CenterGuideColor)
+            GraphicsUtil.StyleLabel(Me.CenterGuideColorLabel, ExtraSettings.CenterGuideColor)
             RaiseChanged(False)
         End If
     End Sub
 
     'チェック変更
-    Private Sub OnSmoothChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionCheck1.CheckedChanged
-        ExtraSettings.RadarVisible = Me.OptionCheck1.Checked
+    Private Sub OnSmoothChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarVisibleCheckBox.CheckedChanged
+        ExtraSettings.RadarVisible = Me.RadarVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickLineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton3.Click
+    Private Sub PickLineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarBlipColorButton.Click
         If ChooseColor(ExtraSettings.RadarBlipColor) Then
-            GraphicsUtil.StyleLabel(Me.CaptionLabel7, ExtraSettings.RadarBlipColor)
+            GraphicsUtil.StyleLabel(Me.RadarBlipColorLabel, ExtraSettings.RadarBlipColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickFillColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton2.Click
+    Private Sub PickFillColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarBackColorButton.Click
         If ChooseColor(ExtraSettings.RadarBackColor) Then
-            GraphicsUtil.StyleLabel(Me.CaptionLabel5, ExtraSettings.RadarBackColor)
+            GraphicsUtil.StyleLabel(Me.RadarBackColorLabel, ExtraSettings.RadarBackColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickOutlineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton1.Click
+    Private Sub PickOutlineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarVisibleAreaColorButton.Click
         If ChooseColor(ExtraSettings.RadarVisibleAreaColor) Then
-            GraphicsUtil.StyleLabel(Me.CaptionLabel3, ExtraSettings.RadarVisibleAreaColor)
+            GraphicsUtil.StyleLabel(Me.RadarVisibleAreaColorLabel, ExtraSettings.RadarVisibleAreaColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub OnPositionLayoutChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo1.SelectedIndexChanged
-        ExtraSettings.RadarPosition = CType(Me.ChoiceCombo1.SelectedIndex, AppSettings.RadarAnchor)
+    Private Sub OnPositionLayoutChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarPositionComboBox.SelectedIndexChanged
+        ExtraSettings.RadarPosition = CType(Me.RadarPositionComboBox.SelectedIndex, AppSettings.RadarAnchor)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnOffsetChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericSpinner.ValueChanged
+    Private Sub OnOffsetChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadarWidthPixelNumericUpDown.ValueChanged
         If ExtraSettings Is Nothing Then Exit Sub
-        ExtraSettings.RadarWidth = Convert.ToInt32(Me.NumericSpinner.Value)
+        ExtraSettings.RadarWidth = Convert.ToInt32(Me.RadarWidthPixelNumericUpDown.Value)
         RaiseChanged(False)
     End Sub
 
     'チェック変更
-    Private Sub OnCompactChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionCheck2.CheckedChanged
-        ExtraSettings.GuidanceVisible = Me.OptionCheck2.Checked
+    Private Sub OnCompactChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceVisibleCheckBox.CheckedChanged
+        ExtraSettings.GuidanceVisible = Me.GuidanceVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickStatusFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton6.Click
+    Private Sub PickStatusFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceFontButton.Click
         If ChooseFont(ExtraSettings.GuidanceFont) Then
             ExtraSettings.GuidanceFont = Me.FontPicker.Font
-            Me.CaptionLabel14.Text = GraphicsUtil.DescribeFont(ExtraSettings.GuidanceFont)
+            Me.GuidanceFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.GuidanceFont)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickAltColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton5.Click
+    Private Sub PickAltColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceForeColorButton.Click
         If ChooseColor(ExtraSettings.GuidanceForeColor) Then
-            GraphicsUtil.StyleLabel(Me.CaptionLabel12, ExtraSettings.GuidanceForeColor)
+            GraphicsUtil.StyleLabel(Me.GuidanceForeColorLabel, ExtraSettings.GuidanceForeColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickCaptionColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton4.Click
+    Private Sub PickCaptionColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceBackColorButton.Click
         If ChooseColor(ExtraSettings.GuidanceBackColor) Then
-            GraphicsUtil.StyleLabel(Me.CaptionLabel10, ExtraSettings.GuidanceBackColor)
+            GraphicsUtil.StyleLabel(Me.GuidanceBackColorLabel, ExtraSettings.GuidanceBackColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub OnPositionPatternChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo2.SelectedIndexChanged
-        ExtraSettings.GuidanceDirection = CType(Me.ChoiceCombo2.SelectedIndex, AppSettings.GuidancePlacement)
+    Private Sub OnPositionPatternChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceDirectionComboBox.SelectedIndexChanged
+        ExtraSettings.GuidanceDirection = CType(Me.GuidanceDirectionComboBox.SelectedIndex, AppSettings.GuidancePlacement)
         RaiseChanged(False)
     End Sub
 
@@ -735,7 +735,7 @@ Partial Public Class SettingsForm
     ''' ShowModal. ValueChanged is raised so listeners pick up the restored values. Close then runs
     ''' HandleFormClosing in Discard mode, which still shows the prompt when changes are pending.
     ''' </summary>
-    Private Sub ApplyAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton7.Click
+    Private Sub ApplyAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelCloseButton.Click
         ExtraSettings.CopyFrom(Me._displaySettings)
         If Me._hasPendingChanges = True Then
             RaiseChanged(False)
@@ -744,7 +744,7 @@ Partial Public Class SettingsForm
     End Sub
 
     '初期化
-    Private Sub ResetToDefaults(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton9.Click
+    Private Sub ResetToDefaults(ByVal sender As Object, ByVal e As System.EventArgs) Handles RestoreDefaultButton.Click
         ' Button2 (Cancel) is the default, so Enter leaves the settings unchanged.
         If MessageBox.Show("全体設定をインストール時の状態に戻しますか？", "全体設定値の復元確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Cancel Then Exit Sub
         ' Only ExtraSettings changes here; the snapshot is untouched, so closing in Discard mode
@@ -759,7 +759,7 @@ Partial Public Class SettingsForm
     ''' Confirm makes HandleFormClosing skip both the prompt and the snapshot restore, and that is
     ''' what keeps the edits.
     ''' </summary>
-    Private Sub ConfirmAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton8.Click
+    Private Sub ConfirmAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles OKButton.Click
         Me._closeMode = CloseMode.Confirm
         Me.Close()
     End Sub
@@ -805,25 +805,25 @@ Partial Public Class SettingsForm
     End Sub
 #End Region
 
-    Private Sub OnTimeoutChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ValueSlider1.Scroll
-        ExtraSettings.AnimationEffectSpeedRate = ValueSlider1.Value / 10.0
-        CaptionLabel35.Text = ExtraSettings.AnimationEffectSpeedRate
+    Private Sub OnTimeoutChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnimationEffectSpeedRateBar.Scroll
+        ExtraSettings.AnimationEffectSpeedRate = AnimationEffectSpeedRateBar.Value / 10.0
+        AnimationEffectSpeedRateLabel.Text = ExtraSettings.AnimationEffectSpeedRate
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnViewModeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChoiceCombo9.SelectedIndexChanged
-        ExtraSettings.ExtendFolderFileDeployOrder = CType(ChoiceCombo9.SelectedIndex, AppSettings.DeployOrder)
+    Private Sub OnViewModeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtendFolderFileDeployOrderComboBox.SelectedIndexChanged
+        ExtraSettings.ExtendFolderFileDeployOrder = CType(ExtendFolderFileDeployOrderComboBox.SelectedIndex, AppSettings.DeployOrder)
         RaiseChanged(False)
     End Sub
 
     'チェック変更
-    Private Sub OnShowClockChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnableCheckBox.CheckedChanged
-        ExtraSettings.UseScreenshot = EnableCheckBox.Checked
+    Private Sub OnShowClockChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundUseScreenshotCheckBox.CheckedChanged
+        ExtraSettings.UseScreenshot = BackGroundUseScreenshotCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
 #Region "壁紙ファイルを開く"
-    Private Sub PickWallpaperFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
+    Private Sub PickWallpaperFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundPictureFileNameButton.Click
         Me.FilePicker.FileName = ExtraSettings.PictureFileName
         ' VB compares Nothing as equal to "", so a null name also skips setting InitialDirectory.
         If ExtraSettings.PictureFileName <> "" Then Me.FilePicker.InitialDirectory = System.IO.Path.GetDirectoryName(ExtraSettings.PictureFileName)
@@ -836,7 +836,7 @@ Partial Public Class SettingsForm
             ' ValueChanged nor ImmediateChange is raised; listeners get CloseRequested instead.
             Me._hasPendingChanges = True
             ExtraSettings.PictureFileName = Me.FilePicker.FileName
-            NameTextBox.Text = ExtraSettings.PictureFileName
+            BackGroundPictureFileNameTextBox.Text = ExtraSettings.PictureFileName
             RaiseEvent CloseRequested()
         End If
     End Sub
@@ -846,11 +846,11 @@ Partial Public Class SettingsForm
     ''' Validated runs once the text box loses focus and passes validation, not on each keystroke.
     ''' Assigning Text in LoadSettingsIntoControls does not trigger it.
     ''' </summary>
-    Private Sub OnWallpaperPathEdited(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.Validated
+    Private Sub OnWallpaperPathEdited(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundPictureFileNameTextBox.Validated
         ' The text is stored before the check, so a path that does not exist still ends up in the
         ' settings. In that case only a message is shown, and the event and the pending flag are
         ' withheld.
-        ExtraSettings.PictureFileName = NameTextBox.Text
+        ExtraSettings.PictureFileName = BackGroundPictureFileNameTextBox.Text
         If ExtraSettings.PictureFileName = "" Then
             ' An empty path raises CloseRequested without marking a pending change, so clearing
             ' the field alone does not bring up the close prompt.
@@ -864,8 +864,8 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnShowGridChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionCheck4.CheckedChanged
-        ExtraSettings.KeepLastLayer = OptionCheck4.Checked
+    Private Sub OnShowGridChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles KeepLastLayerCheckBox.CheckedChanged
+        ExtraSettings.KeepLastLayer = KeepLastLayerCheckBox.Checked
         RaiseChanged(False)
     End Sub
 

@@ -9,231 +9,231 @@ Partial Class SettingsForm
         Me._components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SettingsForm))
         Me.MainPanel = New System.Windows.Forms.Panel
-        Me.SectionGroup2 = New System.Windows.Forms.GroupBox
-        Me.ChoiceCombo10 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel62 = New System.Windows.Forms.Label
-        Me.ChoiceCombo11 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel63 = New System.Windows.Forms.Label
-        Me.ChoiceCombo3 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel16 = New System.Windows.Forms.Label
-        Me.ChoiceCombo4 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel17 = New System.Windows.Forms.Label
-        Me.ChoiceCombo5 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel18 = New System.Windows.Forms.Label
-        Me.ChoiceCombo6 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel19 = New System.Windows.Forms.Label
-        Me.ChoiceCombo7 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel20 = New System.Windows.Forms.Label
-        Me.ChoiceCombo8 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel21 = New System.Windows.Forms.Label
-        Me.AdvancedGroup = New System.Windows.Forms.GroupBox
-        Me.CaptionLabel35 = New System.Windows.Forms.Label
-        Me.CaptionLabel29 = New System.Windows.Forms.Label
-        Me.CaptionLabel36 = New System.Windows.Forms.Label
+        Me.TriggerGroupBox11 = New System.Windows.Forms.GroupBox
+        Me.BlankBackwardTriggerComboBox = New System.Windows.Forms.ComboBox
+        Me.BlankLabel75 = New System.Windows.Forms.Label
+        Me.BlankVanishTriggerComboBox = New System.Windows.Forms.ComboBox
+        Me.BlankLabel74 = New System.Windows.Forms.Label
+        Me.BackwardTriggerComboBox = New System.Windows.Forms.ComboBox
+        Me.TriggerLabel26 = New System.Windows.Forms.Label
+        Me.ContextMenuTriggerComboBox = New System.Windows.Forms.ComboBox
+        Me.TriggerLabel24 = New System.Windows.Forms.Label
+        Me.FolderExplorerTriggerComboBox = New System.Windows.Forms.ComboBox
+        Me.TriggerLabel22 = New System.Windows.Forms.Label
+        Me.FolderExtendTriggerComboBox = New System.Windows.Forms.ComboBox
+        Me.TriggerLabel18 = New System.Windows.Forms.Label
+        Me.FileExplorerTriggerComboBox = New System.Windows.Forms.ComboBox
+        Me.TriggerLabel17 = New System.Windows.Forms.Label
+        Me.FileExecuteTriggerComboBox = New System.Windows.Forms.ComboBox
+        Me.TriggerLabel7 = New System.Windows.Forms.Label
+        Me.RenderGroupBox = New System.Windows.Forms.GroupBox
+        Me.AnimationEffectSpeedRateLabel = New System.Windows.Forms.Label
+        Me.FogDensityLabel = New System.Windows.Forms.Label
+        Me.AnimationLabel33 = New System.Windows.Forms.Label
+        Me.PerspectiveYRatioLabel = New System.Windows.Forms.Label
+        Me.AnimationEffectSpeedRateBar = New System.Windows.Forms.TrackBar
+        Me.PerspectiveXRatioLabel = New System.Windows.Forms.Label
+        Me.PerspectivePowerLabel = New System.Windows.Forms.Label
+        Me.TipSpanZLabel = New System.Windows.Forms.Label
+        Me.IconMerginPixelLabel = New System.Windows.Forms.Label
+        Me.ExtendFolderGroupBox12 = New System.Windows.Forms.GroupBox
+        Me.ExtendFolderFileDeployOrderComboBox = New System.Windows.Forms.ComboBox
+        Me.ExtendLabel28 = New System.Windows.Forms.Label
+        Me.ExtendFolderFileDeployOrderButton = New System.Windows.Forms.Button
+        Me.ExtendFolderSymbolColorLabel = New System.Windows.Forms.Label
+        Me.ExtendFolderLabel32 = New System.Windows.Forms.Label
+        Me.ExtendFolderLayerCheckBox = New System.Windows.Forms.CheckBox
+        Me.BlankLabel73 = New System.Windows.Forms.Label
+        Me.BlankLabel71 = New System.Windows.Forms.Label
+        Me.ExtendLabel69 = New System.Windows.Forms.Label
+        Me.ExtendLabel67 = New System.Windows.Forms.Label
+        Me.ExtendLabel65 = New System.Windows.Forms.Label
+        Me.BlankLabel72 = New System.Windows.Forms.Label
+        Me.ExtendLabel63 = New System.Windows.Forms.Label
+        Me.BlankLabel70 = New System.Windows.Forms.Label
+        Me.ExtendLabel61 = New System.Windows.Forms.Label
+        Me.ExtendLabel68 = New System.Windows.Forms.Label
+        Me.GuidanceGroupBox10 = New System.Windows.Forms.GroupBox
+        Me.GuidanceDirectionComboBox = New System.Windows.Forms.ComboBox
+        Me.GuidanceLabel59 = New System.Windows.Forms.Label
+        Me.GuidanceBackColorButton = New System.Windows.Forms.Button
+        Me.GuidanceBackColorLabel = New System.Windows.Forms.Label
+        Me.GuidanceLabel58 = New System.Windows.Forms.Label
+        Me.GuidanceForeColorButton = New System.Windows.Forms.Button
+        Me.GuidanceForeColorLabel = New System.Windows.Forms.Label
+        Me.GuidanceLabel56 = New System.Windows.Forms.Label
+        Me.GuidanceFontButton = New System.Windows.Forms.Button
+        Me.GuidanceFontLabel = New System.Windows.Forms.Label
+        Me.GuidanceLabel54 = New System.Windows.Forms.Label
+        Me.GuidanceVisibleCheckBox = New System.Windows.Forms.CheckBox
+        Me.ExtendLabel66 = New System.Windows.Forms.Label
+        Me.ExtendLabel64 = New System.Windows.Forms.Label
+        Me.RadarGroupBox9 = New System.Windows.Forms.GroupBox
+        Me.RadarWidthPixelNumericUpDown = New System.Windows.Forms.NumericUpDown
+        Me.RadarPositionComboBox = New System.Windows.Forms.ComboBox
+        Me.RadarLabel52 = New System.Windows.Forms.Label
+        Me.RadarLabel51 = New System.Windows.Forms.Label
+        Me.RadarVisibleAreaColorButton = New System.Windows.Forms.Button
+        Me.RadarVisibleAreaColorLabel = New System.Windows.Forms.Label
+        Me.RadarBackColorButton = New System.Windows.Forms.Button
+        Me.RadarLabel49 = New System.Windows.Forms.Label
+        Me.RadarBackColorLabel = New System.Windows.Forms.Label
+        Me.RadarLabel48 = New System.Windows.Forms.Label
+        Me.RadarBlipColorButton = New System.Windows.Forms.Button
+        Me.RadarBlipColorLabel = New System.Windows.Forms.Label
+        Me.RadarLabel46 = New System.Windows.Forms.Label
+        Me.RadarVisibleCheckBox = New System.Windows.Forms.CheckBox
+        Me.ExtendLabel62 = New System.Windows.Forms.Label
+        Me.CaptionGroupBox8 = New System.Windows.Forms.GroupBox
+        Me.CenterGuideColorButton = New System.Windows.Forms.Button
+        Me.CenterGuideColorLabel = New System.Windows.Forms.Label
+        Me.CenterGuideLabel44 = New System.Windows.Forms.Label
+        Me.CenterGuideVisibleCheckBox = New System.Windows.Forms.CheckBox
+        Me.ExtendLabel60 = New System.Windows.Forms.Label
+        Me.TenkeyGroupBox7 = New System.Windows.Forms.GroupBox
+        Me.TenkeyGuideFontButton = New System.Windows.Forms.Button
+        Me.TenkeyGuideFontLabel = New System.Windows.Forms.Label
+        Me.TenkeyLabel42 = New System.Windows.Forms.Label
+        Me.TenkeyGuideTypeComboBox = New System.Windows.Forms.ComboBox
+        Me.TenkeyLabel40 = New System.Windows.Forms.Label
+        Me.TenkeyEvenNumberColorButton = New System.Windows.Forms.Button
+        Me.TenkeyEvenNumberColorLabel = New System.Windows.Forms.Label
+        Me.TenkeyLabel39 = New System.Windows.Forms.Label
+        Me.TenkeyOddNumberColorButton = New System.Windows.Forms.Button
+        Me.TenkeyOddNumberColorLabel = New System.Windows.Forms.Label
+        Me.TenkeyLabel37 = New System.Windows.Forms.Label
+        Me.LayerTitleGroupBox6 = New System.Windows.Forms.GroupBox
+        Me.LayerTitleDirectionComboBox = New System.Windows.Forms.ComboBox
+        Me.LayerTitleLabel31 = New System.Windows.Forms.Label
+        Me.LayerTitleForeColorButton = New System.Windows.Forms.Button
+        Me.LayerTitleForeColorLabel = New System.Windows.Forms.Label
+        Me.LayerTitleLabel34 = New System.Windows.Forms.Label
+        Me.LayerTitleFontButton = New System.Windows.Forms.Button
+        Me.LayerTitleFontLabel = New System.Windows.Forms.Label
+        Me.LayerTitleLabel36 = New System.Windows.Forms.Label
+        Me.LayerTitleVisibleCheckBox = New System.Windows.Forms.CheckBox
+        Me.ThumbnailGroupBox5 = New System.Windows.Forms.GroupBox
+        Me.CaptionDefaultKindComboBox = New System.Windows.Forms.ComboBox
         Me.CaptionLabel30 = New System.Windows.Forms.Label
-        Me.ValueSlider1 = New System.Windows.Forms.TrackBar
-        Me.CaptionLabel31 = New System.Windows.Forms.Label
-        Me.CaptionLabel32 = New System.Windows.Forms.Label
-        Me.CaptionLabel33 = New System.Windows.Forms.Label
-        Me.CaptionLabel34 = New System.Windows.Forms.Label
-        Me.SectionGroup3 = New System.Windows.Forms.GroupBox
-        Me.ChoiceCombo9 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel37 = New System.Windows.Forms.Label
-        Me.ActionButton10 = New System.Windows.Forms.Button
-        Me.CaptionLabel22 = New System.Windows.Forms.Label
-        Me.CaptionLabel23 = New System.Windows.Forms.Label
-        Me.OptionCheck3 = New System.Windows.Forms.CheckBox
-        Me.CaptionLabel58 = New System.Windows.Forms.Label
-        Me.CaptionLabel59 = New System.Windows.Forms.Label
-        Me.CaptionLabel54 = New System.Windows.Forms.Label
-        Me.CaptionLabel55 = New System.Windows.Forms.Label
-        Me.CaptionLabel40 = New System.Windows.Forms.Label
-        Me.CaptionLabel60 = New System.Windows.Forms.Label
-        Me.CaptionLabel41 = New System.Windows.Forms.Label
-        Me.CaptionLabel61 = New System.Windows.Forms.Label
-        Me.CaptionLabel42 = New System.Windows.Forms.Label
-        Me.CaptionLabel56 = New System.Windows.Forms.Label
-        Me.SectionGroup1 = New System.Windows.Forms.GroupBox
-        Me.ChoiceCombo2 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel9 = New System.Windows.Forms.Label
-        Me.ActionButton4 = New System.Windows.Forms.Button
-        Me.CaptionLabel10 = New System.Windows.Forms.Label
-        Me.CaptionLabel11 = New System.Windows.Forms.Label
-        Me.ActionButton5 = New System.Windows.Forms.Button
-        Me.CaptionLabel12 = New System.Windows.Forms.Label
-        Me.CaptionLabel13 = New System.Windows.Forms.Label
-        Me.ActionButton6 = New System.Windows.Forms.Button
-        Me.CaptionLabel14 = New System.Windows.Forms.Label
-        Me.CaptionLabel15 = New System.Windows.Forms.Label
-        Me.OptionCheck2 = New System.Windows.Forms.CheckBox
-        Me.CaptionLabel57 = New System.Windows.Forms.Label
-        Me.CaptionLabel43 = New System.Windows.Forms.Label
-        Me.FooterGroup = New System.Windows.Forms.GroupBox
-        Me.NumericSpinner = New System.Windows.Forms.NumericUpDown
-        Me.ChoiceCombo1 = New System.Windows.Forms.ComboBox
-        Me.CaptionLabel1 = New System.Windows.Forms.Label
-        Me.CaptionLabel2 = New System.Windows.Forms.Label
-        Me.ActionButton1 = New System.Windows.Forms.Button
-        Me.CaptionLabel3 = New System.Windows.Forms.Label
-        Me.ActionButton2 = New System.Windows.Forms.Button
-        Me.CaptionLabel4 = New System.Windows.Forms.Label
-        Me.CaptionLabel5 = New System.Windows.Forms.Label
-        Me.CaptionLabel6 = New System.Windows.Forms.Label
-        Me.ActionButton3 = New System.Windows.Forms.Button
-        Me.CaptionLabel7 = New System.Windows.Forms.Label
-        Me.CaptionLabel8 = New System.Windows.Forms.Label
-        Me.OptionCheck1 = New System.Windows.Forms.CheckBox
-        Me.CaptionLabel44 = New System.Windows.Forms.Label
-        Me.ActionsGroup = New System.Windows.Forms.GroupBox
-        Me.ImportButton = New System.Windows.Forms.Button
-        Me.ImportLabel = New System.Windows.Forms.Label
-        Me.ImportStatusLabel = New System.Windows.Forms.Label
-        Me.PreserveCheckBox = New System.Windows.Forms.CheckBox
-        Me.CaptionLabel45 = New System.Windows.Forms.Label
-        Me.MarginGroup = New System.Windows.Forms.GroupBox
-        Me.OpenButton = New System.Windows.Forms.Button
-        Me.LanguageLabel = New System.Windows.Forms.Label
-        Me.ThemeLabel = New System.Windows.Forms.Label
-        Me.ThemeComboBox = New System.Windows.Forms.ComboBox
-        Me.FontLabel = New System.Windows.Forms.Label
-        Me.FontButton = New System.Windows.Forms.Button
-        Me.ColorLabel = New System.Windows.Forms.Label
-        Me.ShadowLabel = New System.Windows.Forms.Label
-        Me.UndoButton = New System.Windows.Forms.Button
-        Me.HistoryLabel = New System.Windows.Forms.Label
-        Me.TimeoutLabel = New System.Windows.Forms.Label
-        Me.TimeoutGroup = New System.Windows.Forms.GroupBox
-        Me.LayoutComboBox = New System.Windows.Forms.ComboBox
-        Me.LayoutLabel = New System.Windows.Forms.Label
-        Me.RefreshButton = New System.Windows.Forms.Button
-        Me.RateLabel = New System.Windows.Forms.Label
-        Me.UnitLabel = New System.Windows.Forms.Label
-        Me.ExportButton = New System.Windows.Forms.Button
-        Me.ExportLabel = New System.Windows.Forms.Label
-        Me.ExportPathLabel = New System.Windows.Forms.Label
-        Me.ConfirmCheckBox = New System.Windows.Forms.CheckBox
-        Me.BorderGroup = New System.Windows.Forms.GroupBox
-        Me.EncodingComboBox = New System.Windows.Forms.ComboBox
-        Me.EncodingLabel = New System.Windows.Forms.Label
-        Me.HelpButton = New System.Windows.Forms.Button
-        Me.VersionLabel = New System.Windows.Forms.Label
-        Me.BuildLabel = New System.Windows.Forms.Label
-        Me.CloseButton = New System.Windows.Forms.Button
-        Me.CopyrightLabel = New System.Windows.Forms.Label
-        Me.AuthorLabel = New System.Windows.Forms.Label
-        Me.PrintButton = New System.Windows.Forms.Button
-        Me.PrintLabel = New System.Windows.Forms.Label
-        Me.PrintStatusLabel = New System.Windows.Forms.Label
-        Me.ColorGroup = New System.Windows.Forms.GroupBox
-        Me.BrowseButton = New System.Windows.Forms.Button
-        Me.PathLabel = New System.Windows.Forms.Label
-        Me.SizeLabel = New System.Windows.Forms.Label
-        Me.AutoSizeCheckBox = New System.Windows.Forms.CheckBox
-        Me.SaveButton = New System.Windows.Forms.Button
-        Me.ModeLabel = New System.Windows.Forms.Label
-        Me.ModeValueLabel = New System.Windows.Forms.Label
-        Me.CancelButton = New System.Windows.Forms.Button
-        Me.PreviewLabel = New System.Windows.Forms.Label
-        Me.PreviewUpDown = New System.Windows.Forms.NumericUpDown
-        Me.QualityUpDown = New System.Windows.Forms.NumericUpDown
-        Me.CountUpDown = New System.Windows.Forms.NumericUpDown
-        Me.FormatLabel = New System.Windows.Forms.Label
-        Me.BorderLabel = New System.Windows.Forms.Label
-        Me.QualityLabel = New System.Windows.Forms.Label
-        Me.CountLabel = New System.Windows.Forms.Label
-        Me.LimitLabel = New System.Windows.Forms.Label
-        Me.LimitTrackBar = New System.Windows.Forms.TrackBar
-        Me.ScaleLabel = New System.Windows.Forms.Label
-        Me.ScaleTrackBar = New System.Windows.Forms.TrackBar
-        Me.OffsetLabel = New System.Windows.Forms.Label
-        Me.OffsetTrackBar = New System.Windows.Forms.TrackBar
-        Me.GainLabel = New System.Windows.Forms.Label
-        Me.GainTrackBar = New System.Windows.Forms.TrackBar
-        Me.TintLabel = New System.Windows.Forms.Label
-        Me.TintTrackBar = New System.Windows.Forms.TrackBar
-        Me.WidthLabel = New System.Windows.Forms.Label
-        Me.WidthTrackBar = New System.Windows.Forms.TrackBar
-        Me.DetailsGroup = New System.Windows.Forms.GroupBox
-        Me.CaptionLabel26 = New System.Windows.Forms.Label
+        Me.CaptionForeColorButton = New System.Windows.Forms.Button
+        Me.CaptionForeColorLabel = New System.Windows.Forms.Label
+        Me.CaptionLabel29 = New System.Windows.Forms.Label
+        Me.CaptionBackColorButton = New System.Windows.Forms.Button
+        Me.CaptionBackColorLabel = New System.Windows.Forms.Label
         Me.CaptionLabel27 = New System.Windows.Forms.Label
-        Me.CaptionLabel28 = New System.Windows.Forms.Label
-        Me.NameTextBox = New System.Windows.Forms.TextBox
-        Me.ResetButton = New System.Windows.Forms.Button
-        Me.ApplyButton = New System.Windows.Forms.Button
-        Me.TitleLabel = New System.Windows.Forms.Label
-        Me.SubtitleLabel = New System.Windows.Forms.Label
-        Me.StatusLabel = New System.Windows.Forms.Label
-        Me.EnableCheckBox = New System.Windows.Forms.CheckBox
-        Me.CaptionLabel46 = New System.Windows.Forms.Label
-        Me.CaptionLabel47 = New System.Windows.Forms.Label
-        Me.CaptionLabel48 = New System.Windows.Forms.Label
-        Me.CaptionLabel49 = New System.Windows.Forms.Label
-        Me.HintLabel = New System.Windows.Forms.Label
-        Me.CaptionLabel50 = New System.Windows.Forms.Label
-        Me.CaptionLabel51 = New System.Windows.Forms.Label
-        Me.NoteLabel = New System.Windows.Forms.Label
-        Me.ValueLabel = New System.Windows.Forms.Label
-        Me.VolumeTrackBar = New System.Windows.Forms.TrackBar
-        Me.BrightnessTrackBar = New System.Windows.Forms.TrackBar
-        Me.ContrastTrackBar = New System.Windows.Forms.TrackBar
-        Me.OptionsGroup = New System.Windows.Forms.GroupBox
-        Me.CaptionLabel24 = New System.Windows.Forms.Label
+        Me.CaptionFontButton = New System.Windows.Forms.Button
+        Me.CaptionFontLabel = New System.Windows.Forms.Label
         Me.CaptionLabel25 = New System.Windows.Forms.Label
-        Me.OptionCheck4 = New System.Windows.Forms.CheckBox
-        Me.ShowGridCheckBox = New System.Windows.Forms.CheckBox
-        Me.SnapCheckBox = New System.Windows.Forms.CheckBox
-        Me.WrapCheckBox = New System.Windows.Forms.CheckBox
-        Me.LoopCheckBox = New System.Windows.Forms.CheckBox
-        Me.SpeedLabel = New System.Windows.Forms.Label
-        Me.DepthLabel = New System.Windows.Forms.Label
-        Me.SpeedTrackBar = New System.Windows.Forms.TrackBar
-        Me.DepthTrackBar = New System.Windows.Forms.TrackBar
-        Me.CaptionLabel52 = New System.Windows.Forms.Label
-        Me.CaptionLabel53 = New System.Windows.Forms.Label
-        Me.CaptionLabel38 = New System.Windows.Forms.Label
-        Me.CaptionLabel39 = New System.Windows.Forms.Label
+        Me.GridGroupBox4 = New System.Windows.Forms.GroupBox
+        Me.GridColorButton = New System.Windows.Forms.Button
+        Me.GridColorLabel = New System.Windows.Forms.Label
+        Me.GridLabel23 = New System.Windows.Forms.Label
+        Me.GridVisibleCheckBox = New System.Windows.Forms.CheckBox
+        Me.SelectedRectColor2Button = New System.Windows.Forms.Button
+        Me.SelectedRectColor2Label = New System.Windows.Forms.Label
+        Me.SelectedRectLabel19 = New System.Windows.Forms.Label
+        Me.SelectedRectColor1Button = New System.Windows.Forms.Button
+        Me.SelectedRectColor1Label = New System.Windows.Forms.Label
+        Me.TipSizePixelNumericUpDown = New System.Windows.Forms.NumericUpDown
+        Me.BitmapThumbnailMaxSizeNumericUpDown = New System.Windows.Forms.NumericUpDown
+        Me.RenderingDepthNumericUpDown = New System.Windows.Forms.NumericUpDown
+        Me.TipLabel16 = New System.Windows.Forms.Label
+        Me.ThumbnailLabel21 = New System.Windows.Forms.Label
+        Me.TipLabel20 = New System.Windows.Forms.Label
+        Me.RenderLabel15 = New System.Windows.Forms.Label
+        Me.RenderLabel14 = New System.Windows.Forms.Label
+        Me.FogDensityBar = New System.Windows.Forms.TrackBar
+        Me.RenderLabel13 = New System.Windows.Forms.Label
+        Me.PerspectiveYRatioBar = New System.Windows.Forms.TrackBar
+        Me.RenderLabel12 = New System.Windows.Forms.Label
+        Me.PerspectiveXRatioBar = New System.Windows.Forms.TrackBar
+        Me.RenderLabel11 = New System.Windows.Forms.Label
+        Me.PerspectivePowerBar = New System.Windows.Forms.TrackBar
+        Me.RenderLabel10 = New System.Windows.Forms.Label
+        Me.IconMerginPixelBar = New System.Windows.Forms.TrackBar
+        Me.RenderLabel9 = New System.Windows.Forms.Label
+        Me.TipSpanZBar = New System.Windows.Forms.TrackBar
+        Me.BackGroundGroupBox = New System.Windows.Forms.GroupBox
+        Me.BackGroundOpacityLabel = New System.Windows.Forms.Label
+        Me.BackGroundSizeYLabel = New System.Windows.Forms.Label
+        Me.BackGroundSizeXLabel = New System.Windows.Forms.Label
+        Me.BackGroundPictureFileNameTextBox = New System.Windows.Forms.TextBox
+        Me.BackGroundBackColorButton = New System.Windows.Forms.Button
+        Me.BackGroundPictureFileNameButton = New System.Windows.Forms.Button
+        Me.BackGroundBackColorLabel = New System.Windows.Forms.Label
+        Me.BackGroundPictureFileNameLabel = New System.Windows.Forms.Label
+        Me.BackGroundSizeLabel = New System.Windows.Forms.Label
+        Me.BackGroundUseScreenshotCheckBox = New System.Windows.Forms.CheckBox
+        Me.ExtendLabel57 = New System.Windows.Forms.Label
+        Me.ExtendLabel53 = New System.Windows.Forms.Label
+        Me.ExtendLabel47 = New System.Windows.Forms.Label
+        Me.ExtendLabel55 = New System.Windows.Forms.Label
+        Me.BackGroundOpacityCaptionLabel = New System.Windows.Forms.Label
+        Me.ExtendLabel50 = New System.Windows.Forms.Label
+        Me.ExtendLabel45 = New System.Windows.Forms.Label
+        Me.BackGroundSizeXCaptionLabel = New System.Windows.Forms.Label
+        Me.BackGroundSizeYCaptionLabel = New System.Windows.Forms.Label
+        Me.BackGroundOpacityBar = New System.Windows.Forms.TrackBar
+        Me.BackGroundSizeYBar = New System.Windows.Forms.TrackBar
+        Me.BackGroundSizeXBar = New System.Windows.Forms.TrackBar
+        Me.MouseGroupBox = New System.Windows.Forms.GroupBox
+        Me.MouseMoveYLabel = New System.Windows.Forms.Label
+        Me.MouseMoveXLabel = New System.Windows.Forms.Label
+        Me.KeepLastLayerCheckBox = New System.Windows.Forms.CheckBox
+        Me.MouseRestoreAxisCheckBox = New System.Windows.Forms.CheckBox
+        Me.MouseInvertedWheelCheckBox = New System.Windows.Forms.CheckBox
+        Me.MouseInvertedYCheckBox = New System.Windows.Forms.CheckBox
+        Me.MouseInvertedXCheckBox = New System.Windows.Forms.CheckBox
+        Me.MouseLabel2 = New System.Windows.Forms.Label
+        Me.MouseLabel1 = New System.Windows.Forms.Label
+        Me.MouseMoveYBar = New System.Windows.Forms.TrackBar
+        Me.MouseMoveXBar = New System.Windows.Forms.TrackBar
+        Me.ExtendLabel43 = New System.Windows.Forms.Label
+        Me.ExtendLabel41 = New System.Windows.Forms.Label
+        Me.ExtendLabel38 = New System.Windows.Forms.Label
+        Me.ExtendLabel35 = New System.Windows.Forms.Label
         Me.ColorPicker = New System.Windows.Forms.ColorDialog
         Me.FontPicker = New System.Windows.Forms.FontDialog
         Me.FilePicker = New System.Windows.Forms.OpenFileDialog
         Me.HintTooltip = New System.Windows.Forms.ToolTip(Me._components)
-        Me.ActionButton7 = New System.Windows.Forms.Button
-        Me.ActionButton8 = New System.Windows.Forms.Button
-        Me.ActionButton9 = New System.Windows.Forms.Button
-        Me.CaptionLabel64 = New System.Windows.Forms.Label
-        Me.CaptionLabel65 = New System.Windows.Forms.Label
-        Me.ValueSlider2 = New System.Windows.Forms.TrackBar
-        Me.CaptionLabel66 = New System.Windows.Forms.Label
-        Me.CaptionLabel67 = New System.Windows.Forms.Label
+        Me.CancelCloseButton = New System.Windows.Forms.Button
+        Me.OKButton = New System.Windows.Forms.Button
+        Me.RestoreDefaultButton = New System.Windows.Forms.Button
+        Me.MouseWheelZoomLabel = New System.Windows.Forms.Label
+        Me.MouseWheelLabel77 = New System.Windows.Forms.Label
+        Me.MouseWheelZoomBar = New System.Windows.Forms.TrackBar
+        Me.MouseWheelLabel78 = New System.Windows.Forms.Label
+        Me.MouseWheelLabel79 = New System.Windows.Forms.Label
         Me.MainPanel.SuspendLayout()
-        Me.SectionGroup2.SuspendLayout()
-        Me.AdvancedGroup.SuspendLayout()
-        CType(Me.ValueSlider1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.SectionGroup3.SuspendLayout()
-        Me.SectionGroup1.SuspendLayout()
-        Me.FooterGroup.SuspendLayout()
-        CType(Me.NumericSpinner, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.ActionsGroup.SuspendLayout()
-        Me.MarginGroup.SuspendLayout()
-        Me.TimeoutGroup.SuspendLayout()
-        Me.BorderGroup.SuspendLayout()
-        Me.ColorGroup.SuspendLayout()
-        CType(Me.PreviewUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.QualityUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.CountUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.LimitTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ScaleTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.OffsetTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.GainTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TintTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.WidthTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.DetailsGroup.SuspendLayout()
-        CType(Me.VolumeTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.BrightnessTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ContrastTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.OptionsGroup.SuspendLayout()
-        CType(Me.SpeedTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.DepthTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ValueSlider2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TriggerGroupBox11.SuspendLayout()
+        Me.RenderGroupBox.SuspendLayout()
+        CType(Me.AnimationEffectSpeedRateBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ExtendFolderGroupBox12.SuspendLayout()
+        Me.GuidanceGroupBox10.SuspendLayout()
+        Me.RadarGroupBox9.SuspendLayout()
+        CType(Me.RadarWidthPixelNumericUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.CaptionGroupBox8.SuspendLayout()
+        Me.TenkeyGroupBox7.SuspendLayout()
+        Me.LayerTitleGroupBox6.SuspendLayout()
+        Me.ThumbnailGroupBox5.SuspendLayout()
+        Me.GridGroupBox4.SuspendLayout()
+        CType(Me.TipSizePixelNumericUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BitmapThumbnailMaxSizeNumericUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RenderingDepthNumericUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.FogDensityBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PerspectiveYRatioBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PerspectiveXRatioBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PerspectivePowerBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.IconMerginPixelBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TipSpanZBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.BackGroundGroupBox.SuspendLayout()
+        CType(Me.BackGroundOpacityBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BackGroundSizeYBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BackGroundSizeXBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.MouseGroupBox.SuspendLayout()
+        CType(Me.MouseMoveYBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.MouseMoveXBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.MouseWheelZoomBar, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'MainPanel
@@ -243,2340 +243,2340 @@ Partial Class SettingsForm
                     Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.MainPanel.AutoScroll = True
         Me.MainPanel.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.MainPanel.Controls.Add(Me.SectionGroup2)
-        Me.MainPanel.Controls.Add(Me.AdvancedGroup)
-        Me.MainPanel.Controls.Add(Me.DetailsGroup)
-        Me.MainPanel.Controls.Add(Me.OptionsGroup)
+        Me.MainPanel.Controls.Add(Me.TriggerGroupBox11)
+        Me.MainPanel.Controls.Add(Me.RenderGroupBox)
+        Me.MainPanel.Controls.Add(Me.BackGroundGroupBox)
+        Me.MainPanel.Controls.Add(Me.MouseGroupBox)
         Me.MainPanel.Location = New System.Drawing.Point(0, -4)
         Me.MainPanel.Name = "Panel1"
         Me.MainPanel.Size = New System.Drawing.Size(403, 646)
         Me.MainPanel.TabIndex = 0
         '
-        'SectionGroup2
+        'TriggerGroupBox11
         '
-        Me.SectionGroup2.Controls.Add(Me.ChoiceCombo10)
-        Me.SectionGroup2.Controls.Add(Me.CaptionLabel62)
-        Me.SectionGroup2.Controls.Add(Me.ChoiceCombo11)
-        Me.SectionGroup2.Controls.Add(Me.CaptionLabel63)
-        Me.SectionGroup2.Controls.Add(Me.ChoiceCombo3)
-        Me.SectionGroup2.Controls.Add(Me.CaptionLabel16)
-        Me.SectionGroup2.Controls.Add(Me.ChoiceCombo4)
-        Me.SectionGroup2.Controls.Add(Me.CaptionLabel17)
-        Me.SectionGroup2.Controls.Add(Me.ChoiceCombo5)
-        Me.SectionGroup2.Controls.Add(Me.CaptionLabel18)
-        Me.SectionGroup2.Controls.Add(Me.ChoiceCombo6)
-        Me.SectionGroup2.Controls.Add(Me.CaptionLabel19)
-        Me.SectionGroup2.Controls.Add(Me.ChoiceCombo7)
-        Me.SectionGroup2.Controls.Add(Me.CaptionLabel20)
-        Me.SectionGroup2.Controls.Add(Me.ChoiceCombo8)
-        Me.SectionGroup2.Controls.Add(Me.CaptionLabel21)
-        Me.SectionGroup2.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.SectionGroup2.ForeColor = System.Drawing.Color.Firebrick
-        Me.SectionGroup2.Location = New System.Drawing.Point(7, 570)
-        Me.SectionGroup2.Name = "GroupBox11"
-        Me.SectionGroup2.Size = New System.Drawing.Size(375, 232)
-        Me.SectionGroup2.TabIndex = 3
-        Me.SectionGroup2.TabStop = False
-        Me.SectionGroup2.Text = "マウスボタン割り当て"
+        Me.TriggerGroupBox11.Controls.Add(Me.BlankBackwardTriggerComboBox)
+        Me.TriggerGroupBox11.Controls.Add(Me.BlankLabel75)
+        Me.TriggerGroupBox11.Controls.Add(Me.BlankVanishTriggerComboBox)
+        Me.TriggerGroupBox11.Controls.Add(Me.BlankLabel74)
+        Me.TriggerGroupBox11.Controls.Add(Me.BackwardTriggerComboBox)
+        Me.TriggerGroupBox11.Controls.Add(Me.TriggerLabel26)
+        Me.TriggerGroupBox11.Controls.Add(Me.ContextMenuTriggerComboBox)
+        Me.TriggerGroupBox11.Controls.Add(Me.TriggerLabel24)
+        Me.TriggerGroupBox11.Controls.Add(Me.FolderExplorerTriggerComboBox)
+        Me.TriggerGroupBox11.Controls.Add(Me.TriggerLabel22)
+        Me.TriggerGroupBox11.Controls.Add(Me.FolderExtendTriggerComboBox)
+        Me.TriggerGroupBox11.Controls.Add(Me.TriggerLabel18)
+        Me.TriggerGroupBox11.Controls.Add(Me.FileExplorerTriggerComboBox)
+        Me.TriggerGroupBox11.Controls.Add(Me.TriggerLabel17)
+        Me.TriggerGroupBox11.Controls.Add(Me.FileExecuteTriggerComboBox)
+        Me.TriggerGroupBox11.Controls.Add(Me.TriggerLabel7)
+        Me.TriggerGroupBox11.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TriggerGroupBox11.ForeColor = System.Drawing.Color.Firebrick
+        Me.TriggerGroupBox11.Location = New System.Drawing.Point(7, 570)
+        Me.TriggerGroupBox11.Name = "GroupBox11"
+        Me.TriggerGroupBox11.Size = New System.Drawing.Size(375, 232)
+        Me.TriggerGroupBox11.TabIndex = 3
+        Me.TriggerGroupBox11.TabStop = False
+        Me.TriggerGroupBox11.Text = "マウスボタン割り当て"
         '
-        'ChoiceCombo10
+        'BlankBackwardTriggerComboBox
         '
-        Me.ChoiceCombo10.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo10.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo10.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo10.FormattingEnabled = True
-        Me.ChoiceCombo10.Location = New System.Drawing.Point(107, 200)
-        Me.ChoiceCombo10.Name = "BlankBackwardTriggerComboBox"
-        Me.ChoiceCombo10.Size = New System.Drawing.Size(95, 20)
-        Me.ChoiceCombo10.TabIndex = 56
+        Me.BlankBackwardTriggerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.BlankBackwardTriggerComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BlankBackwardTriggerComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BlankBackwardTriggerComboBox.FormattingEnabled = True
+        Me.BlankBackwardTriggerComboBox.Location = New System.Drawing.Point(107, 200)
+        Me.BlankBackwardTriggerComboBox.Name = "BlankBackwardTriggerComboBox"
+        Me.BlankBackwardTriggerComboBox.Size = New System.Drawing.Size(95, 20)
+        Me.BlankBackwardTriggerComboBox.TabIndex = 56
         '
-        'CaptionLabel62
+        'BlankLabel75
         '
-        Me.CaptionLabel62.AutoSize = True
-        Me.CaptionLabel62.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel62.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel62.Location = New System.Drawing.Point(7, 203)
-        Me.CaptionLabel62.Name = "Label75"
-        Me.CaptionLabel62.Size = New System.Drawing.Size(74, 12)
-        Me.CaptionLabel62.TabIndex = 55
-        Me.CaptionLabel62.Text = "空白ﾏｽで戻り"
+        Me.BlankLabel75.AutoSize = True
+        Me.BlankLabel75.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BlankLabel75.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BlankLabel75.Location = New System.Drawing.Point(7, 203)
+        Me.BlankLabel75.Name = "Label75"
+        Me.BlankLabel75.Size = New System.Drawing.Size(74, 12)
+        Me.BlankLabel75.TabIndex = 55
+        Me.BlankLabel75.Text = "空白ﾏｽで戻り"
         '
-        'ChoiceCombo11
+        'BlankVanishTriggerComboBox
         '
-        Me.ChoiceCombo11.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo11.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo11.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo11.FormattingEnabled = True
-        Me.ChoiceCombo11.Location = New System.Drawing.Point(107, 174)
-        Me.ChoiceCombo11.Name = "BlankVanishTriggerComboBox"
-        Me.ChoiceCombo11.Size = New System.Drawing.Size(95, 20)
-        Me.ChoiceCombo11.TabIndex = 54
+        Me.BlankVanishTriggerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.BlankVanishTriggerComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BlankVanishTriggerComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BlankVanishTriggerComboBox.FormattingEnabled = True
+        Me.BlankVanishTriggerComboBox.Location = New System.Drawing.Point(107, 174)
+        Me.BlankVanishTriggerComboBox.Name = "BlankVanishTriggerComboBox"
+        Me.BlankVanishTriggerComboBox.Size = New System.Drawing.Size(95, 20)
+        Me.BlankVanishTriggerComboBox.TabIndex = 54
         '
-        'CaptionLabel63
+        'BlankLabel74
         '
-        Me.CaptionLabel63.AutoSize = True
-        Me.CaptionLabel63.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel63.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel63.Location = New System.Drawing.Point(7, 177)
-        Me.CaptionLabel63.Name = "Label74"
-        Me.CaptionLabel63.Size = New System.Drawing.Size(84, 12)
-        Me.CaptionLabel63.TabIndex = 53
-        Me.CaptionLabel63.Text = "空白ﾏｽで閉じる"
+        Me.BlankLabel74.AutoSize = True
+        Me.BlankLabel74.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BlankLabel74.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BlankLabel74.Location = New System.Drawing.Point(7, 177)
+        Me.BlankLabel74.Name = "Label74"
+        Me.BlankLabel74.Size = New System.Drawing.Size(84, 12)
+        Me.BlankLabel74.TabIndex = 53
+        Me.BlankLabel74.Text = "空白ﾏｽで閉じる"
         '
-        'ChoiceCombo3
+        'BackwardTriggerComboBox
         '
-        Me.ChoiceCombo3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo3.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo3.FormattingEnabled = True
-        Me.ChoiceCombo3.Location = New System.Drawing.Point(107, 148)
-        Me.ChoiceCombo3.Name = "BackwardTriggerComboBox"
-        Me.ChoiceCombo3.Size = New System.Drawing.Size(95, 20)
-        Me.ChoiceCombo3.TabIndex = 51
+        Me.BackwardTriggerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.BackwardTriggerComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackwardTriggerComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackwardTriggerComboBox.FormattingEnabled = True
+        Me.BackwardTriggerComboBox.Location = New System.Drawing.Point(107, 148)
+        Me.BackwardTriggerComboBox.Name = "BackwardTriggerComboBox"
+        Me.BackwardTriggerComboBox.Size = New System.Drawing.Size(95, 20)
+        Me.BackwardTriggerComboBox.TabIndex = 51
         '
-        'CaptionLabel16
+        'TriggerLabel26
         '
-        Me.CaptionLabel16.AutoSize = True
-        Me.CaptionLabel16.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel16.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel16.Location = New System.Drawing.Point(7, 151)
-        Me.CaptionLabel16.Name = "Label26"
-        Me.CaptionLabel16.Size = New System.Drawing.Size(89, 12)
-        Me.CaptionLabel16.TabIndex = 50
-        Me.CaptionLabel16.Text = "ﾚｲﾔｰ移動の戻り"
+        Me.TriggerLabel26.AutoSize = True
+        Me.TriggerLabel26.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TriggerLabel26.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TriggerLabel26.Location = New System.Drawing.Point(7, 151)
+        Me.TriggerLabel26.Name = "Label26"
+        Me.TriggerLabel26.Size = New System.Drawing.Size(89, 12)
+        Me.TriggerLabel26.TabIndex = 50
+        Me.TriggerLabel26.Text = "ﾚｲﾔｰ移動の戻り"
         '
-        'ChoiceCombo4
+        'ContextMenuTriggerComboBox
         '
-        Me.ChoiceCombo4.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo4.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo4.FormattingEnabled = True
-        Me.ChoiceCombo4.Location = New System.Drawing.Point(107, 122)
-        Me.ChoiceCombo4.Name = "ContextMenuTriggerComboBox"
-        Me.ChoiceCombo4.Size = New System.Drawing.Size(95, 20)
-        Me.ChoiceCombo4.TabIndex = 49
+        Me.ContextMenuTriggerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ContextMenuTriggerComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ContextMenuTriggerComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ContextMenuTriggerComboBox.FormattingEnabled = True
+        Me.ContextMenuTriggerComboBox.Location = New System.Drawing.Point(107, 122)
+        Me.ContextMenuTriggerComboBox.Name = "ContextMenuTriggerComboBox"
+        Me.ContextMenuTriggerComboBox.Size = New System.Drawing.Size(95, 20)
+        Me.ContextMenuTriggerComboBox.TabIndex = 49
         '
-        'CaptionLabel17
+        'TriggerLabel24
         '
-        Me.CaptionLabel17.AutoSize = True
-        Me.CaptionLabel17.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel17.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel17.Location = New System.Drawing.Point(7, 125)
-        Me.CaptionLabel17.Name = "Label24"
-        Me.CaptionLabel17.Size = New System.Drawing.Size(66, 12)
-        Me.CaptionLabel17.TabIndex = 48
-        Me.CaptionLabel17.Text = "ﾒﾆｭｰの表示"
+        Me.TriggerLabel24.AutoSize = True
+        Me.TriggerLabel24.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TriggerLabel24.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TriggerLabel24.Location = New System.Drawing.Point(7, 125)
+        Me.TriggerLabel24.Name = "Label24"
+        Me.TriggerLabel24.Size = New System.Drawing.Size(66, 12)
+        Me.TriggerLabel24.TabIndex = 48
+        Me.TriggerLabel24.Text = "ﾒﾆｭｰの表示"
         '
-        'ChoiceCombo5
+        'FolderExplorerTriggerComboBox
         '
-        Me.ChoiceCombo5.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo5.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo5.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo5.FormattingEnabled = True
-        Me.ChoiceCombo5.Location = New System.Drawing.Point(107, 96)
-        Me.ChoiceCombo5.Name = "FolderExplorerTriggerComboBox"
-        Me.ChoiceCombo5.Size = New System.Drawing.Size(95, 20)
-        Me.ChoiceCombo5.TabIndex = 47
+        Me.FolderExplorerTriggerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.FolderExplorerTriggerComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.FolderExplorerTriggerComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.FolderExplorerTriggerComboBox.FormattingEnabled = True
+        Me.FolderExplorerTriggerComboBox.Location = New System.Drawing.Point(107, 96)
+        Me.FolderExplorerTriggerComboBox.Name = "FolderExplorerTriggerComboBox"
+        Me.FolderExplorerTriggerComboBox.Size = New System.Drawing.Size(95, 20)
+        Me.FolderExplorerTriggerComboBox.TabIndex = 47
         '
-        'CaptionLabel18
+        'TriggerLabel22
         '
-        Me.CaptionLabel18.AutoSize = True
-        Me.CaptionLabel18.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel18.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel18.Location = New System.Drawing.Point(7, 99)
-        Me.CaptionLabel18.Name = "Label22"
-        Me.CaptionLabel18.Size = New System.Drawing.Size(96, 12)
-        Me.CaptionLabel18.TabIndex = 46
-        Me.CaptionLabel18.Text = "ﾌｫﾙﾀﾞの場所を開く"
+        Me.TriggerLabel22.AutoSize = True
+        Me.TriggerLabel22.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TriggerLabel22.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TriggerLabel22.Location = New System.Drawing.Point(7, 99)
+        Me.TriggerLabel22.Name = "Label22"
+        Me.TriggerLabel22.Size = New System.Drawing.Size(96, 12)
+        Me.TriggerLabel22.TabIndex = 46
+        Me.TriggerLabel22.Text = "ﾌｫﾙﾀﾞの場所を開く"
         '
-        'ChoiceCombo6
+        'FolderExtendTriggerComboBox
         '
-        Me.ChoiceCombo6.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo6.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo6.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo6.FormattingEnabled = True
-        Me.ChoiceCombo6.Location = New System.Drawing.Point(107, 70)
-        Me.ChoiceCombo6.Name = "FolderExtendTriggerComboBox"
-        Me.ChoiceCombo6.Size = New System.Drawing.Size(95, 20)
-        Me.ChoiceCombo6.TabIndex = 45
+        Me.FolderExtendTriggerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.FolderExtendTriggerComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.FolderExtendTriggerComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.FolderExtendTriggerComboBox.FormattingEnabled = True
+        Me.FolderExtendTriggerComboBox.Location = New System.Drawing.Point(107, 70)
+        Me.FolderExtendTriggerComboBox.Name = "FolderExtendTriggerComboBox"
+        Me.FolderExtendTriggerComboBox.Size = New System.Drawing.Size(95, 20)
+        Me.FolderExtendTriggerComboBox.TabIndex = 45
         '
-        'CaptionLabel19
+        'TriggerLabel18
         '
-        Me.CaptionLabel19.AutoSize = True
-        Me.CaptionLabel19.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel19.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel19.Location = New System.Drawing.Point(7, 73)
-        Me.CaptionLabel19.Name = "Label18"
-        Me.CaptionLabel19.Size = New System.Drawing.Size(69, 12)
-        Me.CaptionLabel19.TabIndex = 44
-        Me.CaptionLabel19.Text = "ﾌｫﾙﾀﾞの展開"
+        Me.TriggerLabel18.AutoSize = True
+        Me.TriggerLabel18.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TriggerLabel18.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TriggerLabel18.Location = New System.Drawing.Point(7, 73)
+        Me.TriggerLabel18.Name = "Label18"
+        Me.TriggerLabel18.Size = New System.Drawing.Size(69, 12)
+        Me.TriggerLabel18.TabIndex = 44
+        Me.TriggerLabel18.Text = "ﾌｫﾙﾀﾞの展開"
         '
-        'ChoiceCombo7
+        'FileExplorerTriggerComboBox
         '
-        Me.ChoiceCombo7.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo7.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo7.FormattingEnabled = True
-        Me.ChoiceCombo7.Location = New System.Drawing.Point(107, 44)
-        Me.ChoiceCombo7.Name = "FileExplorerTriggerComboBox"
-        Me.ChoiceCombo7.Size = New System.Drawing.Size(95, 20)
-        Me.ChoiceCombo7.TabIndex = 43
+        Me.FileExplorerTriggerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.FileExplorerTriggerComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.FileExplorerTriggerComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.FileExplorerTriggerComboBox.FormattingEnabled = True
+        Me.FileExplorerTriggerComboBox.Location = New System.Drawing.Point(107, 44)
+        Me.FileExplorerTriggerComboBox.Name = "FileExplorerTriggerComboBox"
+        Me.FileExplorerTriggerComboBox.Size = New System.Drawing.Size(95, 20)
+        Me.FileExplorerTriggerComboBox.TabIndex = 43
         '
-        'CaptionLabel20
+        'TriggerLabel17
         '
-        Me.CaptionLabel20.AutoSize = True
-        Me.CaptionLabel20.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel20.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel20.Location = New System.Drawing.Point(7, 48)
-        Me.CaptionLabel20.Name = "Label17"
-        Me.CaptionLabel20.Size = New System.Drawing.Size(94, 12)
-        Me.CaptionLabel20.TabIndex = 42
-        Me.CaptionLabel20.Text = "ﾌｧｲﾙの場所を開く"
+        Me.TriggerLabel17.AutoSize = True
+        Me.TriggerLabel17.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TriggerLabel17.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TriggerLabel17.Location = New System.Drawing.Point(7, 48)
+        Me.TriggerLabel17.Name = "Label17"
+        Me.TriggerLabel17.Size = New System.Drawing.Size(94, 12)
+        Me.TriggerLabel17.TabIndex = 42
+        Me.TriggerLabel17.Text = "ﾌｧｲﾙの場所を開く"
         '
-        'ChoiceCombo8
+        'FileExecuteTriggerComboBox
         '
-        Me.ChoiceCombo8.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo8.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo8.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo8.FormattingEnabled = True
-        Me.ChoiceCombo8.Location = New System.Drawing.Point(107, 19)
-        Me.ChoiceCombo8.Name = "FileExecuteTriggerComboBox"
-        Me.ChoiceCombo8.Size = New System.Drawing.Size(95, 20)
-        Me.ChoiceCombo8.TabIndex = 41
+        Me.FileExecuteTriggerComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.FileExecuteTriggerComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.FileExecuteTriggerComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.FileExecuteTriggerComboBox.FormattingEnabled = True
+        Me.FileExecuteTriggerComboBox.Location = New System.Drawing.Point(107, 19)
+        Me.FileExecuteTriggerComboBox.Name = "FileExecuteTriggerComboBox"
+        Me.FileExecuteTriggerComboBox.Size = New System.Drawing.Size(95, 20)
+        Me.FileExecuteTriggerComboBox.TabIndex = 41
         '
-        'CaptionLabel21
+        'TriggerLabel7
         '
-        Me.CaptionLabel21.AutoSize = True
-        Me.CaptionLabel21.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel21.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel21.Location = New System.Drawing.Point(7, 22)
-        Me.CaptionLabel21.Name = "Label7"
-        Me.CaptionLabel21.Size = New System.Drawing.Size(67, 12)
-        Me.CaptionLabel21.TabIndex = 40
-        Me.CaptionLabel21.Text = "ﾌｧｲﾙの実行"
+        Me.TriggerLabel7.AutoSize = True
+        Me.TriggerLabel7.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TriggerLabel7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TriggerLabel7.Location = New System.Drawing.Point(7, 22)
+        Me.TriggerLabel7.Name = "Label7"
+        Me.TriggerLabel7.Size = New System.Drawing.Size(67, 12)
+        Me.TriggerLabel7.TabIndex = 40
+        Me.TriggerLabel7.Text = "ﾌｧｲﾙの実行"
         '
-        'AdvancedGroup
+        'RenderGroupBox
         '
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel35)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel29)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel36)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel30)
-        Me.AdvancedGroup.Controls.Add(Me.ValueSlider1)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel31)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel32)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel33)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel34)
-        Me.AdvancedGroup.Controls.Add(Me.SectionGroup3)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel58)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel59)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel54)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel55)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel40)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel60)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel41)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel61)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel42)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel56)
-        Me.AdvancedGroup.Controls.Add(Me.SectionGroup1)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel57)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel43)
-        Me.AdvancedGroup.Controls.Add(Me.FooterGroup)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel44)
-        Me.AdvancedGroup.Controls.Add(Me.ActionsGroup)
-        Me.AdvancedGroup.Controls.Add(Me.CaptionLabel45)
-        Me.AdvancedGroup.Controls.Add(Me.MarginGroup)
-        Me.AdvancedGroup.Controls.Add(Me.TimeoutGroup)
-        Me.AdvancedGroup.Controls.Add(Me.BorderGroup)
-        Me.AdvancedGroup.Controls.Add(Me.ColorGroup)
-        Me.AdvancedGroup.Controls.Add(Me.SaveButton)
-        Me.AdvancedGroup.Controls.Add(Me.ModeLabel)
-        Me.AdvancedGroup.Controls.Add(Me.ModeValueLabel)
-        Me.AdvancedGroup.Controls.Add(Me.CancelButton)
-        Me.AdvancedGroup.Controls.Add(Me.PreviewLabel)
-        Me.AdvancedGroup.Controls.Add(Me.PreviewUpDown)
-        Me.AdvancedGroup.Controls.Add(Me.QualityUpDown)
-        Me.AdvancedGroup.Controls.Add(Me.CountUpDown)
-        Me.AdvancedGroup.Controls.Add(Me.FormatLabel)
-        Me.AdvancedGroup.Controls.Add(Me.BorderLabel)
-        Me.AdvancedGroup.Controls.Add(Me.QualityLabel)
-        Me.AdvancedGroup.Controls.Add(Me.CountLabel)
-        Me.AdvancedGroup.Controls.Add(Me.LimitLabel)
-        Me.AdvancedGroup.Controls.Add(Me.LimitTrackBar)
-        Me.AdvancedGroup.Controls.Add(Me.ScaleLabel)
-        Me.AdvancedGroup.Controls.Add(Me.ScaleTrackBar)
-        Me.AdvancedGroup.Controls.Add(Me.OffsetLabel)
-        Me.AdvancedGroup.Controls.Add(Me.OffsetTrackBar)
-        Me.AdvancedGroup.Controls.Add(Me.GainLabel)
-        Me.AdvancedGroup.Controls.Add(Me.GainTrackBar)
-        Me.AdvancedGroup.Controls.Add(Me.TintLabel)
-        Me.AdvancedGroup.Controls.Add(Me.TintTrackBar)
-        Me.AdvancedGroup.Controls.Add(Me.WidthLabel)
-        Me.AdvancedGroup.Controls.Add(Me.WidthTrackBar)
-        Me.AdvancedGroup.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.AdvancedGroup.ForeColor = System.Drawing.Color.Firebrick
-        Me.AdvancedGroup.Location = New System.Drawing.Point(7, 808)
-        Me.AdvancedGroup.Name = "GroupBox3"
-        Me.AdvancedGroup.Size = New System.Drawing.Size(375, 1819)
-        Me.AdvancedGroup.TabIndex = 2
-        Me.AdvancedGroup.TabStop = False
-        Me.AdvancedGroup.Text = "レイヤーデザイン"
+        Me.RenderGroupBox.Controls.Add(Me.AnimationEffectSpeedRateLabel)
+        Me.RenderGroupBox.Controls.Add(Me.FogDensityLabel)
+        Me.RenderGroupBox.Controls.Add(Me.AnimationLabel33)
+        Me.RenderGroupBox.Controls.Add(Me.PerspectiveYRatioLabel)
+        Me.RenderGroupBox.Controls.Add(Me.AnimationEffectSpeedRateBar)
+        Me.RenderGroupBox.Controls.Add(Me.PerspectiveXRatioLabel)
+        Me.RenderGroupBox.Controls.Add(Me.PerspectivePowerLabel)
+        Me.RenderGroupBox.Controls.Add(Me.TipSpanZLabel)
+        Me.RenderGroupBox.Controls.Add(Me.IconMerginPixelLabel)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendFolderGroupBox12)
+        Me.RenderGroupBox.Controls.Add(Me.BlankLabel73)
+        Me.RenderGroupBox.Controls.Add(Me.BlankLabel71)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel69)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel67)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel65)
+        Me.RenderGroupBox.Controls.Add(Me.BlankLabel72)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel63)
+        Me.RenderGroupBox.Controls.Add(Me.BlankLabel70)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel61)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel68)
+        Me.RenderGroupBox.Controls.Add(Me.GuidanceGroupBox10)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel66)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel64)
+        Me.RenderGroupBox.Controls.Add(Me.RadarGroupBox9)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel62)
+        Me.RenderGroupBox.Controls.Add(Me.CaptionGroupBox8)
+        Me.RenderGroupBox.Controls.Add(Me.ExtendLabel60)
+        Me.RenderGroupBox.Controls.Add(Me.TenkeyGroupBox7)
+        Me.RenderGroupBox.Controls.Add(Me.LayerTitleGroupBox6)
+        Me.RenderGroupBox.Controls.Add(Me.ThumbnailGroupBox5)
+        Me.RenderGroupBox.Controls.Add(Me.GridGroupBox4)
+        Me.RenderGroupBox.Controls.Add(Me.SelectedRectColor2Button)
+        Me.RenderGroupBox.Controls.Add(Me.SelectedRectColor2Label)
+        Me.RenderGroupBox.Controls.Add(Me.SelectedRectLabel19)
+        Me.RenderGroupBox.Controls.Add(Me.SelectedRectColor1Button)
+        Me.RenderGroupBox.Controls.Add(Me.SelectedRectColor1Label)
+        Me.RenderGroupBox.Controls.Add(Me.TipSizePixelNumericUpDown)
+        Me.RenderGroupBox.Controls.Add(Me.BitmapThumbnailMaxSizeNumericUpDown)
+        Me.RenderGroupBox.Controls.Add(Me.RenderingDepthNumericUpDown)
+        Me.RenderGroupBox.Controls.Add(Me.TipLabel16)
+        Me.RenderGroupBox.Controls.Add(Me.ThumbnailLabel21)
+        Me.RenderGroupBox.Controls.Add(Me.TipLabel20)
+        Me.RenderGroupBox.Controls.Add(Me.RenderLabel15)
+        Me.RenderGroupBox.Controls.Add(Me.RenderLabel14)
+        Me.RenderGroupBox.Controls.Add(Me.FogDensityBar)
+        Me.RenderGroupBox.Controls.Add(Me.RenderLabel13)
+        Me.RenderGroupBox.Controls.Add(Me.PerspectiveYRatioBar)
+        Me.RenderGroupBox.Controls.Add(Me.RenderLabel12)
+        Me.RenderGroupBox.Controls.Add(Me.PerspectiveXRatioBar)
+        Me.RenderGroupBox.Controls.Add(Me.RenderLabel11)
+        Me.RenderGroupBox.Controls.Add(Me.PerspectivePowerBar)
+        Me.RenderGroupBox.Controls.Add(Me.RenderLabel10)
+        Me.RenderGroupBox.Controls.Add(Me.IconMerginPixelBar)
+        Me.RenderGroupBox.Controls.Add(Me.RenderLabel9)
+        Me.RenderGroupBox.Controls.Add(Me.TipSpanZBar)
+        Me.RenderGroupBox.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RenderGroupBox.ForeColor = System.Drawing.Color.Firebrick
+        Me.RenderGroupBox.Location = New System.Drawing.Point(7, 808)
+        Me.RenderGroupBox.Name = "GroupBox3"
+        Me.RenderGroupBox.Size = New System.Drawing.Size(375, 1819)
+        Me.RenderGroupBox.TabIndex = 2
+        Me.RenderGroupBox.TabStop = False
+        Me.RenderGroupBox.Text = "レイヤーデザイン"
         '
-        'CaptionLabel35
+        'AnimationEffectSpeedRateLabel
         '
-        Me.CaptionLabel35.AutoSize = True
-        Me.CaptionLabel35.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel35.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel35.Location = New System.Drawing.Point(97, 488)
-        Me.CaptionLabel35.Name = "AnimationEffectSpeedRateLabel"
-        Me.CaptionLabel35.Size = New System.Drawing.Size(26, 15)
-        Me.CaptionLabel35.TabIndex = 47
-        Me.CaptionLabel35.Text = "1.0"
+        Me.AnimationEffectSpeedRateLabel.AutoSize = True
+        Me.AnimationEffectSpeedRateLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.AnimationEffectSpeedRateLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.AnimationEffectSpeedRateLabel.Location = New System.Drawing.Point(97, 488)
+        Me.AnimationEffectSpeedRateLabel.Name = "AnimationEffectSpeedRateLabel"
+        Me.AnimationEffectSpeedRateLabel.Size = New System.Drawing.Size(26, 15)
+        Me.AnimationEffectSpeedRateLabel.TabIndex = 47
+        Me.AnimationEffectSpeedRateLabel.Text = "1.0"
         '
-        'CaptionLabel29
+        'FogDensityLabel
         '
-        Me.CaptionLabel29.AutoSize = True
-        Me.CaptionLabel29.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel29.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel29.Location = New System.Drawing.Point(95, 299)
-        Me.CaptionLabel29.Name = "FogDensityLabel"
-        Me.CaptionLabel29.Size = New System.Drawing.Size(26, 15)
-        Me.CaptionLabel29.TabIndex = 44
-        Me.CaptionLabel29.Text = "1.0"
+        Me.FogDensityLabel.AutoSize = True
+        Me.FogDensityLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.FogDensityLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.FogDensityLabel.Location = New System.Drawing.Point(95, 299)
+        Me.FogDensityLabel.Name = "FogDensityLabel"
+        Me.FogDensityLabel.Size = New System.Drawing.Size(26, 15)
+        Me.FogDensityLabel.TabIndex = 44
+        Me.FogDensityLabel.Text = "1.0"
         '
-        'CaptionLabel36
+        'AnimationLabel33
         '
-        Me.CaptionLabel36.AutoSize = True
-        Me.CaptionLabel36.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel36.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel36.Location = New System.Drawing.Point(3, 491)
-        Me.CaptionLabel36.Name = "Label33"
-        Me.CaptionLabel36.Size = New System.Drawing.Size(90, 12)
-        Me.CaptionLabel36.TabIndex = 46
-        Me.CaptionLabel36.Text = "アニメーション速度"
+        Me.AnimationLabel33.AutoSize = True
+        Me.AnimationLabel33.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.AnimationLabel33.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.AnimationLabel33.Location = New System.Drawing.Point(3, 491)
+        Me.AnimationLabel33.Name = "Label33"
+        Me.AnimationLabel33.Size = New System.Drawing.Size(90, 12)
+        Me.AnimationLabel33.TabIndex = 46
+        Me.AnimationLabel33.Text = "アニメーション速度"
+        '
+        'PerspectiveYRatioLabel
+        '
+        Me.PerspectiveYRatioLabel.AutoSize = True
+        Me.PerspectiveYRatioLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.PerspectiveYRatioLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.PerspectiveYRatioLabel.Location = New System.Drawing.Point(87, 248)
+        Me.PerspectiveYRatioLabel.Name = "PerspectiveYRatioLabel"
+        Me.PerspectiveYRatioLabel.Size = New System.Drawing.Size(34, 15)
+        Me.PerspectiveYRatioLabel.TabIndex = 44
+        Me.PerspectiveYRatioLabel.Text = "1.00"
+        '
+        'AnimationEffectSpeedRateBar
+        '
+        Me.AnimationEffectSpeedRateBar.Location = New System.Drawing.Point(138, 475)
+        Me.AnimationEffectSpeedRateBar.Maximum = 40
+        Me.AnimationEffectSpeedRateBar.Minimum = 10
+        Me.AnimationEffectSpeedRateBar.Name = "AnimationEffectSpeedRateBar"
+        Me.AnimationEffectSpeedRateBar.Size = New System.Drawing.Size(222, 45)
+        Me.AnimationEffectSpeedRateBar.TabIndex = 45
+        Me.AnimationEffectSpeedRateBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.AnimationEffectSpeedRateBar.Value = 15
+        '
+        'PerspectiveXRatioLabel
+        '
+        Me.PerspectiveXRatioLabel.AutoSize = True
+        Me.PerspectiveXRatioLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.PerspectiveXRatioLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.PerspectiveXRatioLabel.Location = New System.Drawing.Point(88, 207)
+        Me.PerspectiveXRatioLabel.Name = "PerspectiveXRatioLabel"
+        Me.PerspectiveXRatioLabel.Size = New System.Drawing.Size(34, 15)
+        Me.PerspectiveXRatioLabel.TabIndex = 44
+        Me.PerspectiveXRatioLabel.Text = "1.00"
+        '
+        'PerspectivePowerLabel
+        '
+        Me.PerspectivePowerLabel.AutoSize = True
+        Me.PerspectivePowerLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.PerspectivePowerLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.PerspectivePowerLabel.Location = New System.Drawing.Point(87, 167)
+        Me.PerspectivePowerLabel.Name = "PerspectivePowerLabel"
+        Me.PerspectivePowerLabel.Size = New System.Drawing.Size(34, 15)
+        Me.PerspectivePowerLabel.TabIndex = 44
+        Me.PerspectivePowerLabel.Text = "1.00"
+        '
+        'TipSpanZLabel
+        '
+        Me.TipSpanZLabel.AutoSize = True
+        Me.TipSpanZLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TipSpanZLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TipSpanZLabel.Location = New System.Drawing.Point(95, 114)
+        Me.TipSpanZLabel.Name = "TipSpanZLabel"
+        Me.TipSpanZLabel.Size = New System.Drawing.Size(26, 15)
+        Me.TipSpanZLabel.TabIndex = 44
+        Me.TipSpanZLabel.Text = "1.0"
+        '
+        'IconMerginPixelLabel
+        '
+        Me.IconMerginPixelLabel.AutoSize = True
+        Me.IconMerginPixelLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.IconMerginPixelLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.IconMerginPixelLabel.Location = New System.Drawing.Point(96, 63)
+        Me.IconMerginPixelLabel.Name = "IconMerginPixelLabel"
+        Me.IconMerginPixelLabel.Size = New System.Drawing.Size(26, 15)
+        Me.IconMerginPixelLabel.TabIndex = 44
+        Me.IconMerginPixelLabel.Text = "1.0"
+        '
+        'ExtendFolderGroupBox12
+        '
+        Me.ExtendFolderGroupBox12.Controls.Add(Me.ExtendFolderFileDeployOrderComboBox)
+        Me.ExtendFolderGroupBox12.Controls.Add(Me.ExtendLabel28)
+        Me.ExtendFolderGroupBox12.Controls.Add(Me.ExtendFolderFileDeployOrderButton)
+        Me.ExtendFolderGroupBox12.Controls.Add(Me.ExtendFolderSymbolColorLabel)
+        Me.ExtendFolderGroupBox12.Controls.Add(Me.ExtendFolderLabel32)
+        Me.ExtendFolderGroupBox12.Controls.Add(Me.ExtendFolderLayerCheckBox)
+        Me.ExtendFolderGroupBox12.ForeColor = System.Drawing.Color.Firebrick
+        Me.ExtendFolderGroupBox12.Location = New System.Drawing.Point(0, 511)
+        Me.ExtendFolderGroupBox12.Name = "GroupBox12"
+        Me.ExtendFolderGroupBox12.Size = New System.Drawing.Size(361, 121)
+        Me.ExtendFolderGroupBox12.TabIndex = 43
+        Me.ExtendFolderGroupBox12.TabStop = False
+        Me.ExtendFolderGroupBox12.Text = "フォルダ操作"
+        '
+        'ExtendFolderFileDeployOrderComboBox
+        '
+        Me.ExtendFolderFileDeployOrderComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ExtendFolderFileDeployOrderComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendFolderFileDeployOrderComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ExtendFolderFileDeployOrderComboBox.FormattingEnabled = True
+        Me.ExtendFolderFileDeployOrderComboBox.Items.AddRange(New Object() {"逆N配置（横展開）", "Z配置（縦展開）"})
+        Me.ExtendFolderFileDeployOrderComboBox.Location = New System.Drawing.Point(92, 54)
+        Me.ExtendFolderFileDeployOrderComboBox.Name = "ExtendFolderFileDeployOrderComboBox"
+        Me.ExtendFolderFileDeployOrderComboBox.Size = New System.Drawing.Size(133, 20)
+        Me.ExtendFolderFileDeployOrderComboBox.TabIndex = 35
+        '
+        'ExtendLabel28
+        '
+        Me.ExtendLabel28.AutoSize = True
+        Me.ExtendLabel28.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel28.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ExtendLabel28.Location = New System.Drawing.Point(9, 58)
+        Me.ExtendLabel28.Name = "Label28"
+        Me.ExtendLabel28.Size = New System.Drawing.Size(53, 12)
+        Me.ExtendLabel28.TabIndex = 34
+        Me.ExtendLabel28.Text = "展開方向"
+        '
+        'ExtendFolderFileDeployOrderButton
+        '
+        Me.ExtendFolderFileDeployOrderButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendFolderFileDeployOrderButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ExtendFolderFileDeployOrderButton.Location = New System.Drawing.Point(135, 83)
+        Me.ExtendFolderFileDeployOrderButton.Name = "ExtendFolderFileDeployOrderButton"
+        Me.ExtendFolderFileDeployOrderButton.Size = New System.Drawing.Size(65, 32)
+        Me.ExtendFolderFileDeployOrderButton.TabIndex = 22
+        Me.ExtendFolderFileDeployOrderButton.Text = "選択"
+        Me.ExtendFolderFileDeployOrderButton.UseVisualStyleBackColor = True
+        '
+        'ExtendFolderSymbolColorLabel
+        '
+        Me.ExtendFolderSymbolColorLabel.AutoSize = True
+        Me.ExtendFolderSymbolColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendFolderSymbolColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ExtendFolderSymbolColorLabel.Location = New System.Drawing.Point(206, 93)
+        Me.ExtendFolderSymbolColorLabel.Name = "ExtendFolderSymbolColorLabel"
+        Me.ExtendFolderSymbolColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.ExtendFolderSymbolColorLabel.TabIndex = 21
+        Me.ExtendFolderSymbolColorLabel.Text = "背景色"
+        '
+        'ExtendFolderLabel32
+        '
+        Me.ExtendFolderLabel32.AutoSize = True
+        Me.ExtendFolderLabel32.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendFolderLabel32.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ExtendFolderLabel32.Location = New System.Drawing.Point(9, 93)
+        Me.ExtendFolderLabel32.Name = "Label32"
+        Me.ExtendFolderLabel32.Size = New System.Drawing.Size(103, 12)
+        Me.ExtendFolderLabel32.TabIndex = 20
+        Me.ExtendFolderLabel32.Text = "展開済みシンボル色"
+        '
+        'ExtendFolderLayerCheckBox
+        '
+        Me.ExtendFolderLayerCheckBox.AutoSize = True
+        Me.ExtendFolderLayerCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendFolderLayerCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ExtendFolderLayerCheckBox.Location = New System.Drawing.Point(11, 27)
+        Me.ExtendFolderLayerCheckBox.Name = "ExtendFolderLayerCheckBox"
+        Me.ExtendFolderLayerCheckBox.Size = New System.Drawing.Size(114, 16)
+        Me.ExtendFolderLayerCheckBox.TabIndex = 0
+        Me.ExtendFolderLayerCheckBox.Text = "ランチャー内で展開"
+        Me.ExtendFolderLayerCheckBox.UseVisualStyleBackColor = True
+        '
+        'BlankLabel73
+        '
+        Me.BlankLabel73.AutoSize = True
+        Me.BlankLabel73.BackColor = System.Drawing.Color.Transparent
+        Me.BlankLabel73.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BlankLabel73.ForeColor = System.Drawing.Color.DarkCyan
+        Me.BlankLabel73.Location = New System.Drawing.Point(358, 490)
+        Me.BlankLabel73.Name = "Label73"
+        Me.BlankLabel73.Size = New System.Drawing.Size(20, 13)
+        Me.BlankLabel73.TabIndex = 5
+        Me.BlankLabel73.Text = "速"
+        '
+        'BlankLabel71
+        '
+        Me.BlankLabel71.AutoSize = True
+        Me.BlankLabel71.BackColor = System.Drawing.Color.Transparent
+        Me.BlankLabel71.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BlankLabel71.ForeColor = System.Drawing.Color.DarkCyan
+        Me.BlankLabel71.Location = New System.Drawing.Point(358, 301)
+        Me.BlankLabel71.Name = "Label71"
+        Me.BlankLabel71.Size = New System.Drawing.Size(20, 13)
+        Me.BlankLabel71.TabIndex = 5
+        Me.BlankLabel71.Text = "濃"
+        '
+        'ExtendLabel69
+        '
+        Me.ExtendLabel69.AutoSize = True
+        Me.ExtendLabel69.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel69.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel69.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel69.Location = New System.Drawing.Point(358, 250)
+        Me.ExtendLabel69.Name = "Label69"
+        Me.ExtendLabel69.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel69.TabIndex = 5
+        Me.ExtendLabel69.Text = "下"
+        '
+        'ExtendLabel67
+        '
+        Me.ExtendLabel67.AutoSize = True
+        Me.ExtendLabel67.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel67.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel67.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel67.Location = New System.Drawing.Point(358, 209)
+        Me.ExtendLabel67.Name = "Label67"
+        Me.ExtendLabel67.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel67.TabIndex = 5
+        Me.ExtendLabel67.Text = "右"
+        '
+        'ExtendLabel65
+        '
+        Me.ExtendLabel65.AutoSize = True
+        Me.ExtendLabel65.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel65.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel65.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel65.Location = New System.Drawing.Point(358, 170)
+        Me.ExtendLabel65.Name = "Label65"
+        Me.ExtendLabel65.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel65.TabIndex = 5
+        Me.ExtendLabel65.Text = "狭"
+        '
+        'BlankLabel72
+        '
+        Me.BlankLabel72.AutoSize = True
+        Me.BlankLabel72.BackColor = System.Drawing.Color.Transparent
+        Me.BlankLabel72.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BlankLabel72.ForeColor = System.Drawing.Color.DarkCyan
+        Me.BlankLabel72.Location = New System.Drawing.Point(121, 490)
+        Me.BlankLabel72.Name = "Label72"
+        Me.BlankLabel72.Size = New System.Drawing.Size(20, 13)
+        Me.BlankLabel72.TabIndex = 5
+        Me.BlankLabel72.Text = "遅"
+        '
+        'ExtendLabel63
+        '
+        Me.ExtendLabel63.AutoSize = True
+        Me.ExtendLabel63.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel63.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel63.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel63.Location = New System.Drawing.Point(358, 116)
+        Me.ExtendLabel63.Name = "Label63"
+        Me.ExtendLabel63.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel63.TabIndex = 5
+        Me.ExtendLabel63.Text = "広"
+        '
+        'BlankLabel70
+        '
+        Me.BlankLabel70.AutoSize = True
+        Me.BlankLabel70.BackColor = System.Drawing.Color.Transparent
+        Me.BlankLabel70.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BlankLabel70.ForeColor = System.Drawing.Color.DarkCyan
+        Me.BlankLabel70.Location = New System.Drawing.Point(121, 301)
+        Me.BlankLabel70.Name = "Label70"
+        Me.BlankLabel70.Size = New System.Drawing.Size(20, 13)
+        Me.BlankLabel70.TabIndex = 5
+        Me.BlankLabel70.Text = "淡"
+        '
+        'ExtendLabel61
+        '
+        Me.ExtendLabel61.AutoSize = True
+        Me.ExtendLabel61.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel61.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel61.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel61.Location = New System.Drawing.Point(358, 65)
+        Me.ExtendLabel61.Name = "Label61"
+        Me.ExtendLabel61.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel61.TabIndex = 5
+        Me.ExtendLabel61.Text = "広"
+        '
+        'ExtendLabel68
+        '
+        Me.ExtendLabel68.AutoSize = True
+        Me.ExtendLabel68.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel68.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel68.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel68.Location = New System.Drawing.Point(121, 250)
+        Me.ExtendLabel68.Name = "Label68"
+        Me.ExtendLabel68.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel68.TabIndex = 5
+        Me.ExtendLabel68.Text = "上"
+        '
+        'GuidanceGroupBox10
+        '
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceDirectionComboBox)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceLabel59)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceBackColorButton)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceBackColorLabel)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceLabel58)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceForeColorButton)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceForeColorLabel)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceLabel56)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceFontButton)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceFontLabel)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceLabel54)
+        Me.GuidanceGroupBox10.Controls.Add(Me.GuidanceVisibleCheckBox)
+        Me.GuidanceGroupBox10.ForeColor = System.Drawing.Color.Firebrick
+        Me.GuidanceGroupBox10.Location = New System.Drawing.Point(4, 1612)
+        Me.GuidanceGroupBox10.Name = "GroupBox10"
+        Me.GuidanceGroupBox10.Size = New System.Drawing.Size(359, 195)
+        Me.GuidanceGroupBox10.TabIndex = 42
+        Me.GuidanceGroupBox10.TabStop = False
+        Me.GuidanceGroupBox10.Text = "コントロールガイダンス"
+        '
+        'GuidanceDirectionComboBox
+        '
+        Me.GuidanceDirectionComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.GuidanceDirectionComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceDirectionComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceDirectionComboBox.FormattingEnabled = True
+        Me.GuidanceDirectionComboBox.Location = New System.Drawing.Point(99, 162)
+        Me.GuidanceDirectionComboBox.Name = "GuidanceDirectionComboBox"
+        Me.GuidanceDirectionComboBox.Size = New System.Drawing.Size(133, 20)
+        Me.GuidanceDirectionComboBox.TabIndex = 59
+        '
+        'GuidanceLabel59
+        '
+        Me.GuidanceLabel59.AutoSize = True
+        Me.GuidanceLabel59.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceLabel59.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceLabel59.Location = New System.Drawing.Point(14, 165)
+        Me.GuidanceLabel59.Name = "Label59"
+        Me.GuidanceLabel59.Size = New System.Drawing.Size(53, 12)
+        Me.GuidanceLabel59.TabIndex = 58
+        Me.GuidanceLabel59.Text = "表示位置"
+        '
+        'GuidanceBackColorButton
+        '
+        Me.GuidanceBackColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceBackColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceBackColorButton.Location = New System.Drawing.Point(99, 124)
+        Me.GuidanceBackColorButton.Name = "GuidanceBackColorButton"
+        Me.GuidanceBackColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.GuidanceBackColorButton.TabIndex = 57
+        Me.GuidanceBackColorButton.Text = "選択"
+        Me.GuidanceBackColorButton.UseVisualStyleBackColor = True
+        '
+        'GuidanceBackColorLabel
+        '
+        Me.GuidanceBackColorLabel.AutoSize = True
+        Me.GuidanceBackColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceBackColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceBackColorLabel.Location = New System.Drawing.Point(170, 134)
+        Me.GuidanceBackColorLabel.Name = "GuidanceBackColorLabel"
+        Me.GuidanceBackColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.GuidanceBackColorLabel.TabIndex = 56
+        Me.GuidanceBackColorLabel.Text = "背景色"
+        '
+        'GuidanceLabel58
+        '
+        Me.GuidanceLabel58.AutoSize = True
+        Me.GuidanceLabel58.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceLabel58.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceLabel58.Location = New System.Drawing.Point(14, 134)
+        Me.GuidanceLabel58.Name = "Label58"
+        Me.GuidanceLabel58.Size = New System.Drawing.Size(41, 12)
+        Me.GuidanceLabel58.TabIndex = 55
+        Me.GuidanceLabel58.Text = "背景色"
+        '
+        'GuidanceForeColorButton
+        '
+        Me.GuidanceForeColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceForeColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceForeColorButton.Location = New System.Drawing.Point(99, 86)
+        Me.GuidanceForeColorButton.Name = "GuidanceForeColorButton"
+        Me.GuidanceForeColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.GuidanceForeColorButton.TabIndex = 54
+        Me.GuidanceForeColorButton.Text = "選択"
+        Me.GuidanceForeColorButton.UseVisualStyleBackColor = True
+        '
+        'GuidanceForeColorLabel
+        '
+        Me.GuidanceForeColorLabel.AutoSize = True
+        Me.GuidanceForeColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceForeColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceForeColorLabel.Location = New System.Drawing.Point(170, 96)
+        Me.GuidanceForeColorLabel.Name = "GuidanceForeColorLabel"
+        Me.GuidanceForeColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.GuidanceForeColorLabel.TabIndex = 53
+        Me.GuidanceForeColorLabel.Text = "背景色"
+        '
+        'GuidanceLabel56
+        '
+        Me.GuidanceLabel56.AutoSize = True
+        Me.GuidanceLabel56.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceLabel56.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceLabel56.Location = New System.Drawing.Point(14, 96)
+        Me.GuidanceLabel56.Name = "Label56"
+        Me.GuidanceLabel56.Size = New System.Drawing.Size(41, 12)
+        Me.GuidanceLabel56.TabIndex = 52
+        Me.GuidanceLabel56.Text = "前景色"
+        '
+        'GuidanceFontButton
+        '
+        Me.GuidanceFontButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceFontButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceFontButton.Location = New System.Drawing.Point(99, 48)
+        Me.GuidanceFontButton.Name = "GuidanceFontButton"
+        Me.GuidanceFontButton.Size = New System.Drawing.Size(65, 32)
+        Me.GuidanceFontButton.TabIndex = 51
+        Me.GuidanceFontButton.Text = "選択"
+        Me.GuidanceFontButton.UseVisualStyleBackColor = True
+        '
+        'GuidanceFontLabel
+        '
+        Me.GuidanceFontLabel.AutoSize = True
+        Me.GuidanceFontLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceFontLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceFontLabel.Location = New System.Drawing.Point(170, 58)
+        Me.GuidanceFontLabel.Name = "GuidanceFontLabel"
+        Me.GuidanceFontLabel.Size = New System.Drawing.Size(41, 12)
+        Me.GuidanceFontLabel.TabIndex = 50
+        Me.GuidanceFontLabel.Text = "背景色"
+        '
+        'GuidanceLabel54
+        '
+        Me.GuidanceLabel54.AutoSize = True
+        Me.GuidanceLabel54.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceLabel54.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceLabel54.Location = New System.Drawing.Point(14, 58)
+        Me.GuidanceLabel54.Name = "Label54"
+        Me.GuidanceLabel54.Size = New System.Drawing.Size(38, 12)
+        Me.GuidanceLabel54.TabIndex = 49
+        Me.GuidanceLabel54.Text = "フォント"
+        '
+        'GuidanceVisibleCheckBox
+        '
+        Me.GuidanceVisibleCheckBox.AutoSize = True
+        Me.GuidanceVisibleCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GuidanceVisibleCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GuidanceVisibleCheckBox.Location = New System.Drawing.Point(12, 28)
+        Me.GuidanceVisibleCheckBox.Name = "GuidanceVisibleCheckBox"
+        Me.GuidanceVisibleCheckBox.Size = New System.Drawing.Size(48, 16)
+        Me.GuidanceVisibleCheckBox.TabIndex = 2
+        Me.GuidanceVisibleCheckBox.Text = "表示"
+        Me.GuidanceVisibleCheckBox.UseVisualStyleBackColor = True
+        '
+        'ExtendLabel66
+        '
+        Me.ExtendLabel66.AutoSize = True
+        Me.ExtendLabel66.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel66.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel66.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel66.Location = New System.Drawing.Point(121, 209)
+        Me.ExtendLabel66.Name = "Label66"
+        Me.ExtendLabel66.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel66.TabIndex = 5
+        Me.ExtendLabel66.Text = "左"
+        '
+        'ExtendLabel64
+        '
+        Me.ExtendLabel64.AutoSize = True
+        Me.ExtendLabel64.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel64.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel64.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel64.Location = New System.Drawing.Point(121, 169)
+        Me.ExtendLabel64.Name = "Label64"
+        Me.ExtendLabel64.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel64.TabIndex = 5
+        Me.ExtendLabel64.Text = "広"
+        '
+        'RadarGroupBox9
+        '
+        Me.RadarGroupBox9.Controls.Add(Me.RadarWidthPixelNumericUpDown)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarPositionComboBox)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarLabel52)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarLabel51)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarVisibleAreaColorButton)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarVisibleAreaColorLabel)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarBackColorButton)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarLabel49)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarBackColorLabel)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarLabel48)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarBlipColorButton)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarBlipColorLabel)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarLabel46)
+        Me.RadarGroupBox9.Controls.Add(Me.RadarVisibleCheckBox)
+        Me.RadarGroupBox9.ForeColor = System.Drawing.Color.Firebrick
+        Me.RadarGroupBox9.Location = New System.Drawing.Point(5, 1375)
+        Me.RadarGroupBox9.Name = "GroupBox9"
+        Me.RadarGroupBox9.Size = New System.Drawing.Size(359, 223)
+        Me.RadarGroupBox9.TabIndex = 41
+        Me.RadarGroupBox9.TabStop = False
+        Me.RadarGroupBox9.Text = "レーダー"
+        '
+        'RadarWidthPixelNumericUpDown
+        '
+        Me.RadarWidthPixelNumericUpDown.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarWidthPixelNumericUpDown.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarWidthPixelNumericUpDown.Location = New System.Drawing.Point(98, 192)
+        Me.RadarWidthPixelNumericUpDown.Maximum = New Decimal(New Integer() {300, 0, 0, 0})
+        Me.RadarWidthPixelNumericUpDown.Minimum = New Decimal(New Integer() {50, 0, 0, 0})
+        Me.RadarWidthPixelNumericUpDown.Name = "RadarWidthPixelTextBox"
+        Me.RadarWidthPixelNumericUpDown.Size = New System.Drawing.Size(44, 19)
+        Me.RadarWidthPixelNumericUpDown.TabIndex = 46
+        Me.RadarWidthPixelNumericUpDown.Value = New Decimal(New Integer() {50, 0, 0, 0})
+        '
+        'RadarPositionComboBox
+        '
+        Me.RadarPositionComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.RadarPositionComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarPositionComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarPositionComboBox.FormattingEnabled = True
+        Me.RadarPositionComboBox.Location = New System.Drawing.Point(97, 160)
+        Me.RadarPositionComboBox.Name = "RadarPositionComboBox"
+        Me.RadarPositionComboBox.Size = New System.Drawing.Size(133, 20)
+        Me.RadarPositionComboBox.TabIndex = 45
+        '
+        'RadarLabel52
+        '
+        Me.RadarLabel52.AutoSize = True
+        Me.RadarLabel52.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarLabel52.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarLabel52.Location = New System.Drawing.Point(12, 194)
+        Me.RadarLabel52.Name = "Label52"
+        Me.RadarLabel52.Size = New System.Drawing.Size(34, 12)
+        Me.RadarLabel52.TabIndex = 44
+        Me.RadarLabel52.Text = "大きさ"
+        '
+        'RadarLabel51
+        '
+        Me.RadarLabel51.AutoSize = True
+        Me.RadarLabel51.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarLabel51.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarLabel51.Location = New System.Drawing.Point(12, 163)
+        Me.RadarLabel51.Name = "Label51"
+        Me.RadarLabel51.Size = New System.Drawing.Size(53, 12)
+        Me.RadarLabel51.TabIndex = 44
+        Me.RadarLabel51.Text = "表示位置"
+        '
+        'RadarVisibleAreaColorButton
+        '
+        Me.RadarVisibleAreaColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarVisibleAreaColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarVisibleAreaColorButton.Location = New System.Drawing.Point(97, 122)
+        Me.RadarVisibleAreaColorButton.Name = "RadarVisibleAreaColorButton"
+        Me.RadarVisibleAreaColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.RadarVisibleAreaColorButton.TabIndex = 43
+        Me.RadarVisibleAreaColorButton.Text = "選択"
+        Me.RadarVisibleAreaColorButton.UseVisualStyleBackColor = True
+        '
+        'RadarVisibleAreaColorLabel
+        '
+        Me.RadarVisibleAreaColorLabel.AutoSize = True
+        Me.RadarVisibleAreaColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarVisibleAreaColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarVisibleAreaColorLabel.Location = New System.Drawing.Point(168, 132)
+        Me.RadarVisibleAreaColorLabel.Name = "RadarVisibleAreaColorLabel"
+        Me.RadarVisibleAreaColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.RadarVisibleAreaColorLabel.TabIndex = 42
+        Me.RadarVisibleAreaColorLabel.Text = "背景色"
+        '
+        'RadarBackColorButton
+        '
+        Me.RadarBackColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarBackColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarBackColorButton.Location = New System.Drawing.Point(97, 84)
+        Me.RadarBackColorButton.Name = "RadarBackColorButton"
+        Me.RadarBackColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.RadarBackColorButton.TabIndex = 43
+        Me.RadarBackColorButton.Text = "選択"
+        Me.RadarBackColorButton.UseVisualStyleBackColor = True
+        '
+        'RadarLabel49
+        '
+        Me.RadarLabel49.AutoSize = True
+        Me.RadarLabel49.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarLabel49.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarLabel49.Location = New System.Drawing.Point(12, 132)
+        Me.RadarLabel49.Name = "Label49"
+        Me.RadarLabel49.Size = New System.Drawing.Size(65, 12)
+        Me.RadarLabel49.TabIndex = 41
+        Me.RadarLabel49.Text = "表示領域色"
+        '
+        'RadarBackColorLabel
+        '
+        Me.RadarBackColorLabel.AutoSize = True
+        Me.RadarBackColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarBackColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarBackColorLabel.Location = New System.Drawing.Point(168, 94)
+        Me.RadarBackColorLabel.Name = "RadarBackColorLabel"
+        Me.RadarBackColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.RadarBackColorLabel.TabIndex = 42
+        Me.RadarBackColorLabel.Text = "背景色"
+        '
+        'RadarLabel48
+        '
+        Me.RadarLabel48.AutoSize = True
+        Me.RadarLabel48.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarLabel48.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarLabel48.Location = New System.Drawing.Point(12, 94)
+        Me.RadarLabel48.Name = "Label48"
+        Me.RadarLabel48.Size = New System.Drawing.Size(41, 12)
+        Me.RadarLabel48.TabIndex = 41
+        Me.RadarLabel48.Text = "背景色"
+        '
+        'RadarBlipColorButton
+        '
+        Me.RadarBlipColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarBlipColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarBlipColorButton.Location = New System.Drawing.Point(97, 46)
+        Me.RadarBlipColorButton.Name = "RadarBlipColorButton"
+        Me.RadarBlipColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.RadarBlipColorButton.TabIndex = 40
+        Me.RadarBlipColorButton.Text = "選択"
+        Me.RadarBlipColorButton.UseVisualStyleBackColor = True
+        '
+        'RadarBlipColorLabel
+        '
+        Me.RadarBlipColorLabel.AutoSize = True
+        Me.RadarBlipColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarBlipColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarBlipColorLabel.Location = New System.Drawing.Point(168, 56)
+        Me.RadarBlipColorLabel.Name = "RadarBlipColorLabel"
+        Me.RadarBlipColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.RadarBlipColorLabel.TabIndex = 39
+        Me.RadarBlipColorLabel.Text = "背景色"
+        '
+        'RadarLabel46
+        '
+        Me.RadarLabel46.AutoSize = True
+        Me.RadarLabel46.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarLabel46.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarLabel46.Location = New System.Drawing.Point(12, 56)
+        Me.RadarLabel46.Name = "Label46"
+        Me.RadarLabel46.Size = New System.Drawing.Size(41, 12)
+        Me.RadarLabel46.TabIndex = 38
+        Me.RadarLabel46.Text = "輝点色"
+        '
+        'RadarVisibleCheckBox
+        '
+        Me.RadarVisibleCheckBox.AutoSize = True
+        Me.RadarVisibleCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RadarVisibleCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RadarVisibleCheckBox.Location = New System.Drawing.Point(11, 23)
+        Me.RadarVisibleCheckBox.Name = "RadarVisibleCheckBox"
+        Me.RadarVisibleCheckBox.Size = New System.Drawing.Size(48, 16)
+        Me.RadarVisibleCheckBox.TabIndex = 1
+        Me.RadarVisibleCheckBox.Text = "表示"
+        Me.RadarVisibleCheckBox.UseVisualStyleBackColor = True
+        '
+        'ExtendLabel62
+        '
+        Me.ExtendLabel62.AutoSize = True
+        Me.ExtendLabel62.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel62.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel62.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel62.Location = New System.Drawing.Point(121, 116)
+        Me.ExtendLabel62.Name = "Label62"
+        Me.ExtendLabel62.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel62.TabIndex = 5
+        Me.ExtendLabel62.Text = "狭"
+        '
+        'CaptionGroupBox8
+        '
+        Me.CaptionGroupBox8.Controls.Add(Me.CenterGuideColorButton)
+        Me.CaptionGroupBox8.Controls.Add(Me.CenterGuideColorLabel)
+        Me.CaptionGroupBox8.Controls.Add(Me.CenterGuideLabel44)
+        Me.CaptionGroupBox8.Controls.Add(Me.CenterGuideVisibleCheckBox)
+        Me.CaptionGroupBox8.ForeColor = System.Drawing.Color.Firebrick
+        Me.CaptionGroupBox8.Location = New System.Drawing.Point(7, 1274)
+        Me.CaptionGroupBox8.Name = "GroupBox8"
+        Me.CaptionGroupBox8.Size = New System.Drawing.Size(359, 90)
+        Me.CaptionGroupBox8.TabIndex = 27
+        Me.CaptionGroupBox8.TabStop = False
+        Me.CaptionGroupBox8.Text = "センターガイド"
+        '
+        'CenterGuideColorButton
+        '
+        Me.CenterGuideColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CenterGuideColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CenterGuideColorButton.Location = New System.Drawing.Point(97, 46)
+        Me.CenterGuideColorButton.Name = "CenterGuideColorButton"
+        Me.CenterGuideColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.CenterGuideColorButton.TabIndex = 40
+        Me.CenterGuideColorButton.Text = "選択"
+        Me.CenterGuideColorButton.UseVisualStyleBackColor = True
+        '
+        'CenterGuideColorLabel
+        '
+        Me.CenterGuideColorLabel.AutoSize = True
+        Me.CenterGuideColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CenterGuideColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CenterGuideColorLabel.Location = New System.Drawing.Point(168, 56)
+        Me.CenterGuideColorLabel.Name = "CenterGuideColorLabel"
+        Me.CenterGuideColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.CenterGuideColorLabel.TabIndex = 39
+        Me.CenterGuideColorLabel.Text = "背景色"
+        '
+        'CenterGuideLabel44
+        '
+        Me.CenterGuideLabel44.AutoSize = True
+        Me.CenterGuideLabel44.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CenterGuideLabel44.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CenterGuideLabel44.Location = New System.Drawing.Point(12, 56)
+        Me.CenterGuideLabel44.Name = "Label44"
+        Me.CenterGuideLabel44.Size = New System.Drawing.Size(17, 12)
+        Me.CenterGuideLabel44.TabIndex = 38
+        Me.CenterGuideLabel44.Text = "色"
+        '
+        'CenterGuideVisibleCheckBox
+        '
+        Me.CenterGuideVisibleCheckBox.AutoSize = True
+        Me.CenterGuideVisibleCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CenterGuideVisibleCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CenterGuideVisibleCheckBox.Location = New System.Drawing.Point(11, 23)
+        Me.CenterGuideVisibleCheckBox.Name = "CenterGuideVisibleCheckBox"
+        Me.CenterGuideVisibleCheckBox.Size = New System.Drawing.Size(48, 16)
+        Me.CenterGuideVisibleCheckBox.TabIndex = 1
+        Me.CenterGuideVisibleCheckBox.Text = "表示"
+        Me.CenterGuideVisibleCheckBox.UseVisualStyleBackColor = True
+        '
+        'ExtendLabel60
+        '
+        Me.ExtendLabel60.AutoSize = True
+        Me.ExtendLabel60.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel60.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel60.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel60.Location = New System.Drawing.Point(121, 65)
+        Me.ExtendLabel60.Name = "Label60"
+        Me.ExtendLabel60.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel60.TabIndex = 5
+        Me.ExtendLabel60.Text = "狭"
+        '
+        'TenkeyGroupBox7
+        '
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyGuideFontButton)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyGuideFontLabel)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyLabel42)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyGuideTypeComboBox)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyLabel40)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyEvenNumberColorButton)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyEvenNumberColorLabel)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyLabel39)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyOddNumberColorButton)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyOddNumberColorLabel)
+        Me.TenkeyGroupBox7.Controls.Add(Me.TenkeyLabel37)
+        Me.TenkeyGroupBox7.ForeColor = System.Drawing.Color.Firebrick
+        Me.TenkeyGroupBox7.Location = New System.Drawing.Point(6, 1099)
+        Me.TenkeyGroupBox7.Name = "GroupBox7"
+        Me.TenkeyGroupBox7.Size = New System.Drawing.Size(358, 160)
+        Me.TenkeyGroupBox7.TabIndex = 26
+        Me.TenkeyGroupBox7.TabStop = False
+        Me.TenkeyGroupBox7.Text = "テンキー枠"
+        '
+        'TenkeyGuideFontButton
+        '
+        Me.TenkeyGuideFontButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyGuideFontButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyGuideFontButton.Location = New System.Drawing.Point(93, 122)
+        Me.TenkeyGuideFontButton.Name = "TenkeyGuideFontButton"
+        Me.TenkeyGuideFontButton.Size = New System.Drawing.Size(65, 32)
+        Me.TenkeyGuideFontButton.TabIndex = 48
+        Me.TenkeyGuideFontButton.Text = "選択"
+        Me.TenkeyGuideFontButton.UseVisualStyleBackColor = True
+        '
+        'TenkeyGuideFontLabel
+        '
+        Me.TenkeyGuideFontLabel.AutoSize = True
+        Me.TenkeyGuideFontLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyGuideFontLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyGuideFontLabel.Location = New System.Drawing.Point(164, 132)
+        Me.TenkeyGuideFontLabel.Name = "TenkeyGuideFontLabel"
+        Me.TenkeyGuideFontLabel.Size = New System.Drawing.Size(41, 12)
+        Me.TenkeyGuideFontLabel.TabIndex = 47
+        Me.TenkeyGuideFontLabel.Text = "背景色"
+        '
+        'TenkeyLabel42
+        '
+        Me.TenkeyLabel42.AutoSize = True
+        Me.TenkeyLabel42.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyLabel42.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyLabel42.Location = New System.Drawing.Point(8, 132)
+        Me.TenkeyLabel42.Name = "Label42"
+        Me.TenkeyLabel42.Size = New System.Drawing.Size(38, 12)
+        Me.TenkeyLabel42.TabIndex = 46
+        Me.TenkeyLabel42.Text = "フォント"
+        '
+        'TenkeyGuideTypeComboBox
+        '
+        Me.TenkeyGuideTypeComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.TenkeyGuideTypeComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyGuideTypeComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyGuideTypeComboBox.FormattingEnabled = True
+        Me.TenkeyGuideTypeComboBox.Location = New System.Drawing.Point(93, 96)
+        Me.TenkeyGuideTypeComboBox.Name = "TenkeyGuideTypeComboBox"
+        Me.TenkeyGuideTypeComboBox.Size = New System.Drawing.Size(133, 20)
+        Me.TenkeyGuideTypeComboBox.TabIndex = 45
+        '
+        'TenkeyLabel40
+        '
+        Me.TenkeyLabel40.AutoSize = True
+        Me.TenkeyLabel40.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyLabel40.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyLabel40.Location = New System.Drawing.Point(10, 100)
+        Me.TenkeyLabel40.Name = "Label40"
+        Me.TenkeyLabel40.Size = New System.Drawing.Size(81, 12)
+        Me.TenkeyLabel40.TabIndex = 44
+        Me.TenkeyLabel40.Text = "ガイド文字形式"
+        '
+        'TenkeyEvenNumberColorButton
+        '
+        Me.TenkeyEvenNumberColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyEvenNumberColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyEvenNumberColorButton.Location = New System.Drawing.Point(93, 58)
+        Me.TenkeyEvenNumberColorButton.Name = "TenkeyEvenNumberColorButton"
+        Me.TenkeyEvenNumberColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.TenkeyEvenNumberColorButton.TabIndex = 43
+        Me.TenkeyEvenNumberColorButton.Text = "選択"
+        Me.TenkeyEvenNumberColorButton.UseVisualStyleBackColor = True
+        '
+        'TenkeyEvenNumberColorLabel
+        '
+        Me.TenkeyEvenNumberColorLabel.AutoSize = True
+        Me.TenkeyEvenNumberColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyEvenNumberColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyEvenNumberColorLabel.Location = New System.Drawing.Point(164, 68)
+        Me.TenkeyEvenNumberColorLabel.Name = "TenkeyEvenNumberColorLabel"
+        Me.TenkeyEvenNumberColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.TenkeyEvenNumberColorLabel.TabIndex = 42
+        Me.TenkeyEvenNumberColorLabel.Text = "背景色"
+        '
+        'TenkeyLabel39
+        '
+        Me.TenkeyLabel39.AutoSize = True
+        Me.TenkeyLabel39.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyLabel39.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyLabel39.Location = New System.Drawing.Point(8, 68)
+        Me.TenkeyLabel39.Name = "Label39"
+        Me.TenkeyLabel39.Size = New System.Drawing.Size(41, 12)
+        Me.TenkeyLabel39.TabIndex = 41
+        Me.TenkeyLabel39.Text = "偶数色"
+        '
+        'TenkeyOddNumberColorButton
+        '
+        Me.TenkeyOddNumberColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyOddNumberColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyOddNumberColorButton.Location = New System.Drawing.Point(93, 20)
+        Me.TenkeyOddNumberColorButton.Name = "TenkeyOddNumberColorButton"
+        Me.TenkeyOddNumberColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.TenkeyOddNumberColorButton.TabIndex = 40
+        Me.TenkeyOddNumberColorButton.Text = "選択"
+        Me.TenkeyOddNumberColorButton.UseVisualStyleBackColor = True
+        '
+        'TenkeyOddNumberColorLabel
+        '
+        Me.TenkeyOddNumberColorLabel.AutoSize = True
+        Me.TenkeyOddNumberColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyOddNumberColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyOddNumberColorLabel.Location = New System.Drawing.Point(164, 30)
+        Me.TenkeyOddNumberColorLabel.Name = "TenkeyOddNumberColorLabel"
+        Me.TenkeyOddNumberColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.TenkeyOddNumberColorLabel.TabIndex = 39
+        Me.TenkeyOddNumberColorLabel.Text = "背景色"
+        '
+        'TenkeyLabel37
+        '
+        Me.TenkeyLabel37.AutoSize = True
+        Me.TenkeyLabel37.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TenkeyLabel37.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TenkeyLabel37.Location = New System.Drawing.Point(8, 30)
+        Me.TenkeyLabel37.Name = "Label37"
+        Me.TenkeyLabel37.Size = New System.Drawing.Size(41, 12)
+        Me.TenkeyLabel37.TabIndex = 38
+        Me.TenkeyLabel37.Text = "奇数色"
+        '
+        'LayerTitleGroupBox6
+        '
+        Me.LayerTitleGroupBox6.Controls.Add(Me.LayerTitleDirectionComboBox)
+        Me.LayerTitleGroupBox6.Controls.Add(Me.LayerTitleLabel31)
+        Me.LayerTitleGroupBox6.Controls.Add(Me.LayerTitleForeColorButton)
+        Me.LayerTitleGroupBox6.Controls.Add(Me.LayerTitleForeColorLabel)
+        Me.LayerTitleGroupBox6.Controls.Add(Me.LayerTitleLabel34)
+        Me.LayerTitleGroupBox6.Controls.Add(Me.LayerTitleFontButton)
+        Me.LayerTitleGroupBox6.Controls.Add(Me.LayerTitleFontLabel)
+        Me.LayerTitleGroupBox6.Controls.Add(Me.LayerTitleLabel36)
+        Me.LayerTitleGroupBox6.Controls.Add(Me.LayerTitleVisibleCheckBox)
+        Me.LayerTitleGroupBox6.ForeColor = System.Drawing.Color.Firebrick
+        Me.LayerTitleGroupBox6.Location = New System.Drawing.Point(4, 922)
+        Me.LayerTitleGroupBox6.Name = "GroupBox6"
+        Me.LayerTitleGroupBox6.Size = New System.Drawing.Size(360, 163)
+        Me.LayerTitleGroupBox6.TabIndex = 25
+        Me.LayerTitleGroupBox6.TabStop = False
+        Me.LayerTitleGroupBox6.Text = "レイヤータイトル"
+        '
+        'LayerTitleDirectionComboBox
+        '
+        Me.LayerTitleDirectionComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.LayerTitleDirectionComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LayerTitleDirectionComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LayerTitleDirectionComboBox.FormattingEnabled = True
+        Me.LayerTitleDirectionComboBox.Location = New System.Drawing.Point(95, 130)
+        Me.LayerTitleDirectionComboBox.Name = "LayerTitleDirectionComboBox"
+        Me.LayerTitleDirectionComboBox.Size = New System.Drawing.Size(133, 20)
+        Me.LayerTitleDirectionComboBox.TabIndex = 39
+        '
+        'LayerTitleLabel31
+        '
+        Me.LayerTitleLabel31.AutoSize = True
+        Me.LayerTitleLabel31.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LayerTitleLabel31.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LayerTitleLabel31.Location = New System.Drawing.Point(12, 134)
+        Me.LayerTitleLabel31.Name = "Label31"
+        Me.LayerTitleLabel31.Size = New System.Drawing.Size(53, 12)
+        Me.LayerTitleLabel31.TabIndex = 38
+        Me.LayerTitleLabel31.Text = "表示位置"
+        '
+        'LayerTitleForeColorButton
+        '
+        Me.LayerTitleForeColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LayerTitleForeColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LayerTitleForeColorButton.Location = New System.Drawing.Point(95, 92)
+        Me.LayerTitleForeColorButton.Name = "LayerTitleForeColorButton"
+        Me.LayerTitleForeColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.LayerTitleForeColorButton.TabIndex = 37
+        Me.LayerTitleForeColorButton.Text = "選択"
+        Me.LayerTitleForeColorButton.UseVisualStyleBackColor = True
+        '
+        'LayerTitleForeColorLabel
+        '
+        Me.LayerTitleForeColorLabel.AutoSize = True
+        Me.LayerTitleForeColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LayerTitleForeColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LayerTitleForeColorLabel.Location = New System.Drawing.Point(166, 102)
+        Me.LayerTitleForeColorLabel.Name = "LayerTitleForeColorLabel"
+        Me.LayerTitleForeColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.LayerTitleForeColorLabel.TabIndex = 36
+        Me.LayerTitleForeColorLabel.Text = "背景色"
+        '
+        'LayerTitleLabel34
+        '
+        Me.LayerTitleLabel34.AutoSize = True
+        Me.LayerTitleLabel34.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LayerTitleLabel34.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LayerTitleLabel34.Location = New System.Drawing.Point(10, 102)
+        Me.LayerTitleLabel34.Name = "Label34"
+        Me.LayerTitleLabel34.Size = New System.Drawing.Size(41, 12)
+        Me.LayerTitleLabel34.TabIndex = 35
+        Me.LayerTitleLabel34.Text = "前景色"
+        '
+        'LayerTitleFontButton
+        '
+        Me.LayerTitleFontButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LayerTitleFontButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LayerTitleFontButton.Location = New System.Drawing.Point(95, 54)
+        Me.LayerTitleFontButton.Name = "LayerTitleFontButton"
+        Me.LayerTitleFontButton.Size = New System.Drawing.Size(65, 32)
+        Me.LayerTitleFontButton.TabIndex = 34
+        Me.LayerTitleFontButton.Text = "選択"
+        Me.LayerTitleFontButton.UseVisualStyleBackColor = True
+        '
+        'LayerTitleFontLabel
+        '
+        Me.LayerTitleFontLabel.AutoSize = True
+        Me.LayerTitleFontLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LayerTitleFontLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LayerTitleFontLabel.Location = New System.Drawing.Point(166, 64)
+        Me.LayerTitleFontLabel.Name = "LayerTitleFontLabel"
+        Me.LayerTitleFontLabel.Size = New System.Drawing.Size(41, 12)
+        Me.LayerTitleFontLabel.TabIndex = 33
+        Me.LayerTitleFontLabel.Text = "背景色"
+        '
+        'LayerTitleLabel36
+        '
+        Me.LayerTitleLabel36.AutoSize = True
+        Me.LayerTitleLabel36.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LayerTitleLabel36.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LayerTitleLabel36.Location = New System.Drawing.Point(10, 64)
+        Me.LayerTitleLabel36.Name = "Label36"
+        Me.LayerTitleLabel36.Size = New System.Drawing.Size(38, 12)
+        Me.LayerTitleLabel36.TabIndex = 32
+        Me.LayerTitleLabel36.Text = "フォント"
+        '
+        'LayerTitleVisibleCheckBox
+        '
+        Me.LayerTitleVisibleCheckBox.AutoSize = True
+        Me.LayerTitleVisibleCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LayerTitleVisibleCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LayerTitleVisibleCheckBox.Location = New System.Drawing.Point(11, 27)
+        Me.LayerTitleVisibleCheckBox.Name = "LayerTitleVisibleCheckBox"
+        Me.LayerTitleVisibleCheckBox.Size = New System.Drawing.Size(48, 16)
+        Me.LayerTitleVisibleCheckBox.TabIndex = 0
+        Me.LayerTitleVisibleCheckBox.Text = "表示"
+        Me.LayerTitleVisibleCheckBox.UseVisualStyleBackColor = True
+        '
+        'ThumbnailGroupBox5
+        '
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionDefaultKindComboBox)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionLabel30)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionForeColorButton)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionForeColorLabel)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionLabel29)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionBackColorButton)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionBackColorLabel)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionLabel27)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionFontButton)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionFontLabel)
+        Me.ThumbnailGroupBox5.Controls.Add(Me.CaptionLabel25)
+        Me.ThumbnailGroupBox5.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ThumbnailGroupBox5.ForeColor = System.Drawing.Color.Firebrick
+        Me.ThumbnailGroupBox5.Location = New System.Drawing.Point(0, 747)
+        Me.ThumbnailGroupBox5.Name = "GroupBox5"
+        Me.ThumbnailGroupBox5.Size = New System.Drawing.Size(361, 170)
+        Me.ThumbnailGroupBox5.TabIndex = 24
+        Me.ThumbnailGroupBox5.TabStop = False
+        Me.ThumbnailGroupBox5.Text = "ツールチップ"
+        '
+        'CaptionDefaultKindComboBox
+        '
+        Me.CaptionDefaultKindComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CaptionDefaultKindComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionDefaultKindComboBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CaptionDefaultKindComboBox.FormattingEnabled = True
+        Me.CaptionDefaultKindComboBox.Location = New System.Drawing.Point(96, 135)
+        Me.CaptionDefaultKindComboBox.Name = "CaptionDefaultKindComboBox"
+        Me.CaptionDefaultKindComboBox.Size = New System.Drawing.Size(133, 20)
+        Me.CaptionDefaultKindComboBox.TabIndex = 33
         '
         'CaptionLabel30
         '
         Me.CaptionLabel30.AutoSize = True
-        Me.CaptionLabel30.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionLabel30.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.CaptionLabel30.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel30.Location = New System.Drawing.Point(87, 248)
-        Me.CaptionLabel30.Name = "PerspectiveYRatioLabel"
-        Me.CaptionLabel30.Size = New System.Drawing.Size(34, 15)
-        Me.CaptionLabel30.TabIndex = 44
-        Me.CaptionLabel30.Text = "1.00"
-        '
-        'ValueSlider1
-        '
-        Me.ValueSlider1.Location = New System.Drawing.Point(138, 475)
-        Me.ValueSlider1.Maximum = 40
-        Me.ValueSlider1.Minimum = 10
-        Me.ValueSlider1.Name = "AnimationEffectSpeedRateBar"
-        Me.ValueSlider1.Size = New System.Drawing.Size(222, 45)
-        Me.ValueSlider1.TabIndex = 45
-        Me.ValueSlider1.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.ValueSlider1.Value = 15
-        '
-        'CaptionLabel31
-        '
-        Me.CaptionLabel31.AutoSize = True
-        Me.CaptionLabel31.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel31.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel31.Location = New System.Drawing.Point(88, 207)
-        Me.CaptionLabel31.Name = "PerspectiveXRatioLabel"
-        Me.CaptionLabel31.Size = New System.Drawing.Size(34, 15)
-        Me.CaptionLabel31.TabIndex = 44
-        Me.CaptionLabel31.Text = "1.00"
-        '
-        'CaptionLabel32
-        '
-        Me.CaptionLabel32.AutoSize = True
-        Me.CaptionLabel32.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel32.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel32.Location = New System.Drawing.Point(87, 167)
-        Me.CaptionLabel32.Name = "PerspectivePowerLabel"
-        Me.CaptionLabel32.Size = New System.Drawing.Size(34, 15)
-        Me.CaptionLabel32.TabIndex = 44
-        Me.CaptionLabel32.Text = "1.00"
-        '
-        'CaptionLabel33
-        '
-        Me.CaptionLabel33.AutoSize = True
-        Me.CaptionLabel33.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel33.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel33.Location = New System.Drawing.Point(95, 114)
-        Me.CaptionLabel33.Name = "TipSpanZLabel"
-        Me.CaptionLabel33.Size = New System.Drawing.Size(26, 15)
-        Me.CaptionLabel33.TabIndex = 44
-        Me.CaptionLabel33.Text = "1.0"
-        '
-        'CaptionLabel34
-        '
-        Me.CaptionLabel34.AutoSize = True
-        Me.CaptionLabel34.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel34.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel34.Location = New System.Drawing.Point(96, 63)
-        Me.CaptionLabel34.Name = "IconMerginPixelLabel"
-        Me.CaptionLabel34.Size = New System.Drawing.Size(26, 15)
-        Me.CaptionLabel34.TabIndex = 44
-        Me.CaptionLabel34.Text = "1.0"
-        '
-        'SectionGroup3
-        '
-        Me.SectionGroup3.Controls.Add(Me.ChoiceCombo9)
-        Me.SectionGroup3.Controls.Add(Me.CaptionLabel37)
-        Me.SectionGroup3.Controls.Add(Me.ActionButton10)
-        Me.SectionGroup3.Controls.Add(Me.CaptionLabel22)
-        Me.SectionGroup3.Controls.Add(Me.CaptionLabel23)
-        Me.SectionGroup3.Controls.Add(Me.OptionCheck3)
-        Me.SectionGroup3.ForeColor = System.Drawing.Color.Firebrick
-        Me.SectionGroup3.Location = New System.Drawing.Point(0, 511)
-        Me.SectionGroup3.Name = "GroupBox12"
-        Me.SectionGroup3.Size = New System.Drawing.Size(361, 121)
-        Me.SectionGroup3.TabIndex = 43
-        Me.SectionGroup3.TabStop = False
-        Me.SectionGroup3.Text = "フォルダ操作"
-        '
-        'ChoiceCombo9
-        '
-        Me.ChoiceCombo9.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo9.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo9.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo9.FormattingEnabled = True
-        Me.ChoiceCombo9.Items.AddRange(New Object() {"逆N配置（横展開）", "Z配置（縦展開）"})
-        Me.ChoiceCombo9.Location = New System.Drawing.Point(92, 54)
-        Me.ChoiceCombo9.Name = "ExtendFolderFileDeployOrderComboBox"
-        Me.ChoiceCombo9.Size = New System.Drawing.Size(133, 20)
-        Me.ChoiceCombo9.TabIndex = 35
-        '
-        'CaptionLabel37
-        '
-        Me.CaptionLabel37.AutoSize = True
-        Me.CaptionLabel37.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel37.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel37.Location = New System.Drawing.Point(9, 58)
-        Me.CaptionLabel37.Name = "Label28"
-        Me.CaptionLabel37.Size = New System.Drawing.Size(53, 12)
-        Me.CaptionLabel37.TabIndex = 34
-        Me.CaptionLabel37.Text = "展開方向"
-        '
-        'ActionButton10
-        '
-        Me.ActionButton10.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ActionButton10.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ActionButton10.Location = New System.Drawing.Point(135, 83)
-        Me.ActionButton10.Name = "ExtendFolderFileDeployOrderButton"
-        Me.ActionButton10.Size = New System.Drawing.Size(65, 32)
-        Me.ActionButton10.TabIndex = 22
-        Me.ActionButton10.Text = "選択"
-        Me.ActionButton10.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel22
-        '
-        Me.CaptionLabel22.AutoSize = True
-        Me.CaptionLabel22.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel22.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel22.Location = New System.Drawing.Point(206, 93)
-        Me.CaptionLabel22.Name = "ExtendFolderSymbolColorLabel"
-        Me.CaptionLabel22.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel22.TabIndex = 21
-        Me.CaptionLabel22.Text = "背景色"
-        '
-        'CaptionLabel23
-        '
-        Me.CaptionLabel23.AutoSize = True
-        Me.CaptionLabel23.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel23.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel23.Location = New System.Drawing.Point(9, 93)
-        Me.CaptionLabel23.Name = "Label32"
-        Me.CaptionLabel23.Size = New System.Drawing.Size(103, 12)
-        Me.CaptionLabel23.TabIndex = 20
-        Me.CaptionLabel23.Text = "展開済みシンボル色"
-        '
-        'OptionCheck3
-        '
-        Me.OptionCheck3.AutoSize = True
-        Me.OptionCheck3.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.OptionCheck3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.OptionCheck3.Location = New System.Drawing.Point(11, 27)
-        Me.OptionCheck3.Name = "ExtendFolderLayerCheckBox"
-        Me.OptionCheck3.Size = New System.Drawing.Size(114, 16)
-        Me.OptionCheck3.TabIndex = 0
-        Me.OptionCheck3.Text = "ランチャー内で展開"
-        Me.OptionCheck3.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel58
-        '
-        Me.CaptionLabel58.AutoSize = True
-        Me.CaptionLabel58.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel58.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel58.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel58.Location = New System.Drawing.Point(358, 490)
-        Me.CaptionLabel58.Name = "Label73"
-        Me.CaptionLabel58.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel58.TabIndex = 5
-        Me.CaptionLabel58.Text = "速"
-        '
-        'CaptionLabel59
-        '
-        Me.CaptionLabel59.AutoSize = True
-        Me.CaptionLabel59.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel59.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel59.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel59.Location = New System.Drawing.Point(358, 301)
-        Me.CaptionLabel59.Name = "Label71"
-        Me.CaptionLabel59.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel59.TabIndex = 5
-        Me.CaptionLabel59.Text = "濃"
-        '
-        'CaptionLabel54
-        '
-        Me.CaptionLabel54.AutoSize = True
-        Me.CaptionLabel54.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel54.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel54.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel54.Location = New System.Drawing.Point(358, 250)
-        Me.CaptionLabel54.Name = "Label69"
-        Me.CaptionLabel54.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel54.TabIndex = 5
-        Me.CaptionLabel54.Text = "下"
-        '
-        'CaptionLabel55
-        '
-        Me.CaptionLabel55.AutoSize = True
-        Me.CaptionLabel55.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel55.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel55.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel55.Location = New System.Drawing.Point(358, 209)
-        Me.CaptionLabel55.Name = "Label67"
-        Me.CaptionLabel55.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel55.TabIndex = 5
-        Me.CaptionLabel55.Text = "右"
-        '
-        'CaptionLabel40
-        '
-        Me.CaptionLabel40.AutoSize = True
-        Me.CaptionLabel40.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel40.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel40.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel40.Location = New System.Drawing.Point(358, 170)
-        Me.CaptionLabel40.Name = "Label65"
-        Me.CaptionLabel40.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel40.TabIndex = 5
-        Me.CaptionLabel40.Text = "狭"
-        '
-        'CaptionLabel60
-        '
-        Me.CaptionLabel60.AutoSize = True
-        Me.CaptionLabel60.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel60.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel60.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel60.Location = New System.Drawing.Point(121, 490)
-        Me.CaptionLabel60.Name = "Label72"
-        Me.CaptionLabel60.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel60.TabIndex = 5
-        Me.CaptionLabel60.Text = "遅"
-        '
-        'CaptionLabel41
-        '
-        Me.CaptionLabel41.AutoSize = True
-        Me.CaptionLabel41.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel41.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel41.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel41.Location = New System.Drawing.Point(358, 116)
-        Me.CaptionLabel41.Name = "Label63"
-        Me.CaptionLabel41.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel41.TabIndex = 5
-        Me.CaptionLabel41.Text = "広"
-        '
-        'CaptionLabel61
-        '
-        Me.CaptionLabel61.AutoSize = True
-        Me.CaptionLabel61.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel61.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel61.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel61.Location = New System.Drawing.Point(121, 301)
-        Me.CaptionLabel61.Name = "Label70"
-        Me.CaptionLabel61.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel61.TabIndex = 5
-        Me.CaptionLabel61.Text = "淡"
-        '
-        'CaptionLabel42
-        '
-        Me.CaptionLabel42.AutoSize = True
-        Me.CaptionLabel42.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel42.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel42.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel42.Location = New System.Drawing.Point(358, 65)
-        Me.CaptionLabel42.Name = "Label61"
-        Me.CaptionLabel42.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel42.TabIndex = 5
-        Me.CaptionLabel42.Text = "広"
-        '
-        'CaptionLabel56
-        '
-        Me.CaptionLabel56.AutoSize = True
-        Me.CaptionLabel56.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel56.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel56.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel56.Location = New System.Drawing.Point(121, 250)
-        Me.CaptionLabel56.Name = "Label68"
-        Me.CaptionLabel56.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel56.TabIndex = 5
-        Me.CaptionLabel56.Text = "上"
-        '
-        'SectionGroup1
-        '
-        Me.SectionGroup1.Controls.Add(Me.ChoiceCombo2)
-        Me.SectionGroup1.Controls.Add(Me.CaptionLabel9)
-        Me.SectionGroup1.Controls.Add(Me.ActionButton4)
-        Me.SectionGroup1.Controls.Add(Me.CaptionLabel10)
-        Me.SectionGroup1.Controls.Add(Me.CaptionLabel11)
-        Me.SectionGroup1.Controls.Add(Me.ActionButton5)
-        Me.SectionGroup1.Controls.Add(Me.CaptionLabel12)
-        Me.SectionGroup1.Controls.Add(Me.CaptionLabel13)
-        Me.SectionGroup1.Controls.Add(Me.ActionButton6)
-        Me.SectionGroup1.Controls.Add(Me.CaptionLabel14)
-        Me.SectionGroup1.Controls.Add(Me.CaptionLabel15)
-        Me.SectionGroup1.Controls.Add(Me.OptionCheck2)
-        Me.SectionGroup1.ForeColor = System.Drawing.Color.Firebrick
-        Me.SectionGroup1.Location = New System.Drawing.Point(4, 1612)
-        Me.SectionGroup1.Name = "GroupBox10"
-        Me.SectionGroup1.Size = New System.Drawing.Size(359, 195)
-        Me.SectionGroup1.TabIndex = 42
-        Me.SectionGroup1.TabStop = False
-        Me.SectionGroup1.Text = "コントロールガイダンス"
-        '
-        'ChoiceCombo2
-        '
-        Me.ChoiceCombo2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo2.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo2.FormattingEnabled = True
-        Me.ChoiceCombo2.Location = New System.Drawing.Point(99, 162)
-        Me.ChoiceCombo2.Name = "GuidanceDirectionComboBox"
-        Me.ChoiceCombo2.Size = New System.Drawing.Size(133, 20)
-        Me.ChoiceCombo2.TabIndex = 59
-        '
-        'CaptionLabel9
-        '
-        Me.CaptionLabel9.AutoSize = True
-        Me.CaptionLabel9.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel9.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel9.Location = New System.Drawing.Point(14, 165)
-        Me.CaptionLabel9.Name = "Label59"
-        Me.CaptionLabel9.Size = New System.Drawing.Size(53, 12)
-        Me.CaptionLabel9.TabIndex = 58
-        Me.CaptionLabel9.Text = "表示位置"
-        '
-        'ActionButton4
-        '
-        Me.ActionButton4.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ActionButton4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ActionButton4.Location = New System.Drawing.Point(99, 124)
-        Me.ActionButton4.Name = "GuidanceBackColorButton"
-        Me.ActionButton4.Size = New System.Drawing.Size(65, 32)
-        Me.ActionButton4.TabIndex = 57
-        Me.ActionButton4.Text = "選択"
-        Me.ActionButton4.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel10
-        '
-        Me.CaptionLabel10.AutoSize = True
-        Me.CaptionLabel10.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel10.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel10.Location = New System.Drawing.Point(170, 134)
-        Me.CaptionLabel10.Name = "GuidanceBackColorLabel"
-        Me.CaptionLabel10.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel10.TabIndex = 56
-        Me.CaptionLabel10.Text = "背景色"
-        '
-        'CaptionLabel11
-        '
-        Me.CaptionLabel11.AutoSize = True
-        Me.CaptionLabel11.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel11.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel11.Location = New System.Drawing.Point(14, 134)
-        Me.CaptionLabel11.Name = "Label58"
-        Me.CaptionLabel11.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel11.TabIndex = 55
-        Me.CaptionLabel11.Text = "背景色"
-        '
-        'ActionButton5
-        '
-        Me.ActionButton5.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ActionButton5.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ActionButton5.Location = New System.Drawing.Point(99, 86)
-        Me.ActionButton5.Name = "GuidanceForeColorButton"
-        Me.ActionButton5.Size = New System.Drawing.Size(65, 32)
-        Me.ActionButton5.TabIndex = 54
-        Me.ActionButton5.Text = "選択"
-        Me.ActionButton5.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel12
-        '
-        Me.CaptionLabel12.AutoSize = True
-        Me.CaptionLabel12.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel12.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel12.Location = New System.Drawing.Point(170, 96)
-        Me.CaptionLabel12.Name = "GuidanceForeColorLabel"
-        Me.CaptionLabel12.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel12.TabIndex = 53
-        Me.CaptionLabel12.Text = "背景色"
-        '
-        'CaptionLabel13
-        '
-        Me.CaptionLabel13.AutoSize = True
-        Me.CaptionLabel13.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel13.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel13.Location = New System.Drawing.Point(14, 96)
-        Me.CaptionLabel13.Name = "Label56"
-        Me.CaptionLabel13.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel13.TabIndex = 52
-        Me.CaptionLabel13.Text = "前景色"
-        '
-        'ActionButton6
-        '
-        Me.ActionButton6.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ActionButton6.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ActionButton6.Location = New System.Drawing.Point(99, 48)
-        Me.ActionButton6.Name = "GuidanceFontButton"
-        Me.ActionButton6.Size = New System.Drawing.Size(65, 32)
-        Me.ActionButton6.TabIndex = 51
-        Me.ActionButton6.Text = "選択"
-        Me.ActionButton6.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel14
-        '
-        Me.CaptionLabel14.AutoSize = True
-        Me.CaptionLabel14.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel14.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel14.Location = New System.Drawing.Point(170, 58)
-        Me.CaptionLabel14.Name = "GuidanceFontLabel"
-        Me.CaptionLabel14.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel14.TabIndex = 50
-        Me.CaptionLabel14.Text = "背景色"
-        '
-        'CaptionLabel15
-        '
-        Me.CaptionLabel15.AutoSize = True
-        Me.CaptionLabel15.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel15.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel15.Location = New System.Drawing.Point(14, 58)
-        Me.CaptionLabel15.Name = "Label54"
-        Me.CaptionLabel15.Size = New System.Drawing.Size(38, 12)
-        Me.CaptionLabel15.TabIndex = 49
-        Me.CaptionLabel15.Text = "フォント"
-        '
-        'OptionCheck2
-        '
-        Me.OptionCheck2.AutoSize = True
-        Me.OptionCheck2.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.OptionCheck2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.OptionCheck2.Location = New System.Drawing.Point(12, 28)
-        Me.OptionCheck2.Name = "GuidanceVisibleCheckBox"
-        Me.OptionCheck2.Size = New System.Drawing.Size(48, 16)
-        Me.OptionCheck2.TabIndex = 2
-        Me.OptionCheck2.Text = "表示"
-        Me.OptionCheck2.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel57
-        '
-        Me.CaptionLabel57.AutoSize = True
-        Me.CaptionLabel57.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel57.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel57.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel57.Location = New System.Drawing.Point(121, 209)
-        Me.CaptionLabel57.Name = "Label66"
-        Me.CaptionLabel57.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel57.TabIndex = 5
-        Me.CaptionLabel57.Text = "左"
-        '
-        'CaptionLabel43
-        '
-        Me.CaptionLabel43.AutoSize = True
-        Me.CaptionLabel43.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel43.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel43.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel43.Location = New System.Drawing.Point(121, 169)
-        Me.CaptionLabel43.Name = "Label64"
-        Me.CaptionLabel43.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel43.TabIndex = 5
-        Me.CaptionLabel43.Text = "広"
-        '
-        'FooterGroup
-        '
-        Me.FooterGroup.Controls.Add(Me.NumericSpinner)
-        Me.FooterGroup.Controls.Add(Me.ChoiceCombo1)
-        Me.FooterGroup.Controls.Add(Me.CaptionLabel1)
-        Me.FooterGroup.Controls.Add(Me.CaptionLabel2)
-        Me.FooterGroup.Controls.Add(Me.ActionButton1)
-        Me.FooterGroup.Controls.Add(Me.CaptionLabel3)
-        Me.FooterGroup.Controls.Add(Me.ActionButton2)
-        Me.FooterGroup.Controls.Add(Me.CaptionLabel4)
-        Me.FooterGroup.Controls.Add(Me.CaptionLabel5)
-        Me.FooterGroup.Controls.Add(Me.CaptionLabel6)
-        Me.FooterGroup.Controls.Add(Me.ActionButton3)
-        Me.FooterGroup.Controls.Add(Me.CaptionLabel7)
-        Me.FooterGroup.Controls.Add(Me.CaptionLabel8)
-        Me.FooterGroup.Controls.Add(Me.OptionCheck1)
-        Me.FooterGroup.ForeColor = System.Drawing.Color.Firebrick
-        Me.FooterGroup.Location = New System.Drawing.Point(5, 1375)
-        Me.FooterGroup.Name = "GroupBox9"
-        Me.FooterGroup.Size = New System.Drawing.Size(359, 223)
-        Me.FooterGroup.TabIndex = 41
-        Me.FooterGroup.TabStop = False
-        Me.FooterGroup.Text = "レーダー"
-        '
-        'NumericSpinner
-        '
-        Me.NumericSpinner.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.NumericSpinner.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.NumericSpinner.Location = New System.Drawing.Point(98, 192)
-        Me.NumericSpinner.Maximum = New Decimal(New Integer() {300, 0, 0, 0})
-        Me.NumericSpinner.Minimum = New Decimal(New Integer() {50, 0, 0, 0})
-        Me.NumericSpinner.Name = "RadarWidthPixelTextBox"
-        Me.NumericSpinner.Size = New System.Drawing.Size(44, 19)
-        Me.NumericSpinner.TabIndex = 46
-        Me.NumericSpinner.Value = New Decimal(New Integer() {50, 0, 0, 0})
-        '
-        'ChoiceCombo1
-        '
-        Me.ChoiceCombo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ChoiceCombo1.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ChoiceCombo1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ChoiceCombo1.FormattingEnabled = True
-        Me.ChoiceCombo1.Location = New System.Drawing.Point(97, 160)
-        Me.ChoiceCombo1.Name = "RadarPositionComboBox"
-        Me.ChoiceCombo1.Size = New System.Drawing.Size(133, 20)
-        Me.ChoiceCombo1.TabIndex = 45
-        '
-        'CaptionLabel1
-        '
-        Me.CaptionLabel1.AutoSize = True
-        Me.CaptionLabel1.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel1.Location = New System.Drawing.Point(12, 194)
-        Me.CaptionLabel1.Name = "Label52"
-        Me.CaptionLabel1.Size = New System.Drawing.Size(34, 12)
-        Me.CaptionLabel1.TabIndex = 44
-        Me.CaptionLabel1.Text = "大きさ"
-        '
-        'CaptionLabel2
-        '
-        Me.CaptionLabel2.AutoSize = True
-        Me.CaptionLabel2.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel2.Location = New System.Drawing.Point(12, 163)
-        Me.CaptionLabel2.Name = "Label51"
-        Me.CaptionLabel2.Size = New System.Drawing.Size(53, 12)
-        Me.CaptionLabel2.TabIndex = 44
-        Me.CaptionLabel2.Text = "表示位置"
-        '
-        'ActionButton1
-        '
-        Me.ActionButton1.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ActionButton1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ActionButton1.Location = New System.Drawing.Point(97, 122)
-        Me.ActionButton1.Name = "RadarVisibleAreaColorButton"
-        Me.ActionButton1.Size = New System.Drawing.Size(65, 32)
-        Me.ActionButton1.TabIndex = 43
-        Me.ActionButton1.Text = "選択"
-        Me.ActionButton1.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel3
-        '
-        Me.CaptionLabel3.AutoSize = True
-        Me.CaptionLabel3.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel3.Location = New System.Drawing.Point(168, 132)
-        Me.CaptionLabel3.Name = "RadarVisibleAreaColorLabel"
-        Me.CaptionLabel3.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel3.TabIndex = 42
-        Me.CaptionLabel3.Text = "背景色"
-        '
-        'ActionButton2
-        '
-        Me.ActionButton2.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ActionButton2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ActionButton2.Location = New System.Drawing.Point(97, 84)
-        Me.ActionButton2.Name = "RadarBackColorButton"
-        Me.ActionButton2.Size = New System.Drawing.Size(65, 32)
-        Me.ActionButton2.TabIndex = 43
-        Me.ActionButton2.Text = "選択"
-        Me.ActionButton2.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel4
-        '
-        Me.CaptionLabel4.AutoSize = True
-        Me.CaptionLabel4.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel4.Location = New System.Drawing.Point(12, 132)
-        Me.CaptionLabel4.Name = "Label49"
-        Me.CaptionLabel4.Size = New System.Drawing.Size(65, 12)
-        Me.CaptionLabel4.TabIndex = 41
-        Me.CaptionLabel4.Text = "表示領域色"
-        '
-        'CaptionLabel5
-        '
-        Me.CaptionLabel5.AutoSize = True
-        Me.CaptionLabel5.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel5.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel5.Location = New System.Drawing.Point(168, 94)
-        Me.CaptionLabel5.Name = "RadarBackColorLabel"
-        Me.CaptionLabel5.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel5.TabIndex = 42
-        Me.CaptionLabel5.Text = "背景色"
-        '
-        'CaptionLabel6
-        '
-        Me.CaptionLabel6.AutoSize = True
-        Me.CaptionLabel6.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel6.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel6.Location = New System.Drawing.Point(12, 94)
-        Me.CaptionLabel6.Name = "Label48"
-        Me.CaptionLabel6.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel6.TabIndex = 41
-        Me.CaptionLabel6.Text = "背景色"
-        '
-        'ActionButton3
-        '
-        Me.ActionButton3.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ActionButton3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ActionButton3.Location = New System.Drawing.Point(97, 46)
-        Me.ActionButton3.Name = "RadarBlipColorButton"
-        Me.ActionButton3.Size = New System.Drawing.Size(65, 32)
-        Me.ActionButton3.TabIndex = 40
-        Me.ActionButton3.Text = "選択"
-        Me.ActionButton3.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel7
-        '
-        Me.CaptionLabel7.AutoSize = True
-        Me.CaptionLabel7.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel7.Location = New System.Drawing.Point(168, 56)
-        Me.CaptionLabel7.Name = "RadarBlipColorLabel"
-        Me.CaptionLabel7.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel7.TabIndex = 39
-        Me.CaptionLabel7.Text = "背景色"
-        '
-        'CaptionLabel8
-        '
-        Me.CaptionLabel8.AutoSize = True
-        Me.CaptionLabel8.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel8.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel8.Location = New System.Drawing.Point(12, 56)
-        Me.CaptionLabel8.Name = "Label46"
-        Me.CaptionLabel8.Size = New System.Drawing.Size(41, 12)
-        Me.CaptionLabel8.TabIndex = 38
-        Me.CaptionLabel8.Text = "輝点色"
-        '
-        'OptionCheck1
-        '
-        Me.OptionCheck1.AutoSize = True
-        Me.OptionCheck1.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.OptionCheck1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.OptionCheck1.Location = New System.Drawing.Point(11, 23)
-        Me.OptionCheck1.Name = "RadarVisibleCheckBox"
-        Me.OptionCheck1.Size = New System.Drawing.Size(48, 16)
-        Me.OptionCheck1.TabIndex = 1
-        Me.OptionCheck1.Text = "表示"
-        Me.OptionCheck1.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel44
-        '
-        Me.CaptionLabel44.AutoSize = True
-        Me.CaptionLabel44.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel44.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel44.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel44.Location = New System.Drawing.Point(121, 116)
-        Me.CaptionLabel44.Name = "Label62"
-        Me.CaptionLabel44.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel44.TabIndex = 5
-        Me.CaptionLabel44.Text = "狭"
-        '
-        'ActionsGroup
-        '
-        Me.ActionsGroup.Controls.Add(Me.ImportButton)
-        Me.ActionsGroup.Controls.Add(Me.ImportLabel)
-        Me.ActionsGroup.Controls.Add(Me.ImportStatusLabel)
-        Me.ActionsGroup.Controls.Add(Me.PreserveCheckBox)
-        Me.ActionsGroup.ForeColor = System.Drawing.Color.Firebrick
-        Me.ActionsGroup.Location = New System.Drawing.Point(7, 1274)
-        Me.ActionsGroup.Name = "GroupBox8"
-        Me.ActionsGroup.Size = New System.Drawing.Size(359, 90)
-        Me.ActionsGroup.TabIndex = 27
-        Me.ActionsGroup.TabStop = False
-        Me.ActionsGroup.Text = "センターガイド"
-        '
-        'ImportButton
-        '
-        Me.ImportButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ImportButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ImportButton.Location = New System.Drawing.Point(97, 46)
-        Me.ImportButton.Name = "CenterGuideColorButton"
-        Me.ImportButton.Size = New System.Drawing.Size(65, 32)
-        Me.ImportButton.TabIndex = 40
-        Me.ImportButton.Text = "選択"
-        Me.ImportButton.UseVisualStyleBackColor = True
-        '
-        'ImportLabel
-        '
-        Me.ImportLabel.AutoSize = True
-        Me.ImportLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ImportLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ImportLabel.Location = New System.Drawing.Point(168, 56)
-        Me.ImportLabel.Name = "CenterGuideColorLabel"
-        Me.ImportLabel.Size = New System.Drawing.Size(41, 12)
-        Me.ImportLabel.TabIndex = 39
-        Me.ImportLabel.Text = "背景色"
-        '
-        'ImportStatusLabel
-        '
-        Me.ImportStatusLabel.AutoSize = True
-        Me.ImportStatusLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ImportStatusLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ImportStatusLabel.Location = New System.Drawing.Point(12, 56)
-        Me.ImportStatusLabel.Name = "Label44"
-        Me.ImportStatusLabel.Size = New System.Drawing.Size(17, 12)
-        Me.ImportStatusLabel.TabIndex = 38
-        Me.ImportStatusLabel.Text = "色"
-        '
-        'PreserveCheckBox
-        '
-        Me.PreserveCheckBox.AutoSize = True
-        Me.PreserveCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.PreserveCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.PreserveCheckBox.Location = New System.Drawing.Point(11, 23)
-        Me.PreserveCheckBox.Name = "CenterGuideVisibleCheckBox"
-        Me.PreserveCheckBox.Size = New System.Drawing.Size(48, 16)
-        Me.PreserveCheckBox.TabIndex = 1
-        Me.PreserveCheckBox.Text = "表示"
-        Me.PreserveCheckBox.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel45
-        '
-        Me.CaptionLabel45.AutoSize = True
-        Me.CaptionLabel45.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel45.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel45.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel45.Location = New System.Drawing.Point(121, 65)
-        Me.CaptionLabel45.Name = "Label60"
-        Me.CaptionLabel45.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel45.TabIndex = 5
-        Me.CaptionLabel45.Text = "狭"
-        '
-        'MarginGroup
-        '
-        Me.MarginGroup.Controls.Add(Me.OpenButton)
-        Me.MarginGroup.Controls.Add(Me.LanguageLabel)
-        Me.MarginGroup.Controls.Add(Me.ThemeLabel)
-        Me.MarginGroup.Controls.Add(Me.ThemeComboBox)
-        Me.MarginGroup.Controls.Add(Me.FontLabel)
-        Me.MarginGroup.Controls.Add(Me.FontButton)
-        Me.MarginGroup.Controls.Add(Me.ColorLabel)
-        Me.MarginGroup.Controls.Add(Me.ShadowLabel)
-        Me.MarginGroup.Controls.Add(Me.UndoButton)
-        Me.MarginGroup.Controls.Add(Me.HistoryLabel)
-        Me.MarginGroup.Controls.Add(Me.TimeoutLabel)
-        Me.MarginGroup.ForeColor = System.Drawing.Color.Firebrick
-        Me.MarginGroup.Location = New System.Drawing.Point(6, 1099)
-        Me.MarginGroup.Name = "GroupBox7"
-        Me.MarginGroup.Size = New System.Drawing.Size(358, 160)
-        Me.MarginGroup.TabIndex = 26
-        Me.MarginGroup.TabStop = False
-        Me.MarginGroup.Text = "テンキー枠"
-        '
-        'OpenButton
-        '
-        Me.OpenButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.OpenButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.OpenButton.Location = New System.Drawing.Point(93, 122)
-        Me.OpenButton.Name = "TenkeyGuideFontButton"
-        Me.OpenButton.Size = New System.Drawing.Size(65, 32)
-        Me.OpenButton.TabIndex = 48
-        Me.OpenButton.Text = "選択"
-        Me.OpenButton.UseVisualStyleBackColor = True
-        '
-        'LanguageLabel
-        '
-        Me.LanguageLabel.AutoSize = True
-        Me.LanguageLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LanguageLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LanguageLabel.Location = New System.Drawing.Point(164, 132)
-        Me.LanguageLabel.Name = "TenkeyGuideFontLabel"
-        Me.LanguageLabel.Size = New System.Drawing.Size(41, 12)
-        Me.LanguageLabel.TabIndex = 47
-        Me.LanguageLabel.Text = "背景色"
-        '
-        'ThemeLabel
-        '
-        Me.ThemeLabel.AutoSize = True
-        Me.ThemeLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ThemeLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ThemeLabel.Location = New System.Drawing.Point(8, 132)
-        Me.ThemeLabel.Name = "Label42"
-        Me.ThemeLabel.Size = New System.Drawing.Size(38, 12)
-        Me.ThemeLabel.TabIndex = 46
-        Me.ThemeLabel.Text = "フォント"
-        '
-        'ThemeComboBox
-        '
-        Me.ThemeComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ThemeComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ThemeComboBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ThemeComboBox.FormattingEnabled = True
-        Me.ThemeComboBox.Location = New System.Drawing.Point(93, 96)
-        Me.ThemeComboBox.Name = "TenkeyGuideTypeComboBox"
-        Me.ThemeComboBox.Size = New System.Drawing.Size(133, 20)
-        Me.ThemeComboBox.TabIndex = 45
-        '
-        'FontLabel
-        '
-        Me.FontLabel.AutoSize = True
-        Me.FontLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.FontLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.FontLabel.Location = New System.Drawing.Point(10, 100)
-        Me.FontLabel.Name = "Label40"
-        Me.FontLabel.Size = New System.Drawing.Size(81, 12)
-        Me.FontLabel.TabIndex = 44
-        Me.FontLabel.Text = "ガイド文字形式"
-        '
-        'FontButton
-        '
-        Me.FontButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.FontButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.FontButton.Location = New System.Drawing.Point(93, 58)
-        Me.FontButton.Name = "TenkeyEvenNumberColorButton"
-        Me.FontButton.Size = New System.Drawing.Size(65, 32)
-        Me.FontButton.TabIndex = 43
-        Me.FontButton.Text = "選択"
-        Me.FontButton.UseVisualStyleBackColor = True
-        '
-        'ColorLabel
-        '
-        Me.ColorLabel.AutoSize = True
-        Me.ColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ColorLabel.Location = New System.Drawing.Point(164, 68)
-        Me.ColorLabel.Name = "TenkeyEvenNumberColorLabel"
-        Me.ColorLabel.Size = New System.Drawing.Size(41, 12)
-        Me.ColorLabel.TabIndex = 42
-        Me.ColorLabel.Text = "背景色"
-        '
-        'ShadowLabel
-        '
-        Me.ShadowLabel.AutoSize = True
-        Me.ShadowLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ShadowLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ShadowLabel.Location = New System.Drawing.Point(8, 68)
-        Me.ShadowLabel.Name = "Label39"
-        Me.ShadowLabel.Size = New System.Drawing.Size(41, 12)
-        Me.ShadowLabel.TabIndex = 41
-        Me.ShadowLabel.Text = "偶数色"
-        '
-        'UndoButton
-        '
-        Me.UndoButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.UndoButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.UndoButton.Location = New System.Drawing.Point(93, 20)
-        Me.UndoButton.Name = "TenkeyOddNumberColorButton"
-        Me.UndoButton.Size = New System.Drawing.Size(65, 32)
-        Me.UndoButton.TabIndex = 40
-        Me.UndoButton.Text = "選択"
-        Me.UndoButton.UseVisualStyleBackColor = True
-        '
-        'HistoryLabel
-        '
-        Me.HistoryLabel.AutoSize = True
-        Me.HistoryLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.HistoryLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.HistoryLabel.Location = New System.Drawing.Point(164, 30)
-        Me.HistoryLabel.Name = "TenkeyOddNumberColorLabel"
-        Me.HistoryLabel.Size = New System.Drawing.Size(41, 12)
-        Me.HistoryLabel.TabIndex = 39
-        Me.HistoryLabel.Text = "背景色"
-        '
-        'TimeoutLabel
-        '
-        Me.TimeoutLabel.AutoSize = True
-        Me.TimeoutLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.TimeoutLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.TimeoutLabel.Location = New System.Drawing.Point(8, 30)
-        Me.TimeoutLabel.Name = "Label37"
-        Me.TimeoutLabel.Size = New System.Drawing.Size(41, 12)
-        Me.TimeoutLabel.TabIndex = 38
-        Me.TimeoutLabel.Text = "奇数色"
-        '
-        'TimeoutGroup
-        '
-        Me.TimeoutGroup.Controls.Add(Me.LayoutComboBox)
-        Me.TimeoutGroup.Controls.Add(Me.LayoutLabel)
-        Me.TimeoutGroup.Controls.Add(Me.RefreshButton)
-        Me.TimeoutGroup.Controls.Add(Me.RateLabel)
-        Me.TimeoutGroup.Controls.Add(Me.UnitLabel)
-        Me.TimeoutGroup.Controls.Add(Me.ExportButton)
-        Me.TimeoutGroup.Controls.Add(Me.ExportLabel)
-        Me.TimeoutGroup.Controls.Add(Me.ExportPathLabel)
-        Me.TimeoutGroup.Controls.Add(Me.ConfirmCheckBox)
-        Me.TimeoutGroup.ForeColor = System.Drawing.Color.Firebrick
-        Me.TimeoutGroup.Location = New System.Drawing.Point(4, 922)
-        Me.TimeoutGroup.Name = "GroupBox6"
-        Me.TimeoutGroup.Size = New System.Drawing.Size(360, 163)
-        Me.TimeoutGroup.TabIndex = 25
-        Me.TimeoutGroup.TabStop = False
-        Me.TimeoutGroup.Text = "レイヤータイトル"
-        '
-        'LayoutComboBox
-        '
-        Me.LayoutComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.LayoutComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LayoutComboBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LayoutComboBox.FormattingEnabled = True
-        Me.LayoutComboBox.Location = New System.Drawing.Point(95, 130)
-        Me.LayoutComboBox.Name = "LayerTitleDirectionComboBox"
-        Me.LayoutComboBox.Size = New System.Drawing.Size(133, 20)
-        Me.LayoutComboBox.TabIndex = 39
-        '
-        'LayoutLabel
-        '
-        Me.LayoutLabel.AutoSize = True
-        Me.LayoutLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LayoutLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LayoutLabel.Location = New System.Drawing.Point(12, 134)
-        Me.LayoutLabel.Name = "Label31"
-        Me.LayoutLabel.Size = New System.Drawing.Size(53, 12)
-        Me.LayoutLabel.TabIndex = 38
-        Me.LayoutLabel.Text = "表示位置"
-        '
-        'RefreshButton
-        '
-        Me.RefreshButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.RefreshButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.RefreshButton.Location = New System.Drawing.Point(95, 92)
-        Me.RefreshButton.Name = "LayerTitleForeColorButton"
-        Me.RefreshButton.Size = New System.Drawing.Size(65, 32)
-        Me.RefreshButton.TabIndex = 37
-        Me.RefreshButton.Text = "選択"
-        Me.RefreshButton.UseVisualStyleBackColor = True
-        '
-        'RateLabel
-        '
-        Me.RateLabel.AutoSize = True
-        Me.RateLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.RateLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.RateLabel.Location = New System.Drawing.Point(166, 102)
-        Me.RateLabel.Name = "LayerTitleForeColorLabel"
-        Me.RateLabel.Size = New System.Drawing.Size(41, 12)
-        Me.RateLabel.TabIndex = 36
-        Me.RateLabel.Text = "背景色"
-        '
-        'UnitLabel
-        '
-        Me.UnitLabel.AutoSize = True
-        Me.UnitLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.UnitLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.UnitLabel.Location = New System.Drawing.Point(10, 102)
-        Me.UnitLabel.Name = "Label34"
-        Me.UnitLabel.Size = New System.Drawing.Size(41, 12)
-        Me.UnitLabel.TabIndex = 35
-        Me.UnitLabel.Text = "前景色"
-        '
-        'ExportButton
-        '
-        Me.ExportButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ExportButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ExportButton.Location = New System.Drawing.Point(95, 54)
-        Me.ExportButton.Name = "LayerTitleFontButton"
-        Me.ExportButton.Size = New System.Drawing.Size(65, 32)
-        Me.ExportButton.TabIndex = 34
-        Me.ExportButton.Text = "選択"
-        Me.ExportButton.UseVisualStyleBackColor = True
-        '
-        'ExportLabel
-        '
-        Me.ExportLabel.AutoSize = True
-        Me.ExportLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ExportLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ExportLabel.Location = New System.Drawing.Point(166, 64)
-        Me.ExportLabel.Name = "LayerTitleFontLabel"
-        Me.ExportLabel.Size = New System.Drawing.Size(41, 12)
-        Me.ExportLabel.TabIndex = 33
-        Me.ExportLabel.Text = "背景色"
-        '
-        'ExportPathLabel
-        '
-        Me.ExportPathLabel.AutoSize = True
-        Me.ExportPathLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ExportPathLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ExportPathLabel.Location = New System.Drawing.Point(10, 64)
-        Me.ExportPathLabel.Name = "Label36"
-        Me.ExportPathLabel.Size = New System.Drawing.Size(38, 12)
-        Me.ExportPathLabel.TabIndex = 32
-        Me.ExportPathLabel.Text = "フォント"
-        '
-        'ConfirmCheckBox
-        '
-        Me.ConfirmCheckBox.AutoSize = True
-        Me.ConfirmCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ConfirmCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ConfirmCheckBox.Location = New System.Drawing.Point(11, 27)
-        Me.ConfirmCheckBox.Name = "LayerTitleVisibleCheckBox"
-        Me.ConfirmCheckBox.Size = New System.Drawing.Size(48, 16)
-        Me.ConfirmCheckBox.TabIndex = 0
-        Me.ConfirmCheckBox.Text = "表示"
-        Me.ConfirmCheckBox.UseVisualStyleBackColor = True
-        '
-        'BorderGroup
-        '
-        Me.BorderGroup.Controls.Add(Me.EncodingComboBox)
-        Me.BorderGroup.Controls.Add(Me.EncodingLabel)
-        Me.BorderGroup.Controls.Add(Me.HelpButton)
-        Me.BorderGroup.Controls.Add(Me.VersionLabel)
-        Me.BorderGroup.Controls.Add(Me.BuildLabel)
-        Me.BorderGroup.Controls.Add(Me.CloseButton)
-        Me.BorderGroup.Controls.Add(Me.CopyrightLabel)
-        Me.BorderGroup.Controls.Add(Me.AuthorLabel)
-        Me.BorderGroup.Controls.Add(Me.PrintButton)
-        Me.BorderGroup.Controls.Add(Me.PrintLabel)
-        Me.BorderGroup.Controls.Add(Me.PrintStatusLabel)
-        Me.BorderGroup.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BorderGroup.ForeColor = System.Drawing.Color.Firebrick
-        Me.BorderGroup.Location = New System.Drawing.Point(0, 747)
-        Me.BorderGroup.Name = "GroupBox5"
-        Me.BorderGroup.Size = New System.Drawing.Size(361, 170)
-        Me.BorderGroup.TabIndex = 24
-        Me.BorderGroup.TabStop = False
-        Me.BorderGroup.Text = "ツールチップ"
-        '
-        'EncodingComboBox
-        '
-        Me.EncodingComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.EncodingComboBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.EncodingComboBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.EncodingComboBox.FormattingEnabled = True
-        Me.EncodingComboBox.Location = New System.Drawing.Point(96, 135)
-        Me.EncodingComboBox.Name = "CaptionDefaultKindComboBox"
-        Me.EncodingComboBox.Size = New System.Drawing.Size(133, 20)
-        Me.EncodingComboBox.TabIndex = 33
-        '
-        'EncodingLabel
-        '
-        Me.EncodingLabel.AutoSize = True
-        Me.EncodingLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.EncodingLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.EncodingLabel.Location = New System.Drawing.Point(13, 139)
-        Me.EncodingLabel.Name = "Label30"
-        Me.EncodingLabel.Size = New System.Drawing.Size(53, 12)
-        Me.EncodingLabel.TabIndex = 32
-        Me.EncodingLabel.Text = "表示形式"
-        '
-        'HelpButton
-        '
-        Me.HelpButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.HelpButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.HelpButton.Location = New System.Drawing.Point(96, 97)
-        Me.HelpButton.Name = "CaptionForeColorButton"
-        Me.HelpButton.Size = New System.Drawing.Size(65, 32)
-        Me.HelpButton.TabIndex = 31
-        Me.HelpButton.Text = "選択"
-        Me.HelpButton.UseVisualStyleBackColor = True
-        '
-        'VersionLabel
-        '
-        Me.VersionLabel.AutoSize = True
-        Me.VersionLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.VersionLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.VersionLabel.Location = New System.Drawing.Point(167, 107)
-        Me.VersionLabel.Name = "CaptionForeColorLabel"
-        Me.VersionLabel.Size = New System.Drawing.Size(41, 12)
-        Me.VersionLabel.TabIndex = 30
-        Me.VersionLabel.Text = "背景色"
-        '
-        'BuildLabel
-        '
-        Me.BuildLabel.AutoSize = True
-        Me.BuildLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BuildLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.BuildLabel.Location = New System.Drawing.Point(11, 107)
-        Me.BuildLabel.Name = "Label29"
-        Me.BuildLabel.Size = New System.Drawing.Size(41, 12)
-        Me.BuildLabel.TabIndex = 29
-        Me.BuildLabel.Text = "前景色"
-        '
-        'CloseButton
-        '
-        Me.CloseButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CloseButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CloseButton.Location = New System.Drawing.Point(96, 59)
-        Me.CloseButton.Name = "CaptionBackColorButton"
-        Me.CloseButton.Size = New System.Drawing.Size(65, 32)
-        Me.CloseButton.TabIndex = 28
-        Me.CloseButton.Text = "選択"
-        Me.CloseButton.UseVisualStyleBackColor = True
-        '
-        'CopyrightLabel
-        '
-        Me.CopyrightLabel.AutoSize = True
-        Me.CopyrightLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CopyrightLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CopyrightLabel.Location = New System.Drawing.Point(167, 69)
-        Me.CopyrightLabel.Name = "CaptionBackColorLabel"
-        Me.CopyrightLabel.Size = New System.Drawing.Size(41, 12)
-        Me.CopyrightLabel.TabIndex = 27
-        Me.CopyrightLabel.Text = "背景色"
-        '
-        'AuthorLabel
-        '
-        Me.AuthorLabel.AutoSize = True
-        Me.AuthorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.AuthorLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.AuthorLabel.Location = New System.Drawing.Point(11, 69)
-        Me.AuthorLabel.Name = "Label27"
-        Me.AuthorLabel.Size = New System.Drawing.Size(41, 12)
-        Me.AuthorLabel.TabIndex = 26
-        Me.AuthorLabel.Text = "背景色"
-        '
-        'PrintButton
-        '
-        Me.PrintButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.PrintButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.PrintButton.Location = New System.Drawing.Point(96, 21)
-        Me.PrintButton.Name = "CaptionFontButton"
-        Me.PrintButton.Size = New System.Drawing.Size(65, 32)
-        Me.PrintButton.TabIndex = 25
-        Me.PrintButton.Text = "選択"
-        Me.PrintButton.UseVisualStyleBackColor = True
-        '
-        'PrintLabel
-        '
-        Me.PrintLabel.AutoSize = True
-        Me.PrintLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.PrintLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.PrintLabel.Location = New System.Drawing.Point(167, 31)
-        Me.PrintLabel.Name = "CaptionFontLabel"
-        Me.PrintLabel.Size = New System.Drawing.Size(41, 12)
-        Me.PrintLabel.TabIndex = 24
-        Me.PrintLabel.Text = "背景色"
-        '
-        'PrintStatusLabel
-        '
-        Me.PrintStatusLabel.AutoSize = True
-        Me.PrintStatusLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.PrintStatusLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.PrintStatusLabel.Location = New System.Drawing.Point(11, 31)
-        Me.PrintStatusLabel.Name = "Label25"
-        Me.PrintStatusLabel.Size = New System.Drawing.Size(38, 12)
-        Me.PrintStatusLabel.TabIndex = 23
-        Me.PrintStatusLabel.Text = "フォント"
-        '
-        'ColorGroup
-        '
-        Me.ColorGroup.Controls.Add(Me.BrowseButton)
-        Me.ColorGroup.Controls.Add(Me.PathLabel)
-        Me.ColorGroup.Controls.Add(Me.SizeLabel)
-        Me.ColorGroup.Controls.Add(Me.AutoSizeCheckBox)
-        Me.ColorGroup.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ColorGroup.ForeColor = System.Drawing.Color.Firebrick
-        Me.ColorGroup.Location = New System.Drawing.Point(0, 643)
-        Me.ColorGroup.Name = "GroupBox4"
-        Me.ColorGroup.Size = New System.Drawing.Size(361, 98)
-        Me.ColorGroup.TabIndex = 23
-        Me.ColorGroup.TabStop = False
-        Me.ColorGroup.Text = "グリッド"
-        '
-        'BrowseButton
-        '
-        Me.BrowseButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BrowseButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.BrowseButton.Location = New System.Drawing.Point(94, 51)
-        Me.BrowseButton.Name = "GridColorButton"
-        Me.BrowseButton.Size = New System.Drawing.Size(65, 32)
-        Me.BrowseButton.TabIndex = 22
-        Me.BrowseButton.Text = "選択"
-        Me.BrowseButton.UseVisualStyleBackColor = True
-        '
-        'PathLabel
-        '
-        Me.PathLabel.AutoSize = True
-        Me.PathLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.PathLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.PathLabel.Location = New System.Drawing.Point(165, 61)
-        Me.PathLabel.Name = "GridColorLabel"
-        Me.PathLabel.Size = New System.Drawing.Size(41, 12)
-        Me.PathLabel.TabIndex = 21
-        Me.PathLabel.Text = "背景色"
-        '
-        'SizeLabel
-        '
-        Me.SizeLabel.AutoSize = True
-        Me.SizeLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.SizeLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.SizeLabel.Location = New System.Drawing.Point(9, 61)
-        Me.SizeLabel.Name = "Label23"
-        Me.SizeLabel.Size = New System.Drawing.Size(61, 12)
-        Me.SizeLabel.TabIndex = 20
-        Me.SizeLabel.Text = "グリッド線色"
-        '
-        'AutoSizeCheckBox
-        '
-        Me.AutoSizeCheckBox.AutoSize = True
-        Me.AutoSizeCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.AutoSizeCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.AutoSizeCheckBox.Location = New System.Drawing.Point(11, 27)
-        Me.AutoSizeCheckBox.Name = "GridVisibleCheckBox"
-        Me.AutoSizeCheckBox.Size = New System.Drawing.Size(48, 16)
-        Me.AutoSizeCheckBox.TabIndex = 0
-        Me.AutoSizeCheckBox.Text = "表示"
-        Me.AutoSizeCheckBox.UseVisualStyleBackColor = True
-        '
-        'SaveButton
-        '
-        Me.SaveButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.SaveButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.SaveButton.Location = New System.Drawing.Point(101, 405)
-        Me.SaveButton.Name = "SelectedRectColor2Button"
-        Me.SaveButton.Size = New System.Drawing.Size(65, 32)
-        Me.SaveButton.TabIndex = 22
-        Me.SaveButton.Text = "選択"
-        Me.SaveButton.UseVisualStyleBackColor = True
-        '
-        'ModeLabel
-        '
-        Me.ModeLabel.AutoSize = True
-        Me.ModeLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ModeLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ModeLabel.Location = New System.Drawing.Point(172, 415)
-        Me.ModeLabel.Name = "SelectedRectColor2Label"
-        Me.ModeLabel.Size = New System.Drawing.Size(41, 12)
-        Me.ModeLabel.TabIndex = 21
-        Me.ModeLabel.Text = "背景色"
-        '
-        'ModeValueLabel
-        '
-        Me.ModeValueLabel.AutoSize = True
-        Me.ModeValueLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ModeValueLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ModeValueLabel.Location = New System.Drawing.Point(5, 415)
-        Me.ModeValueLabel.Name = "Label19"
-        Me.ModeValueLabel.Size = New System.Drawing.Size(80, 12)
-        Me.ModeValueLabel.TabIndex = 20
-        Me.ModeValueLabel.Text = "選択時色その２"
-        '
-        'CancelButton
-        '
-        Me.CancelButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CancelButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CancelButton.Location = New System.Drawing.Point(101, 367)
-        Me.CancelButton.Name = "SelectedRectColor1Button"
-        Me.CancelButton.Size = New System.Drawing.Size(65, 32)
-        Me.CancelButton.TabIndex = 19
-        Me.CancelButton.Text = "選択"
-        Me.CancelButton.UseVisualStyleBackColor = True
-        '
-        'PreviewLabel
-        '
-        Me.PreviewLabel.AutoSize = True
-        Me.PreviewLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.PreviewLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.PreviewLabel.Location = New System.Drawing.Point(172, 377)
-        Me.PreviewLabel.Name = "SelectedRectColor1Label"
-        Me.PreviewLabel.Size = New System.Drawing.Size(41, 12)
-        Me.PreviewLabel.TabIndex = 18
-        Me.PreviewLabel.Text = "背景色"
-        '
-        'PreviewUpDown
-        '
-        Me.PreviewUpDown.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.PreviewUpDown.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.PreviewUpDown.Location = New System.Drawing.Point(101, 27)
-        Me.PreviewUpDown.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
-        Me.PreviewUpDown.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.PreviewUpDown.Name = "TipSizePixelTextBox"
-        Me.PreviewUpDown.Size = New System.Drawing.Size(37, 19)
-        Me.PreviewUpDown.TabIndex = 17
-        Me.PreviewUpDown.Value = New Decimal(New Integer() {64, 0, 0, 0})
-        '
-        'QualityUpDown
-        '
-        Me.QualityUpDown.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.QualityUpDown.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.QualityUpDown.Location = New System.Drawing.Point(151, 452)
-        Me.QualityUpDown.Maximum = New Decimal(New Integer() {2048, 0, 0, 0})
-        Me.QualityUpDown.Minimum = New Decimal(New Integer() {256, 0, 0, 0})
-        Me.QualityUpDown.Name = "BitmapThumbnailMaxSizeTextbox"
-        Me.QualityUpDown.Size = New System.Drawing.Size(51, 19)
-        Me.QualityUpDown.TabIndex = 17
-        Me.QualityUpDown.Value = New Decimal(New Integer() {256, 0, 0, 0})
-        '
-        'CountUpDown
-        '
-        Me.CountUpDown.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CountUpDown.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CountUpDown.Location = New System.Drawing.Point(101, 338)
-        Me.CountUpDown.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
-        Me.CountUpDown.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.CountUpDown.Name = "RenderingDepthTextbox"
-        Me.CountUpDown.Size = New System.Drawing.Size(37, 19)
-        Me.CountUpDown.TabIndex = 17
-        Me.CountUpDown.Value = New Decimal(New Integer() {1, 0, 0, 0})
-        '
-        'FormatLabel
-        '
-        Me.FormatLabel.AutoSize = True
-        Me.FormatLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.FormatLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.FormatLabel.Location = New System.Drawing.Point(5, 377)
-        Me.FormatLabel.Name = "Label16"
-        Me.FormatLabel.Size = New System.Drawing.Size(80, 12)
-        Me.FormatLabel.TabIndex = 16
-        Me.FormatLabel.Text = "選択時色その１"
-        '
-        'BorderLabel
-        '
-        Me.BorderLabel.AutoSize = True
-        Me.BorderLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BorderLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.BorderLabel.Location = New System.Drawing.Point(5, 454)
-        Me.BorderLabel.Name = "Label21"
-        Me.BorderLabel.Size = New System.Drawing.Size(131, 12)
-        Me.BorderLabel.TabIndex = 16
-        Me.BorderLabel.Text = "サムネイル画像最大サイズ"
-        '
-        'QualityLabel
-        '
-        Me.QualityLabel.AutoSize = True
-        Me.QualityLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.QualityLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.QualityLabel.Location = New System.Drawing.Point(3, 29)
-        Me.QualityLabel.Name = "Label20"
-        Me.QualityLabel.Size = New System.Drawing.Size(83, 12)
-        Me.QualityLabel.TabIndex = 16
-        Me.QualityLabel.Text = "基準チップサイズ"
-        '
-        'CountLabel
-        '
-        Me.CountLabel.AutoSize = True
-        Me.CountLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CountLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CountLabel.Location = New System.Drawing.Point(5, 340)
-        Me.CountLabel.Name = "Label15"
-        Me.CountLabel.Size = New System.Drawing.Size(65, 12)
-        Me.CountLabel.TabIndex = 16
-        Me.CountLabel.Text = "描画階層数"
-        '
-        'LimitLabel
-        '
-        Me.LimitLabel.AutoSize = True
-        Me.LimitLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LimitLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LimitLabel.Location = New System.Drawing.Point(3, 302)
-        Me.LimitLabel.Name = "Label14"
-        Me.LimitLabel.Size = New System.Drawing.Size(54, 12)
-        Me.LimitLabel.TabIndex = 15
-        Me.LimitLabel.Text = "フォグ深度"
-        '
-        'LimitTrackBar
-        '
-        Me.LimitTrackBar.Location = New System.Drawing.Point(138, 287)
-        Me.LimitTrackBar.Maximum = 63
-        Me.LimitTrackBar.Name = "FogDensityBar"
-        Me.LimitTrackBar.Size = New System.Drawing.Size(222, 45)
-        Me.LimitTrackBar.TabIndex = 14
-        Me.LimitTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.LimitTrackBar.Value = 15
-        '
-        'ScaleLabel
-        '
-        Me.ScaleLabel.AutoSize = True
-        Me.ScaleLabel.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ScaleLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ScaleLabel.Location = New System.Drawing.Point(3, 251)
-        Me.ScaleLabel.Name = "Label13"
-        Me.ScaleLabel.Size = New System.Drawing.Size(86, 11)
-        Me.ScaleLabel.TabIndex = 13
-        Me.ScaleLabel.Text = "パース中心縦位置"
-        '
-        'ScaleTrackBar
-        '
-        Me.ScaleTrackBar.Location = New System.Drawing.Point(138, 236)
-        Me.ScaleTrackBar.Maximum = 19
-        Me.ScaleTrackBar.Minimum = 1
-        Me.ScaleTrackBar.Name = "PerspectiveYRatioBar"
-        Me.ScaleTrackBar.Size = New System.Drawing.Size(222, 45)
-        Me.ScaleTrackBar.TabIndex = 12
-        Me.ScaleTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.ScaleTrackBar.Value = 10
-        '
-        'OffsetLabel
-        '
-        Me.OffsetLabel.AutoSize = True
-        Me.OffsetLabel.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.OffsetLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.OffsetLabel.Location = New System.Drawing.Point(3, 210)
-        Me.OffsetLabel.Name = "Label12"
-        Me.OffsetLabel.Size = New System.Drawing.Size(86, 11)
-        Me.OffsetLabel.TabIndex = 11
-        Me.OffsetLabel.Text = "パース中心横位置"
-        '
-        'OffsetTrackBar
-        '
-        Me.OffsetTrackBar.Location = New System.Drawing.Point(138, 195)
-        Me.OffsetTrackBar.Maximum = 19
-        Me.OffsetTrackBar.Minimum = 1
-        Me.OffsetTrackBar.Name = "PerspectiveXRatioBar"
-        Me.OffsetTrackBar.Size = New System.Drawing.Size(222, 45)
-        Me.OffsetTrackBar.TabIndex = 10
-        Me.OffsetTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.OffsetTrackBar.Value = 10
-        '
-        'GainLabel
-        '
-        Me.GainLabel.AutoSize = True
-        Me.GainLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.GainLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.GainLabel.Location = New System.Drawing.Point(3, 170)
-        Me.GainLabel.Name = "Label11"
-        Me.GainLabel.Size = New System.Drawing.Size(58, 12)
-        Me.GainLabel.TabIndex = 9
-        Me.GainLabel.Text = "パース強度"
-        '
-        'GainTrackBar
-        '
-        Me.GainTrackBar.Location = New System.Drawing.Point(138, 155)
-        Me.GainTrackBar.Maximum = 40
-        Me.GainTrackBar.Minimum = 1
-        Me.GainTrackBar.Name = "PerspectivePowerBar"
-        Me.GainTrackBar.Size = New System.Drawing.Size(222, 45)
-        Me.GainTrackBar.TabIndex = 8
-        Me.GainTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.GainTrackBar.Value = 5
-        '
-        'TintLabel
-        '
-        Me.TintLabel.AutoSize = True
-        Me.TintLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.TintLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.TintLabel.Location = New System.Drawing.Point(3, 66)
-        Me.TintLabel.Name = "Label10"
-        Me.TintLabel.Size = New System.Drawing.Size(54, 12)
-        Me.TintLabel.TabIndex = 7
-        Me.TintLabel.Text = "チップ間隔"
-        '
-        'TintTrackBar
-        '
-        Me.TintTrackBar.Location = New System.Drawing.Point(138, 51)
-        Me.TintTrackBar.Maximum = 50
-        Me.TintTrackBar.Name = "IconMerginPixelBar"
-        Me.TintTrackBar.Size = New System.Drawing.Size(223, 45)
-        Me.TintTrackBar.TabIndex = 6
-        Me.TintTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.TintTrackBar.Value = 5
-        '
-        'WidthLabel
-        '
-        Me.WidthLabel.AutoSize = True
-        Me.WidthLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.WidthLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.WidthLabel.Location = New System.Drawing.Point(4, 117)
-        Me.WidthLabel.Name = "Label9"
-        Me.WidthLabel.Size = New System.Drawing.Size(62, 12)
-        Me.WidthLabel.TabIndex = 5
-        Me.WidthLabel.Text = "奥行き間隔"
-        '
-        'WidthTrackBar
-        '
-        Me.WidthTrackBar.Location = New System.Drawing.Point(138, 102)
-        Me.WidthTrackBar.Maximum = 30
-        Me.WidthTrackBar.Minimum = 1
-        Me.WidthTrackBar.Name = "TipSpanZBar"
-        Me.WidthTrackBar.Size = New System.Drawing.Size(223, 45)
-        Me.WidthTrackBar.TabIndex = 4
-        Me.WidthTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.WidthTrackBar.Value = 10
-        '
-        'DetailsGroup
-        '
-        Me.DetailsGroup.Controls.Add(Me.CaptionLabel26)
-        Me.DetailsGroup.Controls.Add(Me.CaptionLabel27)
-        Me.DetailsGroup.Controls.Add(Me.CaptionLabel28)
-        Me.DetailsGroup.Controls.Add(Me.NameTextBox)
-        Me.DetailsGroup.Controls.Add(Me.ResetButton)
-        Me.DetailsGroup.Controls.Add(Me.ApplyButton)
-        Me.DetailsGroup.Controls.Add(Me.TitleLabel)
-        Me.DetailsGroup.Controls.Add(Me.SubtitleLabel)
-        Me.DetailsGroup.Controls.Add(Me.StatusLabel)
-        Me.DetailsGroup.Controls.Add(Me.EnableCheckBox)
-        Me.DetailsGroup.Controls.Add(Me.CaptionLabel46)
-        Me.DetailsGroup.Controls.Add(Me.CaptionLabel47)
-        Me.DetailsGroup.Controls.Add(Me.CaptionLabel48)
-        Me.DetailsGroup.Controls.Add(Me.CaptionLabel49)
-        Me.DetailsGroup.Controls.Add(Me.HintLabel)
-        Me.DetailsGroup.Controls.Add(Me.CaptionLabel50)
-        Me.DetailsGroup.Controls.Add(Me.CaptionLabel51)
-        Me.DetailsGroup.Controls.Add(Me.NoteLabel)
-        Me.DetailsGroup.Controls.Add(Me.ValueLabel)
-        Me.DetailsGroup.Controls.Add(Me.VolumeTrackBar)
-        Me.DetailsGroup.Controls.Add(Me.BrightnessTrackBar)
-        Me.DetailsGroup.Controls.Add(Me.ContrastTrackBar)
-        Me.DetailsGroup.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.DetailsGroup.ForeColor = System.Drawing.Color.Firebrick
-        Me.DetailsGroup.Location = New System.Drawing.Point(7, 308)
-        Me.DetailsGroup.Name = "GroupBox2"
-        Me.DetailsGroup.Size = New System.Drawing.Size(375, 256)
-        Me.DetailsGroup.TabIndex = 1
-        Me.DetailsGroup.TabStop = False
-        Me.DetailsGroup.Text = "ランチャーデザイン"
-        '
-        'CaptionLabel26
-        '
-        Me.CaptionLabel26.AutoSize = True
-        Me.CaptionLabel26.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel26.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel26.Location = New System.Drawing.Point(93, 113)
-        Me.CaptionLabel26.Name = "BackGroundOpacityLabel"
-        Me.CaptionLabel26.Size = New System.Drawing.Size(34, 15)
-        Me.CaptionLabel26.TabIndex = 8
-        Me.CaptionLabel26.Text = "1.00"
+        Me.CaptionLabel30.Location = New System.Drawing.Point(13, 139)
+        Me.CaptionLabel30.Name = "Label30"
+        Me.CaptionLabel30.Size = New System.Drawing.Size(53, 12)
+        Me.CaptionLabel30.TabIndex = 32
+        Me.CaptionLabel30.Text = "表示形式"
+        '
+        'CaptionForeColorButton
+        '
+        Me.CaptionForeColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionForeColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CaptionForeColorButton.Location = New System.Drawing.Point(96, 97)
+        Me.CaptionForeColorButton.Name = "CaptionForeColorButton"
+        Me.CaptionForeColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.CaptionForeColorButton.TabIndex = 31
+        Me.CaptionForeColorButton.Text = "選択"
+        Me.CaptionForeColorButton.UseVisualStyleBackColor = True
+        '
+        'CaptionForeColorLabel
+        '
+        Me.CaptionForeColorLabel.AutoSize = True
+        Me.CaptionForeColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionForeColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CaptionForeColorLabel.Location = New System.Drawing.Point(167, 107)
+        Me.CaptionForeColorLabel.Name = "CaptionForeColorLabel"
+        Me.CaptionForeColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.CaptionForeColorLabel.TabIndex = 30
+        Me.CaptionForeColorLabel.Text = "背景色"
+        '
+        'CaptionLabel29
+        '
+        Me.CaptionLabel29.AutoSize = True
+        Me.CaptionLabel29.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionLabel29.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CaptionLabel29.Location = New System.Drawing.Point(11, 107)
+        Me.CaptionLabel29.Name = "Label29"
+        Me.CaptionLabel29.Size = New System.Drawing.Size(41, 12)
+        Me.CaptionLabel29.TabIndex = 29
+        Me.CaptionLabel29.Text = "前景色"
+        '
+        'CaptionBackColorButton
+        '
+        Me.CaptionBackColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionBackColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CaptionBackColorButton.Location = New System.Drawing.Point(96, 59)
+        Me.CaptionBackColorButton.Name = "CaptionBackColorButton"
+        Me.CaptionBackColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.CaptionBackColorButton.TabIndex = 28
+        Me.CaptionBackColorButton.Text = "選択"
+        Me.CaptionBackColorButton.UseVisualStyleBackColor = True
+        '
+        'CaptionBackColorLabel
+        '
+        Me.CaptionBackColorLabel.AutoSize = True
+        Me.CaptionBackColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionBackColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CaptionBackColorLabel.Location = New System.Drawing.Point(167, 69)
+        Me.CaptionBackColorLabel.Name = "CaptionBackColorLabel"
+        Me.CaptionBackColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.CaptionBackColorLabel.TabIndex = 27
+        Me.CaptionBackColorLabel.Text = "背景色"
         '
         'CaptionLabel27
         '
         Me.CaptionLabel27.AutoSize = True
-        Me.CaptionLabel27.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionLabel27.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.CaptionLabel27.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel27.Location = New System.Drawing.Point(101, 72)
-        Me.CaptionLabel27.Name = "BackGroundSizeYLabel"
-        Me.CaptionLabel27.Size = New System.Drawing.Size(26, 15)
-        Me.CaptionLabel27.TabIndex = 7
-        Me.CaptionLabel27.Text = "1.0"
+        Me.CaptionLabel27.Location = New System.Drawing.Point(11, 69)
+        Me.CaptionLabel27.Name = "Label27"
+        Me.CaptionLabel27.Size = New System.Drawing.Size(41, 12)
+        Me.CaptionLabel27.TabIndex = 26
+        Me.CaptionLabel27.Text = "背景色"
         '
-        'CaptionLabel28
+        'CaptionFontButton
         '
-        Me.CaptionLabel28.AutoSize = True
-        Me.CaptionLabel28.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel28.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel28.Location = New System.Drawing.Point(102, 30)
-        Me.CaptionLabel28.Name = "BackGroundSizeXLabel"
-        Me.CaptionLabel28.Size = New System.Drawing.Size(26, 15)
-        Me.CaptionLabel28.TabIndex = 6
-        Me.CaptionLabel28.Text = "1.0"
+        Me.CaptionFontButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionFontButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CaptionFontButton.Location = New System.Drawing.Point(96, 21)
+        Me.CaptionFontButton.Name = "CaptionFontButton"
+        Me.CaptionFontButton.Size = New System.Drawing.Size(65, 32)
+        Me.CaptionFontButton.TabIndex = 25
+        Me.CaptionFontButton.Text = "選択"
+        Me.CaptionFontButton.UseVisualStyleBackColor = True
         '
-        'NameTextBox
+        'CaptionFontLabel
         '
-        Me.NameTextBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.NameTextBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.NameTextBox.Location = New System.Drawing.Point(62, 218)
-        Me.NameTextBox.Name = "BackGroundPictureFileNameTextBox"
-        Me.NameTextBox.Size = New System.Drawing.Size(273, 19)
-        Me.NameTextBox.TabIndex = 5
-        '
-        'ResetButton
-        '
-        Me.ResetButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ResetButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ResetButton.Location = New System.Drawing.Point(62, 149)
-        Me.ResetButton.Name = "BackGroundBackColorButon"
-        Me.ResetButton.Size = New System.Drawing.Size(65, 32)
-        Me.ResetButton.TabIndex = 4
-        Me.ResetButton.Text = "選択"
-        Me.ResetButton.UseVisualStyleBackColor = True
-        '
-        'ApplyButton
-        '
-        Me.ApplyButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ApplyButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ApplyButton.Location = New System.Drawing.Point(338, 216)
-        Me.ApplyButton.Name = "BackGroundPictureFileNameButton"
-        Me.ApplyButton.Size = New System.Drawing.Size(31, 21)
-        Me.ApplyButton.TabIndex = 4
-        Me.ApplyButton.Text = "..."
-        Me.ApplyButton.UseVisualStyleBackColor = True
-        '
-        'TitleLabel
-        '
-        Me.TitleLabel.AutoSize = True
-        Me.TitleLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.TitleLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.TitleLabel.Location = New System.Drawing.Point(133, 159)
-        Me.TitleLabel.Name = "BackGroundBackColorLabel"
-        Me.TitleLabel.Size = New System.Drawing.Size(41, 12)
-        Me.TitleLabel.TabIndex = 3
-        Me.TitleLabel.Text = "背景色"
-        '
-        'SubtitleLabel
-        '
-        Me.SubtitleLabel.AutoSize = True
-        Me.SubtitleLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.SubtitleLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.SubtitleLabel.Location = New System.Drawing.Point(3, 221)
-        Me.SubtitleLabel.Name = "Label8"
-        Me.SubtitleLabel.Size = New System.Drawing.Size(53, 12)
-        Me.SubtitleLabel.TabIndex = 3
-        Me.SubtitleLabel.Text = "背景画像"
-        '
-        'StatusLabel
-        '
-        Me.StatusLabel.AutoSize = True
-        Me.StatusLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.StatusLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.StatusLabel.Location = New System.Drawing.Point(3, 159)
-        Me.StatusLabel.Name = "Label6"
-        Me.StatusLabel.Size = New System.Drawing.Size(41, 12)
-        Me.StatusLabel.TabIndex = 3
-        Me.StatusLabel.Text = "背景色"
-        '
-        'EnableCheckBox
-        '
-        Me.EnableCheckBox.AutoSize = True
-        Me.EnableCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.EnableCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.EnableCheckBox.Location = New System.Drawing.Point(5, 190)
-        Me.EnableCheckBox.Name = "BackGroundUseScreenshotCheckBox"
-        Me.EnableCheckBox.Size = New System.Drawing.Size(197, 16)
-        Me.EnableCheckBox.TabIndex = 2
-        Me.EnableCheckBox.Text = "スクリーンショットによる背景擬似透過"
-        Me.EnableCheckBox.UseVisualStyleBackColor = True
-        '
-        'CaptionLabel46
-        '
-        Me.CaptionLabel46.AutoSize = True
-        Me.CaptionLabel46.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel46.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel46.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel46.Location = New System.Drawing.Point(355, 114)
-        Me.CaptionLabel46.Name = "Label57"
-        Me.CaptionLabel46.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel46.TabIndex = 5
-        Me.CaptionLabel46.Text = "不"
-        '
-        'CaptionLabel47
-        '
-        Me.CaptionLabel47.AutoSize = True
-        Me.CaptionLabel47.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel47.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel47.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel47.Location = New System.Drawing.Point(355, 74)
-        Me.CaptionLabel47.Name = "Label53"
-        Me.CaptionLabel47.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel47.TabIndex = 5
-        Me.CaptionLabel47.Text = "大"
-        '
-        'CaptionLabel48
-        '
-        Me.CaptionLabel48.AutoSize = True
-        Me.CaptionLabel48.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel48.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel48.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel48.Location = New System.Drawing.Point(355, 32)
-        Me.CaptionLabel48.Name = "Label47"
-        Me.CaptionLabel48.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel48.TabIndex = 5
-        Me.CaptionLabel48.Text = "大"
-        '
-        'CaptionLabel49
-        '
-        Me.CaptionLabel49.AutoSize = True
-        Me.CaptionLabel49.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel49.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel49.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel49.Location = New System.Drawing.Point(126, 114)
-        Me.CaptionLabel49.Name = "Label55"
-        Me.CaptionLabel49.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel49.TabIndex = 5
-        Me.CaptionLabel49.Text = "透"
-        '
-        'HintLabel
-        '
-        Me.HintLabel.AutoSize = True
-        Me.HintLabel.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.HintLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.HintLabel.Location = New System.Drawing.Point(3, 116)
-        Me.HintLabel.Name = "Label5"
-        Me.HintLabel.Size = New System.Drawing.Size(90, 11)
-        Me.HintLabel.TabIndex = 3
-        Me.HintLabel.Text = "ランチャー不透明度"
-        '
-        'CaptionLabel50
-        '
-        Me.CaptionLabel50.AutoSize = True
-        Me.CaptionLabel50.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel50.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel50.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel50.Location = New System.Drawing.Point(126, 74)
-        Me.CaptionLabel50.Name = "Label50"
-        Me.CaptionLabel50.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel50.TabIndex = 5
-        Me.CaptionLabel50.Text = "小"
-        '
-        'CaptionLabel51
-        '
-        Me.CaptionLabel51.AutoSize = True
-        Me.CaptionLabel51.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel51.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel51.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel51.Location = New System.Drawing.Point(126, 32)
-        Me.CaptionLabel51.Name = "Label45"
-        Me.CaptionLabel51.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel51.TabIndex = 5
-        Me.CaptionLabel51.Text = "小"
-        '
-        'NoteLabel
-        '
-        Me.NoteLabel.AutoSize = True
-        Me.NoteLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.NoteLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.NoteLabel.Location = New System.Drawing.Point(4, 75)
-        Me.NoteLabel.Name = "Label4"
-        Me.NoteLabel.Size = New System.Drawing.Size(90, 12)
-        Me.NoteLabel.TabIndex = 3
-        Me.NoteLabel.Text = "ランチャー縦サイズ"
-        '
-        'ValueLabel
-        '
-        Me.ValueLabel.AutoSize = True
-        Me.ValueLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ValueLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ValueLabel.Location = New System.Drawing.Point(4, 33)
-        Me.ValueLabel.Name = "Label3"
-        Me.ValueLabel.Size = New System.Drawing.Size(90, 12)
-        Me.ValueLabel.TabIndex = 3
-        Me.ValueLabel.Text = "ランチャー横サイズ"
-        '
-        'VolumeTrackBar
-        '
-        Me.VolumeTrackBar.Location = New System.Drawing.Point(144, 100)
-        Me.VolumeTrackBar.Maximum = 50
-        Me.VolumeTrackBar.Minimum = 1
-        Me.VolumeTrackBar.Name = "BackGroundOpacityBar"
-        Me.VolumeTrackBar.Size = New System.Drawing.Size(214, 45)
-        Me.VolumeTrackBar.TabIndex = 2
-        Me.VolumeTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.VolumeTrackBar.Value = 10
-        '
-        'BrightnessTrackBar
-        '
-        Me.BrightnessTrackBar.Location = New System.Drawing.Point(144, 60)
-        Me.BrightnessTrackBar.Minimum = 1
-        Me.BrightnessTrackBar.Name = "BackGroundSizeYBar"
-        Me.BrightnessTrackBar.Size = New System.Drawing.Size(214, 45)
-        Me.BrightnessTrackBar.TabIndex = 2
-        Me.BrightnessTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.BrightnessTrackBar.Value = 10
-        '
-        'ContrastTrackBar
-        '
-        Me.ContrastTrackBar.Location = New System.Drawing.Point(144, 18)
-        Me.ContrastTrackBar.Minimum = 1
-        Me.ContrastTrackBar.Name = "BackGroundSizeXBar"
-        Me.ContrastTrackBar.Size = New System.Drawing.Size(214, 45)
-        Me.ContrastTrackBar.TabIndex = 2
-        Me.ContrastTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.ContrastTrackBar.Value = 10
-        '
-        'OptionsGroup
-        '
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel64)
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel65)
-        Me.OptionsGroup.Controls.Add(Me.ValueSlider2)
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel66)
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel67)
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel24)
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel25)
-        Me.OptionsGroup.Controls.Add(Me.OptionCheck4)
-        Me.OptionsGroup.Controls.Add(Me.ShowGridCheckBox)
-        Me.OptionsGroup.Controls.Add(Me.SnapCheckBox)
-        Me.OptionsGroup.Controls.Add(Me.WrapCheckBox)
-        Me.OptionsGroup.Controls.Add(Me.LoopCheckBox)
-        Me.OptionsGroup.Controls.Add(Me.SpeedLabel)
-        Me.OptionsGroup.Controls.Add(Me.DepthLabel)
-        Me.OptionsGroup.Controls.Add(Me.SpeedTrackBar)
-        Me.OptionsGroup.Controls.Add(Me.DepthTrackBar)
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel52)
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel53)
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel38)
-        Me.OptionsGroup.Controls.Add(Me.CaptionLabel39)
-        Me.OptionsGroup.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.OptionsGroup.ForeColor = System.Drawing.Color.Firebrick
-        Me.OptionsGroup.Location = New System.Drawing.Point(7, 11)
-        Me.OptionsGroup.Name = "GroupBox1"
-        Me.OptionsGroup.Size = New System.Drawing.Size(375, 291)
-        Me.OptionsGroup.TabIndex = 0
-        Me.OptionsGroup.TabStop = False
-        Me.OptionsGroup.Text = "コントロール"
-        '
-        'CaptionLabel24
-        '
-        Me.CaptionLabel24.AutoSize = True
-        Me.CaptionLabel24.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel24.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel24.Location = New System.Drawing.Point(92, 83)
-        Me.CaptionLabel24.Name = "MouseMoveYLabel"
-        Me.CaptionLabel24.Size = New System.Drawing.Size(26, 15)
-        Me.CaptionLabel24.TabIndex = 4
-        Me.CaptionLabel24.Text = "1.0"
+        Me.CaptionFontLabel.AutoSize = True
+        Me.CaptionFontLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionFontLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CaptionFontLabel.Location = New System.Drawing.Point(167, 31)
+        Me.CaptionFontLabel.Name = "CaptionFontLabel"
+        Me.CaptionFontLabel.Size = New System.Drawing.Size(41, 12)
+        Me.CaptionFontLabel.TabIndex = 24
+        Me.CaptionFontLabel.Text = "背景色"
         '
         'CaptionLabel25
         '
         Me.CaptionLabel25.AutoSize = True
-        Me.CaptionLabel25.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CaptionLabel25.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.CaptionLabel25.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel25.Location = New System.Drawing.Point(92, 36)
-        Me.CaptionLabel25.Name = "MouseMoveXLabel"
-        Me.CaptionLabel25.Size = New System.Drawing.Size(26, 15)
-        Me.CaptionLabel25.TabIndex = 3
-        Me.CaptionLabel25.Text = "1.0"
+        Me.CaptionLabel25.Location = New System.Drawing.Point(11, 31)
+        Me.CaptionLabel25.Name = "Label25"
+        Me.CaptionLabel25.Size = New System.Drawing.Size(38, 12)
+        Me.CaptionLabel25.TabIndex = 23
+        Me.CaptionLabel25.Text = "フォント"
         '
-        'OptionCheck4
+        'GridGroupBox4
         '
-        Me.OptionCheck4.AutoSize = True
-        Me.OptionCheck4.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.OptionCheck4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.OptionCheck4.Location = New System.Drawing.Point(8, 269)
-        Me.OptionCheck4.Name = "KeepLastLayerCheckBox"
-        Me.OptionCheck4.Size = New System.Drawing.Size(202, 16)
-        Me.OptionCheck4.TabIndex = 2
-        Me.OptionCheck4.Text = "表示時、初期表示位置に移動しない"
-        Me.OptionCheck4.UseVisualStyleBackColor = True
+        Me.GridGroupBox4.Controls.Add(Me.GridColorButton)
+        Me.GridGroupBox4.Controls.Add(Me.GridColorLabel)
+        Me.GridGroupBox4.Controls.Add(Me.GridLabel23)
+        Me.GridGroupBox4.Controls.Add(Me.GridVisibleCheckBox)
+        Me.GridGroupBox4.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GridGroupBox4.ForeColor = System.Drawing.Color.Firebrick
+        Me.GridGroupBox4.Location = New System.Drawing.Point(0, 643)
+        Me.GridGroupBox4.Name = "GroupBox4"
+        Me.GridGroupBox4.Size = New System.Drawing.Size(361, 98)
+        Me.GridGroupBox4.TabIndex = 23
+        Me.GridGroupBox4.TabStop = False
+        Me.GridGroupBox4.Text = "グリッド"
         '
-        'ShowGridCheckBox
+        'GridColorButton
         '
-        Me.ShowGridCheckBox.AutoSize = True
-        Me.ShowGridCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.ShowGridCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ShowGridCheckBox.Location = New System.Drawing.Point(7, 244)
-        Me.ShowGridCheckBox.Name = "MouseRestoreAxisCheckBox"
-        Me.ShowGridCheckBox.Size = New System.Drawing.Size(212, 16)
-        Me.ShowGridCheckBox.TabIndex = 2
-        Me.ShowGridCheckBox.Text = "ランチャーを閉じた時にマウス位置を復元"
-        Me.ShowGridCheckBox.UseVisualStyleBackColor = True
+        Me.GridColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GridColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GridColorButton.Location = New System.Drawing.Point(94, 51)
+        Me.GridColorButton.Name = "GridColorButton"
+        Me.GridColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.GridColorButton.TabIndex = 22
+        Me.GridColorButton.Text = "選択"
+        Me.GridColorButton.UseVisualStyleBackColor = True
         '
-        'SnapCheckBox
+        'GridColorLabel
         '
-        Me.SnapCheckBox.AutoSize = True
-        Me.SnapCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.SnapCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.SnapCheckBox.Location = New System.Drawing.Point(7, 211)
-        Me.SnapCheckBox.Name = "MouseInvertedWheelCheckBox"
-        Me.SnapCheckBox.Size = New System.Drawing.Size(162, 16)
-        Me.SnapCheckBox.TabIndex = 2
-        Me.SnapCheckBox.Text = "マウスホイール拡大縮小反転"
-        Me.SnapCheckBox.UseVisualStyleBackColor = True
+        Me.GridColorLabel.AutoSize = True
+        Me.GridColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GridColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GridColorLabel.Location = New System.Drawing.Point(165, 61)
+        Me.GridColorLabel.Name = "GridColorLabel"
+        Me.GridColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.GridColorLabel.TabIndex = 21
+        Me.GridColorLabel.Text = "背景色"
         '
-        'WrapCheckBox
+        'GridLabel23
         '
-        Me.WrapCheckBox.AutoSize = True
-        Me.WrapCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.WrapCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.WrapCheckBox.Location = New System.Drawing.Point(7, 186)
-        Me.WrapCheckBox.Name = "MouseInvertedYCheckBox"
-        Me.WrapCheckBox.Size = New System.Drawing.Size(111, 16)
-        Me.WrapCheckBox.TabIndex = 2
-        Me.WrapCheckBox.Text = "マウス縦移動反転"
-        Me.WrapCheckBox.UseVisualStyleBackColor = True
+        Me.GridLabel23.AutoSize = True
+        Me.GridLabel23.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GridLabel23.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GridLabel23.Location = New System.Drawing.Point(9, 61)
+        Me.GridLabel23.Name = "Label23"
+        Me.GridLabel23.Size = New System.Drawing.Size(61, 12)
+        Me.GridLabel23.TabIndex = 20
+        Me.GridLabel23.Text = "グリッド線色"
         '
-        'LoopCheckBox
+        'GridVisibleCheckBox
         '
-        Me.LoopCheckBox.AutoSize = True
-        Me.LoopCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LoopCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.LoopCheckBox.Location = New System.Drawing.Point(7, 161)
-        Me.LoopCheckBox.Name = "MouseInvertedXCheckBox"
-        Me.LoopCheckBox.Size = New System.Drawing.Size(111, 16)
-        Me.LoopCheckBox.TabIndex = 2
-        Me.LoopCheckBox.Text = "マウス横移動反転"
-        Me.LoopCheckBox.UseVisualStyleBackColor = True
+        Me.GridVisibleCheckBox.AutoSize = True
+        Me.GridVisibleCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.GridVisibleCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.GridVisibleCheckBox.Location = New System.Drawing.Point(11, 27)
+        Me.GridVisibleCheckBox.Name = "GridVisibleCheckBox"
+        Me.GridVisibleCheckBox.Size = New System.Drawing.Size(48, 16)
+        Me.GridVisibleCheckBox.TabIndex = 0
+        Me.GridVisibleCheckBox.Text = "表示"
+        Me.GridVisibleCheckBox.UseVisualStyleBackColor = True
         '
-        'SpeedLabel
+        'SelectedRectColor2Button
         '
-        Me.SpeedLabel.AutoSize = True
-        Me.SpeedLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.SpeedLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.SpeedLabel.Location = New System.Drawing.Point(6, 83)
-        Me.SpeedLabel.Name = "Label2"
-        Me.SpeedLabel.Size = New System.Drawing.Size(80, 12)
-        Me.SpeedLabel.TabIndex = 1
-        Me.SpeedLabel.Text = "マウス縦移動量"
+        Me.SelectedRectColor2Button.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.SelectedRectColor2Button.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.SelectedRectColor2Button.Location = New System.Drawing.Point(101, 405)
+        Me.SelectedRectColor2Button.Name = "SelectedRectColor2Button"
+        Me.SelectedRectColor2Button.Size = New System.Drawing.Size(65, 32)
+        Me.SelectedRectColor2Button.TabIndex = 22
+        Me.SelectedRectColor2Button.Text = "選択"
+        Me.SelectedRectColor2Button.UseVisualStyleBackColor = True
         '
-        'DepthLabel
+        'SelectedRectColor2Label
         '
-        Me.DepthLabel.AutoSize = True
-        Me.DepthLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.DepthLabel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.DepthLabel.Location = New System.Drawing.Point(6, 39)
-        Me.DepthLabel.Name = "Label1"
-        Me.DepthLabel.Size = New System.Drawing.Size(80, 12)
-        Me.DepthLabel.TabIndex = 1
-        Me.DepthLabel.Text = "マウス横移動量"
+        Me.SelectedRectColor2Label.AutoSize = True
+        Me.SelectedRectColor2Label.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.SelectedRectColor2Label.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.SelectedRectColor2Label.Location = New System.Drawing.Point(172, 415)
+        Me.SelectedRectColor2Label.Name = "SelectedRectColor2Label"
+        Me.SelectedRectColor2Label.Size = New System.Drawing.Size(41, 12)
+        Me.SelectedRectColor2Label.TabIndex = 21
+        Me.SelectedRectColor2Label.Text = "背景色"
         '
-        'SpeedTrackBar
+        'SelectedRectLabel19
         '
-        Me.SpeedTrackBar.Location = New System.Drawing.Point(135, 71)
-        Me.SpeedTrackBar.Maximum = 30
-        Me.SpeedTrackBar.Minimum = 1
-        Me.SpeedTrackBar.Name = "MouseMoveYBar"
-        Me.SpeedTrackBar.Size = New System.Drawing.Size(223, 45)
-        Me.SpeedTrackBar.TabIndex = 0
-        Me.SpeedTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.SpeedTrackBar.Value = 10
+        Me.SelectedRectLabel19.AutoSize = True
+        Me.SelectedRectLabel19.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.SelectedRectLabel19.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.SelectedRectLabel19.Location = New System.Drawing.Point(5, 415)
+        Me.SelectedRectLabel19.Name = "Label19"
+        Me.SelectedRectLabel19.Size = New System.Drawing.Size(80, 12)
+        Me.SelectedRectLabel19.TabIndex = 20
+        Me.SelectedRectLabel19.Text = "選択時色その２"
         '
-        'DepthTrackBar
+        'SelectedRectColor1Button
         '
-        Me.DepthTrackBar.Location = New System.Drawing.Point(135, 25)
-        Me.DepthTrackBar.Maximum = 30
-        Me.DepthTrackBar.Minimum = 1
-        Me.DepthTrackBar.Name = "MouseMoveXBar"
-        Me.DepthTrackBar.Size = New System.Drawing.Size(223, 45)
-        Me.DepthTrackBar.TabIndex = 0
-        Me.DepthTrackBar.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.DepthTrackBar.Value = 10
+        Me.SelectedRectColor1Button.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.SelectedRectColor1Button.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.SelectedRectColor1Button.Location = New System.Drawing.Point(101, 367)
+        Me.SelectedRectColor1Button.Name = "SelectedRectColor1Button"
+        Me.SelectedRectColor1Button.Size = New System.Drawing.Size(65, 32)
+        Me.SelectedRectColor1Button.TabIndex = 19
+        Me.SelectedRectColor1Button.Text = "選択"
+        Me.SelectedRectColor1Button.UseVisualStyleBackColor = True
         '
-        'CaptionLabel52
+        'SelectedRectColor1Label
         '
-        Me.CaptionLabel52.AutoSize = True
-        Me.CaptionLabel52.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel52.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel52.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel52.Location = New System.Drawing.Point(355, 85)
-        Me.CaptionLabel52.Name = "Label43"
-        Me.CaptionLabel52.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel52.TabIndex = 5
-        Me.CaptionLabel52.Text = "速"
+        Me.SelectedRectColor1Label.AutoSize = True
+        Me.SelectedRectColor1Label.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.SelectedRectColor1Label.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.SelectedRectColor1Label.Location = New System.Drawing.Point(172, 377)
+        Me.SelectedRectColor1Label.Name = "SelectedRectColor1Label"
+        Me.SelectedRectColor1Label.Size = New System.Drawing.Size(41, 12)
+        Me.SelectedRectColor1Label.TabIndex = 18
+        Me.SelectedRectColor1Label.Text = "背景色"
         '
-        'CaptionLabel53
+        'TipSizePixelNumericUpDown
         '
-        Me.CaptionLabel53.AutoSize = True
-        Me.CaptionLabel53.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel53.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel53.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel53.Location = New System.Drawing.Point(118, 85)
-        Me.CaptionLabel53.Name = "Label41"
-        Me.CaptionLabel53.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel53.TabIndex = 5
-        Me.CaptionLabel53.Text = "遅"
+        Me.TipSizePixelNumericUpDown.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TipSizePixelNumericUpDown.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TipSizePixelNumericUpDown.Location = New System.Drawing.Point(101, 27)
+        Me.TipSizePixelNumericUpDown.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
+        Me.TipSizePixelNumericUpDown.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.TipSizePixelNumericUpDown.Name = "TipSizePixelTextBox"
+        Me.TipSizePixelNumericUpDown.Size = New System.Drawing.Size(37, 19)
+        Me.TipSizePixelNumericUpDown.TabIndex = 17
+        Me.TipSizePixelNumericUpDown.Value = New Decimal(New Integer() {64, 0, 0, 0})
         '
-        'CaptionLabel38
+        'BitmapThumbnailMaxSizeNumericUpDown
         '
-        Me.CaptionLabel38.AutoSize = True
-        Me.CaptionLabel38.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel38.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel38.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel38.Location = New System.Drawing.Point(355, 39)
-        Me.CaptionLabel38.Name = "Label38"
-        Me.CaptionLabel38.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel38.TabIndex = 5
-        Me.CaptionLabel38.Text = "速"
+        Me.BitmapThumbnailMaxSizeNumericUpDown.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BitmapThumbnailMaxSizeNumericUpDown.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BitmapThumbnailMaxSizeNumericUpDown.Location = New System.Drawing.Point(151, 452)
+        Me.BitmapThumbnailMaxSizeNumericUpDown.Maximum = New Decimal(New Integer() {2048, 0, 0, 0})
+        Me.BitmapThumbnailMaxSizeNumericUpDown.Minimum = New Decimal(New Integer() {256, 0, 0, 0})
+        Me.BitmapThumbnailMaxSizeNumericUpDown.Name = "BitmapThumbnailMaxSizeTextbox"
+        Me.BitmapThumbnailMaxSizeNumericUpDown.Size = New System.Drawing.Size(51, 19)
+        Me.BitmapThumbnailMaxSizeNumericUpDown.TabIndex = 17
+        Me.BitmapThumbnailMaxSizeNumericUpDown.Value = New Decimal(New Integer() {256, 0, 0, 0})
         '
-        'CaptionLabel39
+        'RenderingDepthNumericUpDown
         '
-        Me.CaptionLabel39.AutoSize = True
-        Me.CaptionLabel39.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel39.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel39.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel39.Location = New System.Drawing.Point(118, 39)
-        Me.CaptionLabel39.Name = "Label35"
-        Me.CaptionLabel39.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel39.TabIndex = 5
-        Me.CaptionLabel39.Text = "遅"
+        Me.RenderingDepthNumericUpDown.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RenderingDepthNumericUpDown.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RenderingDepthNumericUpDown.Location = New System.Drawing.Point(101, 338)
+        Me.RenderingDepthNumericUpDown.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
+        Me.RenderingDepthNumericUpDown.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.RenderingDepthNumericUpDown.Name = "RenderingDepthTextbox"
+        Me.RenderingDepthNumericUpDown.Size = New System.Drawing.Size(37, 19)
+        Me.RenderingDepthNumericUpDown.TabIndex = 17
+        Me.RenderingDepthNumericUpDown.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        '
+        'TipLabel16
+        '
+        Me.TipLabel16.AutoSize = True
+        Me.TipLabel16.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TipLabel16.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TipLabel16.Location = New System.Drawing.Point(5, 377)
+        Me.TipLabel16.Name = "Label16"
+        Me.TipLabel16.Size = New System.Drawing.Size(80, 12)
+        Me.TipLabel16.TabIndex = 16
+        Me.TipLabel16.Text = "選択時色その１"
+        '
+        'ThumbnailLabel21
+        '
+        Me.ThumbnailLabel21.AutoSize = True
+        Me.ThumbnailLabel21.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ThumbnailLabel21.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ThumbnailLabel21.Location = New System.Drawing.Point(5, 454)
+        Me.ThumbnailLabel21.Name = "Label21"
+        Me.ThumbnailLabel21.Size = New System.Drawing.Size(131, 12)
+        Me.ThumbnailLabel21.TabIndex = 16
+        Me.ThumbnailLabel21.Text = "サムネイル画像最大サイズ"
+        '
+        'TipLabel20
+        '
+        Me.TipLabel20.AutoSize = True
+        Me.TipLabel20.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.TipLabel20.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.TipLabel20.Location = New System.Drawing.Point(3, 29)
+        Me.TipLabel20.Name = "Label20"
+        Me.TipLabel20.Size = New System.Drawing.Size(83, 12)
+        Me.TipLabel20.TabIndex = 16
+        Me.TipLabel20.Text = "基準チップサイズ"
+        '
+        'RenderLabel15
+        '
+        Me.RenderLabel15.AutoSize = True
+        Me.RenderLabel15.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RenderLabel15.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RenderLabel15.Location = New System.Drawing.Point(5, 340)
+        Me.RenderLabel15.Name = "Label15"
+        Me.RenderLabel15.Size = New System.Drawing.Size(65, 12)
+        Me.RenderLabel15.TabIndex = 16
+        Me.RenderLabel15.Text = "描画階層数"
+        '
+        'RenderLabel14
+        '
+        Me.RenderLabel14.AutoSize = True
+        Me.RenderLabel14.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RenderLabel14.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RenderLabel14.Location = New System.Drawing.Point(3, 302)
+        Me.RenderLabel14.Name = "Label14"
+        Me.RenderLabel14.Size = New System.Drawing.Size(54, 12)
+        Me.RenderLabel14.TabIndex = 15
+        Me.RenderLabel14.Text = "フォグ深度"
+        '
+        'FogDensityBar
+        '
+        Me.FogDensityBar.Location = New System.Drawing.Point(138, 287)
+        Me.FogDensityBar.Maximum = 63
+        Me.FogDensityBar.Name = "FogDensityBar"
+        Me.FogDensityBar.Size = New System.Drawing.Size(222, 45)
+        Me.FogDensityBar.TabIndex = 14
+        Me.FogDensityBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.FogDensityBar.Value = 15
+        '
+        'RenderLabel13
+        '
+        Me.RenderLabel13.AutoSize = True
+        Me.RenderLabel13.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RenderLabel13.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RenderLabel13.Location = New System.Drawing.Point(3, 251)
+        Me.RenderLabel13.Name = "Label13"
+        Me.RenderLabel13.Size = New System.Drawing.Size(86, 11)
+        Me.RenderLabel13.TabIndex = 13
+        Me.RenderLabel13.Text = "パース中心縦位置"
+        '
+        'PerspectiveYRatioBar
+        '
+        Me.PerspectiveYRatioBar.Location = New System.Drawing.Point(138, 236)
+        Me.PerspectiveYRatioBar.Maximum = 19
+        Me.PerspectiveYRatioBar.Minimum = 1
+        Me.PerspectiveYRatioBar.Name = "PerspectiveYRatioBar"
+        Me.PerspectiveYRatioBar.Size = New System.Drawing.Size(222, 45)
+        Me.PerspectiveYRatioBar.TabIndex = 12
+        Me.PerspectiveYRatioBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.PerspectiveYRatioBar.Value = 10
+        '
+        'RenderLabel12
+        '
+        Me.RenderLabel12.AutoSize = True
+        Me.RenderLabel12.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RenderLabel12.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RenderLabel12.Location = New System.Drawing.Point(3, 210)
+        Me.RenderLabel12.Name = "Label12"
+        Me.RenderLabel12.Size = New System.Drawing.Size(86, 11)
+        Me.RenderLabel12.TabIndex = 11
+        Me.RenderLabel12.Text = "パース中心横位置"
+        '
+        'PerspectiveXRatioBar
+        '
+        Me.PerspectiveXRatioBar.Location = New System.Drawing.Point(138, 195)
+        Me.PerspectiveXRatioBar.Maximum = 19
+        Me.PerspectiveXRatioBar.Minimum = 1
+        Me.PerspectiveXRatioBar.Name = "PerspectiveXRatioBar"
+        Me.PerspectiveXRatioBar.Size = New System.Drawing.Size(222, 45)
+        Me.PerspectiveXRatioBar.TabIndex = 10
+        Me.PerspectiveXRatioBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.PerspectiveXRatioBar.Value = 10
+        '
+        'RenderLabel11
+        '
+        Me.RenderLabel11.AutoSize = True
+        Me.RenderLabel11.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RenderLabel11.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RenderLabel11.Location = New System.Drawing.Point(3, 170)
+        Me.RenderLabel11.Name = "Label11"
+        Me.RenderLabel11.Size = New System.Drawing.Size(58, 12)
+        Me.RenderLabel11.TabIndex = 9
+        Me.RenderLabel11.Text = "パース強度"
+        '
+        'PerspectivePowerBar
+        '
+        Me.PerspectivePowerBar.Location = New System.Drawing.Point(138, 155)
+        Me.PerspectivePowerBar.Maximum = 40
+        Me.PerspectivePowerBar.Minimum = 1
+        Me.PerspectivePowerBar.Name = "PerspectivePowerBar"
+        Me.PerspectivePowerBar.Size = New System.Drawing.Size(222, 45)
+        Me.PerspectivePowerBar.TabIndex = 8
+        Me.PerspectivePowerBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.PerspectivePowerBar.Value = 5
+        '
+        'RenderLabel10
+        '
+        Me.RenderLabel10.AutoSize = True
+        Me.RenderLabel10.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RenderLabel10.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RenderLabel10.Location = New System.Drawing.Point(3, 66)
+        Me.RenderLabel10.Name = "Label10"
+        Me.RenderLabel10.Size = New System.Drawing.Size(54, 12)
+        Me.RenderLabel10.TabIndex = 7
+        Me.RenderLabel10.Text = "チップ間隔"
+        '
+        'IconMerginPixelBar
+        '
+        Me.IconMerginPixelBar.Location = New System.Drawing.Point(138, 51)
+        Me.IconMerginPixelBar.Maximum = 50
+        Me.IconMerginPixelBar.Name = "IconMerginPixelBar"
+        Me.IconMerginPixelBar.Size = New System.Drawing.Size(223, 45)
+        Me.IconMerginPixelBar.TabIndex = 6
+        Me.IconMerginPixelBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.IconMerginPixelBar.Value = 5
+        '
+        'RenderLabel9
+        '
+        Me.RenderLabel9.AutoSize = True
+        Me.RenderLabel9.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RenderLabel9.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.RenderLabel9.Location = New System.Drawing.Point(4, 117)
+        Me.RenderLabel9.Name = "Label9"
+        Me.RenderLabel9.Size = New System.Drawing.Size(62, 12)
+        Me.RenderLabel9.TabIndex = 5
+        Me.RenderLabel9.Text = "奥行き間隔"
+        '
+        'TipSpanZBar
+        '
+        Me.TipSpanZBar.Location = New System.Drawing.Point(138, 102)
+        Me.TipSpanZBar.Maximum = 30
+        Me.TipSpanZBar.Minimum = 1
+        Me.TipSpanZBar.Name = "TipSpanZBar"
+        Me.TipSpanZBar.Size = New System.Drawing.Size(223, 45)
+        Me.TipSpanZBar.TabIndex = 4
+        Me.TipSpanZBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.TipSpanZBar.Value = 10
+        '
+        'BackGroundGroupBox
+        '
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundOpacityLabel)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundSizeYLabel)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundSizeXLabel)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundPictureFileNameTextBox)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundBackColorButton)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundPictureFileNameButton)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundBackColorLabel)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundPictureFileNameLabel)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundSizeLabel)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundUseScreenshotCheckBox)
+        Me.BackGroundGroupBox.Controls.Add(Me.ExtendLabel57)
+        Me.BackGroundGroupBox.Controls.Add(Me.ExtendLabel53)
+        Me.BackGroundGroupBox.Controls.Add(Me.ExtendLabel47)
+        Me.BackGroundGroupBox.Controls.Add(Me.ExtendLabel55)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundOpacityCaptionLabel)
+        Me.BackGroundGroupBox.Controls.Add(Me.ExtendLabel50)
+        Me.BackGroundGroupBox.Controls.Add(Me.ExtendLabel45)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundSizeXCaptionLabel)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundSizeYCaptionLabel)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundOpacityBar)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundSizeYBar)
+        Me.BackGroundGroupBox.Controls.Add(Me.BackGroundSizeXBar)
+        Me.BackGroundGroupBox.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundGroupBox.ForeColor = System.Drawing.Color.Firebrick
+        Me.BackGroundGroupBox.Location = New System.Drawing.Point(7, 308)
+        Me.BackGroundGroupBox.Name = "GroupBox2"
+        Me.BackGroundGroupBox.Size = New System.Drawing.Size(375, 256)
+        Me.BackGroundGroupBox.TabIndex = 1
+        Me.BackGroundGroupBox.TabStop = False
+        Me.BackGroundGroupBox.Text = "ランチャーデザイン"
+        '
+        'BackGroundOpacityLabel
+        '
+        Me.BackGroundOpacityLabel.AutoSize = True
+        Me.BackGroundOpacityLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundOpacityLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundOpacityLabel.Location = New System.Drawing.Point(93, 113)
+        Me.BackGroundOpacityLabel.Name = "BackGroundOpacityLabel"
+        Me.BackGroundOpacityLabel.Size = New System.Drawing.Size(34, 15)
+        Me.BackGroundOpacityLabel.TabIndex = 8
+        Me.BackGroundOpacityLabel.Text = "1.00"
+        '
+        'BackGroundSizeYLabel
+        '
+        Me.BackGroundSizeYLabel.AutoSize = True
+        Me.BackGroundSizeYLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundSizeYLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundSizeYLabel.Location = New System.Drawing.Point(101, 72)
+        Me.BackGroundSizeYLabel.Name = "BackGroundSizeYLabel"
+        Me.BackGroundSizeYLabel.Size = New System.Drawing.Size(26, 15)
+        Me.BackGroundSizeYLabel.TabIndex = 7
+        Me.BackGroundSizeYLabel.Text = "1.0"
+        '
+        'BackGroundSizeXLabel
+        '
+        Me.BackGroundSizeXLabel.AutoSize = True
+        Me.BackGroundSizeXLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundSizeXLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundSizeXLabel.Location = New System.Drawing.Point(102, 30)
+        Me.BackGroundSizeXLabel.Name = "BackGroundSizeXLabel"
+        Me.BackGroundSizeXLabel.Size = New System.Drawing.Size(26, 15)
+        Me.BackGroundSizeXLabel.TabIndex = 6
+        Me.BackGroundSizeXLabel.Text = "1.0"
+        '
+        'BackGroundPictureFileNameTextBox
+        '
+        Me.BackGroundPictureFileNameTextBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundPictureFileNameTextBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundPictureFileNameTextBox.Location = New System.Drawing.Point(62, 218)
+        Me.BackGroundPictureFileNameTextBox.Name = "BackGroundPictureFileNameTextBox"
+        Me.BackGroundPictureFileNameTextBox.Size = New System.Drawing.Size(273, 19)
+        Me.BackGroundPictureFileNameTextBox.TabIndex = 5
+        '
+        'BackGroundBackColorButton
+        '
+        Me.BackGroundBackColorButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundBackColorButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundBackColorButton.Location = New System.Drawing.Point(62, 149)
+        Me.BackGroundBackColorButton.Name = "BackGroundBackColorButon"
+        Me.BackGroundBackColorButton.Size = New System.Drawing.Size(65, 32)
+        Me.BackGroundBackColorButton.TabIndex = 4
+        Me.BackGroundBackColorButton.Text = "選択"
+        Me.BackGroundBackColorButton.UseVisualStyleBackColor = True
+        '
+        'BackGroundPictureFileNameButton
+        '
+        Me.BackGroundPictureFileNameButton.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundPictureFileNameButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundPictureFileNameButton.Location = New System.Drawing.Point(338, 216)
+        Me.BackGroundPictureFileNameButton.Name = "BackGroundPictureFileNameButton"
+        Me.BackGroundPictureFileNameButton.Size = New System.Drawing.Size(31, 21)
+        Me.BackGroundPictureFileNameButton.TabIndex = 4
+        Me.BackGroundPictureFileNameButton.Text = "..."
+        Me.BackGroundPictureFileNameButton.UseVisualStyleBackColor = True
+        '
+        'BackGroundBackColorLabel
+        '
+        Me.BackGroundBackColorLabel.AutoSize = True
+        Me.BackGroundBackColorLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundBackColorLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundBackColorLabel.Location = New System.Drawing.Point(133, 159)
+        Me.BackGroundBackColorLabel.Name = "BackGroundBackColorLabel"
+        Me.BackGroundBackColorLabel.Size = New System.Drawing.Size(41, 12)
+        Me.BackGroundBackColorLabel.TabIndex = 3
+        Me.BackGroundBackColorLabel.Text = "背景色"
+        '
+        'BackGroundPictureFileNameLabel
+        '
+        Me.BackGroundPictureFileNameLabel.AutoSize = True
+        Me.BackGroundPictureFileNameLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundPictureFileNameLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundPictureFileNameLabel.Location = New System.Drawing.Point(3, 221)
+        Me.BackGroundPictureFileNameLabel.Name = "Label8"
+        Me.BackGroundPictureFileNameLabel.Size = New System.Drawing.Size(53, 12)
+        Me.BackGroundPictureFileNameLabel.TabIndex = 3
+        Me.BackGroundPictureFileNameLabel.Text = "背景画像"
+        '
+        'BackGroundSizeLabel
+        '
+        Me.BackGroundSizeLabel.AutoSize = True
+        Me.BackGroundSizeLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundSizeLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundSizeLabel.Location = New System.Drawing.Point(3, 159)
+        Me.BackGroundSizeLabel.Name = "Label6"
+        Me.BackGroundSizeLabel.Size = New System.Drawing.Size(41, 12)
+        Me.BackGroundSizeLabel.TabIndex = 3
+        Me.BackGroundSizeLabel.Text = "背景色"
+        '
+        'BackGroundUseScreenshotCheckBox
+        '
+        Me.BackGroundUseScreenshotCheckBox.AutoSize = True
+        Me.BackGroundUseScreenshotCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundUseScreenshotCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundUseScreenshotCheckBox.Location = New System.Drawing.Point(5, 190)
+        Me.BackGroundUseScreenshotCheckBox.Name = "BackGroundUseScreenshotCheckBox"
+        Me.BackGroundUseScreenshotCheckBox.Size = New System.Drawing.Size(197, 16)
+        Me.BackGroundUseScreenshotCheckBox.TabIndex = 2
+        Me.BackGroundUseScreenshotCheckBox.Text = "スクリーンショットによる背景擬似透過"
+        Me.BackGroundUseScreenshotCheckBox.UseVisualStyleBackColor = True
+        '
+        'ExtendLabel57
+        '
+        Me.ExtendLabel57.AutoSize = True
+        Me.ExtendLabel57.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel57.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel57.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel57.Location = New System.Drawing.Point(355, 114)
+        Me.ExtendLabel57.Name = "Label57"
+        Me.ExtendLabel57.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel57.TabIndex = 5
+        Me.ExtendLabel57.Text = "不"
+        '
+        'ExtendLabel53
+        '
+        Me.ExtendLabel53.AutoSize = True
+        Me.ExtendLabel53.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel53.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel53.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel53.Location = New System.Drawing.Point(355, 74)
+        Me.ExtendLabel53.Name = "Label53"
+        Me.ExtendLabel53.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel53.TabIndex = 5
+        Me.ExtendLabel53.Text = "大"
+        '
+        'ExtendLabel47
+        '
+        Me.ExtendLabel47.AutoSize = True
+        Me.ExtendLabel47.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel47.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel47.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel47.Location = New System.Drawing.Point(355, 32)
+        Me.ExtendLabel47.Name = "Label47"
+        Me.ExtendLabel47.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel47.TabIndex = 5
+        Me.ExtendLabel47.Text = "大"
+        '
+        'ExtendLabel55
+        '
+        Me.ExtendLabel55.AutoSize = True
+        Me.ExtendLabel55.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel55.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel55.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel55.Location = New System.Drawing.Point(126, 114)
+        Me.ExtendLabel55.Name = "Label55"
+        Me.ExtendLabel55.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel55.TabIndex = 5
+        Me.ExtendLabel55.Text = "透"
+        '
+        'BackGroundOpacityCaptionLabel
+        '
+        Me.BackGroundOpacityCaptionLabel.AutoSize = True
+        Me.BackGroundOpacityCaptionLabel.Font = New System.Drawing.Font("MS UI Gothic", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundOpacityCaptionLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundOpacityCaptionLabel.Location = New System.Drawing.Point(3, 116)
+        Me.BackGroundOpacityCaptionLabel.Name = "Label5"
+        Me.BackGroundOpacityCaptionLabel.Size = New System.Drawing.Size(90, 11)
+        Me.BackGroundOpacityCaptionLabel.TabIndex = 3
+        Me.BackGroundOpacityCaptionLabel.Text = "ランチャー不透明度"
+        '
+        'ExtendLabel50
+        '
+        Me.ExtendLabel50.AutoSize = True
+        Me.ExtendLabel50.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel50.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel50.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel50.Location = New System.Drawing.Point(126, 74)
+        Me.ExtendLabel50.Name = "Label50"
+        Me.ExtendLabel50.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel50.TabIndex = 5
+        Me.ExtendLabel50.Text = "小"
+        '
+        'ExtendLabel45
+        '
+        Me.ExtendLabel45.AutoSize = True
+        Me.ExtendLabel45.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel45.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel45.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel45.Location = New System.Drawing.Point(126, 32)
+        Me.ExtendLabel45.Name = "Label45"
+        Me.ExtendLabel45.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel45.TabIndex = 5
+        Me.ExtendLabel45.Text = "小"
+        '
+        'BackGroundSizeXCaptionLabel
+        '
+        Me.BackGroundSizeXCaptionLabel.AutoSize = True
+        Me.BackGroundSizeXCaptionLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundSizeXCaptionLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundSizeXCaptionLabel.Location = New System.Drawing.Point(4, 75)
+        Me.BackGroundSizeXCaptionLabel.Name = "Label4"
+        Me.BackGroundSizeXCaptionLabel.Size = New System.Drawing.Size(90, 12)
+        Me.BackGroundSizeXCaptionLabel.TabIndex = 3
+        Me.BackGroundSizeXCaptionLabel.Text = "ランチャー縦サイズ"
+        '
+        'BackGroundSizeYCaptionLabel
+        '
+        Me.BackGroundSizeYCaptionLabel.AutoSize = True
+        Me.BackGroundSizeYCaptionLabel.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.BackGroundSizeYCaptionLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.BackGroundSizeYCaptionLabel.Location = New System.Drawing.Point(4, 33)
+        Me.BackGroundSizeYCaptionLabel.Name = "Label3"
+        Me.BackGroundSizeYCaptionLabel.Size = New System.Drawing.Size(90, 12)
+        Me.BackGroundSizeYCaptionLabel.TabIndex = 3
+        Me.BackGroundSizeYCaptionLabel.Text = "ランチャー横サイズ"
+        '
+        'BackGroundOpacityBar
+        '
+        Me.BackGroundOpacityBar.Location = New System.Drawing.Point(144, 100)
+        Me.BackGroundOpacityBar.Maximum = 50
+        Me.BackGroundOpacityBar.Minimum = 1
+        Me.BackGroundOpacityBar.Name = "BackGroundOpacityBar"
+        Me.BackGroundOpacityBar.Size = New System.Drawing.Size(214, 45)
+        Me.BackGroundOpacityBar.TabIndex = 2
+        Me.BackGroundOpacityBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.BackGroundOpacityBar.Value = 10
+        '
+        'BackGroundSizeYBar
+        '
+        Me.BackGroundSizeYBar.Location = New System.Drawing.Point(144, 60)
+        Me.BackGroundSizeYBar.Minimum = 1
+        Me.BackGroundSizeYBar.Name = "BackGroundSizeYBar"
+        Me.BackGroundSizeYBar.Size = New System.Drawing.Size(214, 45)
+        Me.BackGroundSizeYBar.TabIndex = 2
+        Me.BackGroundSizeYBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.BackGroundSizeYBar.Value = 10
+        '
+        'BackGroundSizeXBar
+        '
+        Me.BackGroundSizeXBar.Location = New System.Drawing.Point(144, 18)
+        Me.BackGroundSizeXBar.Minimum = 1
+        Me.BackGroundSizeXBar.Name = "BackGroundSizeXBar"
+        Me.BackGroundSizeXBar.Size = New System.Drawing.Size(214, 45)
+        Me.BackGroundSizeXBar.TabIndex = 2
+        Me.BackGroundSizeXBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.BackGroundSizeXBar.Value = 10
+        '
+        'MouseGroupBox
+        '
+        Me.MouseGroupBox.Controls.Add(Me.MouseWheelZoomLabel)
+        Me.MouseGroupBox.Controls.Add(Me.MouseWheelLabel77)
+        Me.MouseGroupBox.Controls.Add(Me.MouseWheelZoomBar)
+        Me.MouseGroupBox.Controls.Add(Me.MouseWheelLabel78)
+        Me.MouseGroupBox.Controls.Add(Me.MouseWheelLabel79)
+        Me.MouseGroupBox.Controls.Add(Me.MouseMoveYLabel)
+        Me.MouseGroupBox.Controls.Add(Me.MouseMoveXLabel)
+        Me.MouseGroupBox.Controls.Add(Me.KeepLastLayerCheckBox)
+        Me.MouseGroupBox.Controls.Add(Me.MouseRestoreAxisCheckBox)
+        Me.MouseGroupBox.Controls.Add(Me.MouseInvertedWheelCheckBox)
+        Me.MouseGroupBox.Controls.Add(Me.MouseInvertedYCheckBox)
+        Me.MouseGroupBox.Controls.Add(Me.MouseInvertedXCheckBox)
+        Me.MouseGroupBox.Controls.Add(Me.MouseLabel2)
+        Me.MouseGroupBox.Controls.Add(Me.MouseLabel1)
+        Me.MouseGroupBox.Controls.Add(Me.MouseMoveYBar)
+        Me.MouseGroupBox.Controls.Add(Me.MouseMoveXBar)
+        Me.MouseGroupBox.Controls.Add(Me.ExtendLabel43)
+        Me.MouseGroupBox.Controls.Add(Me.ExtendLabel41)
+        Me.MouseGroupBox.Controls.Add(Me.ExtendLabel38)
+        Me.MouseGroupBox.Controls.Add(Me.ExtendLabel35)
+        Me.MouseGroupBox.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseGroupBox.ForeColor = System.Drawing.Color.Firebrick
+        Me.MouseGroupBox.Location = New System.Drawing.Point(7, 11)
+        Me.MouseGroupBox.Name = "GroupBox1"
+        Me.MouseGroupBox.Size = New System.Drawing.Size(375, 291)
+        Me.MouseGroupBox.TabIndex = 0
+        Me.MouseGroupBox.TabStop = False
+        Me.MouseGroupBox.Text = "コントロール"
+        '
+        'MouseMoveYLabel
+        '
+        Me.MouseMoveYLabel.AutoSize = True
+        Me.MouseMoveYLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseMoveYLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseMoveYLabel.Location = New System.Drawing.Point(92, 83)
+        Me.MouseMoveYLabel.Name = "MouseMoveYLabel"
+        Me.MouseMoveYLabel.Size = New System.Drawing.Size(26, 15)
+        Me.MouseMoveYLabel.TabIndex = 4
+        Me.MouseMoveYLabel.Text = "1.0"
+        '
+        'MouseMoveXLabel
+        '
+        Me.MouseMoveXLabel.AutoSize = True
+        Me.MouseMoveXLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseMoveXLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseMoveXLabel.Location = New System.Drawing.Point(92, 36)
+        Me.MouseMoveXLabel.Name = "MouseMoveXLabel"
+        Me.MouseMoveXLabel.Size = New System.Drawing.Size(26, 15)
+        Me.MouseMoveXLabel.TabIndex = 3
+        Me.MouseMoveXLabel.Text = "1.0"
+        '
+        'KeepLastLayerCheckBox
+        '
+        Me.KeepLastLayerCheckBox.AutoSize = True
+        Me.KeepLastLayerCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.KeepLastLayerCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.KeepLastLayerCheckBox.Location = New System.Drawing.Point(8, 269)
+        Me.KeepLastLayerCheckBox.Name = "KeepLastLayerCheckBox"
+        Me.KeepLastLayerCheckBox.Size = New System.Drawing.Size(202, 16)
+        Me.KeepLastLayerCheckBox.TabIndex = 2
+        Me.KeepLastLayerCheckBox.Text = "表示時、初期表示位置に移動しない"
+        Me.KeepLastLayerCheckBox.UseVisualStyleBackColor = True
+        '
+        'MouseRestoreAxisCheckBox
+        '
+        Me.MouseRestoreAxisCheckBox.AutoSize = True
+        Me.MouseRestoreAxisCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseRestoreAxisCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseRestoreAxisCheckBox.Location = New System.Drawing.Point(7, 244)
+        Me.MouseRestoreAxisCheckBox.Name = "MouseRestoreAxisCheckBox"
+        Me.MouseRestoreAxisCheckBox.Size = New System.Drawing.Size(212, 16)
+        Me.MouseRestoreAxisCheckBox.TabIndex = 2
+        Me.MouseRestoreAxisCheckBox.Text = "ランチャーを閉じた時にマウス位置を復元"
+        Me.MouseRestoreAxisCheckBox.UseVisualStyleBackColor = True
+        '
+        'MouseInvertedWheelCheckBox
+        '
+        Me.MouseInvertedWheelCheckBox.AutoSize = True
+        Me.MouseInvertedWheelCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseInvertedWheelCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseInvertedWheelCheckBox.Location = New System.Drawing.Point(7, 211)
+        Me.MouseInvertedWheelCheckBox.Name = "MouseInvertedWheelCheckBox"
+        Me.MouseInvertedWheelCheckBox.Size = New System.Drawing.Size(162, 16)
+        Me.MouseInvertedWheelCheckBox.TabIndex = 2
+        Me.MouseInvertedWheelCheckBox.Text = "マウスホイール拡大縮小反転"
+        Me.MouseInvertedWheelCheckBox.UseVisualStyleBackColor = True
+        '
+        'MouseInvertedYCheckBox
+        '
+        Me.MouseInvertedYCheckBox.AutoSize = True
+        Me.MouseInvertedYCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseInvertedYCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseInvertedYCheckBox.Location = New System.Drawing.Point(7, 186)
+        Me.MouseInvertedYCheckBox.Name = "MouseInvertedYCheckBox"
+        Me.MouseInvertedYCheckBox.Size = New System.Drawing.Size(111, 16)
+        Me.MouseInvertedYCheckBox.TabIndex = 2
+        Me.MouseInvertedYCheckBox.Text = "マウス縦移動反転"
+        Me.MouseInvertedYCheckBox.UseVisualStyleBackColor = True
+        '
+        'MouseInvertedXCheckBox
+        '
+        Me.MouseInvertedXCheckBox.AutoSize = True
+        Me.MouseInvertedXCheckBox.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseInvertedXCheckBox.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseInvertedXCheckBox.Location = New System.Drawing.Point(7, 161)
+        Me.MouseInvertedXCheckBox.Name = "MouseInvertedXCheckBox"
+        Me.MouseInvertedXCheckBox.Size = New System.Drawing.Size(111, 16)
+        Me.MouseInvertedXCheckBox.TabIndex = 2
+        Me.MouseInvertedXCheckBox.Text = "マウス横移動反転"
+        Me.MouseInvertedXCheckBox.UseVisualStyleBackColor = True
+        '
+        'MouseLabel2
+        '
+        Me.MouseLabel2.AutoSize = True
+        Me.MouseLabel2.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseLabel2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseLabel2.Location = New System.Drawing.Point(6, 83)
+        Me.MouseLabel2.Name = "Label2"
+        Me.MouseLabel2.Size = New System.Drawing.Size(80, 12)
+        Me.MouseLabel2.TabIndex = 1
+        Me.MouseLabel2.Text = "マウス縦移動量"
+        '
+        'MouseLabel1
+        '
+        Me.MouseLabel1.AutoSize = True
+        Me.MouseLabel1.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseLabel1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseLabel1.Location = New System.Drawing.Point(6, 39)
+        Me.MouseLabel1.Name = "Label1"
+        Me.MouseLabel1.Size = New System.Drawing.Size(80, 12)
+        Me.MouseLabel1.TabIndex = 1
+        Me.MouseLabel1.Text = "マウス横移動量"
+        '
+        'MouseMoveYBar
+        '
+        Me.MouseMoveYBar.Location = New System.Drawing.Point(135, 71)
+        Me.MouseMoveYBar.Maximum = 30
+        Me.MouseMoveYBar.Minimum = 1
+        Me.MouseMoveYBar.Name = "MouseMoveYBar"
+        Me.MouseMoveYBar.Size = New System.Drawing.Size(223, 45)
+        Me.MouseMoveYBar.TabIndex = 0
+        Me.MouseMoveYBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.MouseMoveYBar.Value = 10
+        '
+        'MouseMoveXBar
+        '
+        Me.MouseMoveXBar.Location = New System.Drawing.Point(135, 25)
+        Me.MouseMoveXBar.Maximum = 30
+        Me.MouseMoveXBar.Minimum = 1
+        Me.MouseMoveXBar.Name = "MouseMoveXBar"
+        Me.MouseMoveXBar.Size = New System.Drawing.Size(223, 45)
+        Me.MouseMoveXBar.TabIndex = 0
+        Me.MouseMoveXBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.MouseMoveXBar.Value = 10
+        '
+        'ExtendLabel43
+        '
+        Me.ExtendLabel43.AutoSize = True
+        Me.ExtendLabel43.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel43.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel43.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel43.Location = New System.Drawing.Point(355, 85)
+        Me.ExtendLabel43.Name = "Label43"
+        Me.ExtendLabel43.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel43.TabIndex = 5
+        Me.ExtendLabel43.Text = "速"
+        '
+        'ExtendLabel41
+        '
+        Me.ExtendLabel41.AutoSize = True
+        Me.ExtendLabel41.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel41.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel41.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel41.Location = New System.Drawing.Point(118, 85)
+        Me.ExtendLabel41.Name = "Label41"
+        Me.ExtendLabel41.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel41.TabIndex = 5
+        Me.ExtendLabel41.Text = "遅"
+        '
+        'ExtendLabel38
+        '
+        Me.ExtendLabel38.AutoSize = True
+        Me.ExtendLabel38.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel38.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel38.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel38.Location = New System.Drawing.Point(355, 39)
+        Me.ExtendLabel38.Name = "Label38"
+        Me.ExtendLabel38.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel38.TabIndex = 5
+        Me.ExtendLabel38.Text = "速"
+        '
+        'ExtendLabel35
+        '
+        Me.ExtendLabel35.AutoSize = True
+        Me.ExtendLabel35.BackColor = System.Drawing.Color.Transparent
+        Me.ExtendLabel35.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ExtendLabel35.ForeColor = System.Drawing.Color.DarkCyan
+        Me.ExtendLabel35.Location = New System.Drawing.Point(118, 39)
+        Me.ExtendLabel35.Name = "Label35"
+        Me.ExtendLabel35.Size = New System.Drawing.Size(20, 13)
+        Me.ExtendLabel35.TabIndex = 5
+        Me.ExtendLabel35.Text = "遅"
         '
         'FilePicker
         '
         Me.FilePicker.FileName = "OpenFileDialog1"
         '
-        'ActionButton7
+        'CancelCloseButton
         '
-        Me.ActionButton7.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ActionButton7.Location = New System.Drawing.Point(308, 648)
-        Me.ActionButton7.Name = "CancelCloseButton"
-        Me.ActionButton7.Size = New System.Drawing.Size(88, 33)
-        Me.ActionButton7.TabIndex = 1
-        Me.ActionButton7.Text = "ｷｬﾝｾﾙ"
-        Me.ActionButton7.UseVisualStyleBackColor = True
+        Me.CancelCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.CancelCloseButton.Location = New System.Drawing.Point(308, 648)
+        Me.CancelCloseButton.Name = "CancelCloseButton"
+        Me.CancelCloseButton.Size = New System.Drawing.Size(88, 33)
+        Me.CancelCloseButton.TabIndex = 1
+        Me.CancelCloseButton.Text = "ｷｬﾝｾﾙ"
+        Me.CancelCloseButton.UseVisualStyleBackColor = True
         '
-        'ActionButton8
+        'OKButton
         '
-        Me.ActionButton8.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ActionButton8.Location = New System.Drawing.Point(214, 648)
-        Me.ActionButton8.Name = "OKButton"
-        Me.ActionButton8.Size = New System.Drawing.Size(88, 33)
-        Me.ActionButton8.TabIndex = 1
-        Me.ActionButton8.Text = "OK"
-        Me.ActionButton8.UseVisualStyleBackColor = True
+        Me.OKButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.OKButton.Location = New System.Drawing.Point(214, 648)
+        Me.OKButton.Name = "OKButton"
+        Me.OKButton.Size = New System.Drawing.Size(88, 33)
+        Me.OKButton.TabIndex = 1
+        Me.OKButton.Text = "OK"
+        Me.OKButton.UseVisualStyleBackColor = True
         '
-        'ActionButton9
+        'RestoreDefaultButton
         '
-        Me.ActionButton9.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ActionButton9.Location = New System.Drawing.Point(5, 648)
-        Me.ActionButton9.Name = "RestoreDefaultButton"
-        Me.ActionButton9.Size = New System.Drawing.Size(88, 33)
-        Me.ActionButton9.TabIndex = 1
-        Me.ActionButton9.Text = "既定値に戻す"
-        Me.ActionButton9.UseVisualStyleBackColor = True
+        Me.RestoreDefaultButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.RestoreDefaultButton.Location = New System.Drawing.Point(5, 648)
+        Me.RestoreDefaultButton.Name = "RestoreDefaultButton"
+        Me.RestoreDefaultButton.Size = New System.Drawing.Size(88, 33)
+        Me.RestoreDefaultButton.TabIndex = 1
+        Me.RestoreDefaultButton.Text = "既定値に戻す"
+        Me.RestoreDefaultButton.UseVisualStyleBackColor = True
         '
-        'CaptionLabel64
+        'MouseWheelZoomLabel
         '
-        Me.CaptionLabel64.AutoSize = True
-        Me.CaptionLabel64.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel64.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel64.Location = New System.Drawing.Point(84, 124)
-        Me.CaptionLabel64.Name = "MouseWheelZoomLabel"
-        Me.CaptionLabel64.Size = New System.Drawing.Size(34, 15)
-        Me.CaptionLabel64.TabIndex = 8
-        Me.CaptionLabel64.Text = "1.00"
+        Me.MouseWheelZoomLabel.AutoSize = True
+        Me.MouseWheelZoomLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseWheelZoomLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseWheelZoomLabel.Location = New System.Drawing.Point(84, 124)
+        Me.MouseWheelZoomLabel.Name = "MouseWheelZoomLabel"
+        Me.MouseWheelZoomLabel.Size = New System.Drawing.Size(34, 15)
+        Me.MouseWheelZoomLabel.TabIndex = 8
+        Me.MouseWheelZoomLabel.Text = "1.00"
         '
-        'CaptionLabel65
+        'MouseWheelLabel77
         '
-        Me.CaptionLabel65.AutoSize = True
-        Me.CaptionLabel65.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel65.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CaptionLabel65.Location = New System.Drawing.Point(6, 127)
-        Me.CaptionLabel65.Name = "Label77"
-        Me.CaptionLabel65.Size = New System.Drawing.Size(75, 12)
-        Me.CaptionLabel65.TabIndex = 7
-        Me.CaptionLabel65.Text = "ﾎｲｰﾙｽﾞｰﾑ量"
+        Me.MouseWheelLabel77.AutoSize = True
+        Me.MouseWheelLabel77.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseWheelLabel77.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.MouseWheelLabel77.Location = New System.Drawing.Point(6, 127)
+        Me.MouseWheelLabel77.Name = "Label77"
+        Me.MouseWheelLabel77.Size = New System.Drawing.Size(75, 12)
+        Me.MouseWheelLabel77.TabIndex = 7
+        Me.MouseWheelLabel77.Text = "ﾎｲｰﾙｽﾞｰﾑ量"
         '
-        'ValueSlider2
+        'MouseWheelZoomBar
         '
-        Me.ValueSlider2.Location = New System.Drawing.Point(135, 112)
-        Me.ValueSlider2.Maximum = 16
-        Me.ValueSlider2.Minimum = 1
-        Me.ValueSlider2.Name = "MouseWheelZoomBar"
-        Me.ValueSlider2.Size = New System.Drawing.Size(223, 45)
-        Me.ValueSlider2.TabIndex = 6
-        Me.ValueSlider2.TickStyle = System.Windows.Forms.TickStyle.Both
-        Me.ValueSlider2.Value = 10
+        Me.MouseWheelZoomBar.Location = New System.Drawing.Point(135, 112)
+        Me.MouseWheelZoomBar.Maximum = 16
+        Me.MouseWheelZoomBar.Minimum = 1
+        Me.MouseWheelZoomBar.Name = "MouseWheelZoomBar"
+        Me.MouseWheelZoomBar.Size = New System.Drawing.Size(223, 45)
+        Me.MouseWheelZoomBar.TabIndex = 6
+        Me.MouseWheelZoomBar.TickStyle = System.Windows.Forms.TickStyle.Both
+        Me.MouseWheelZoomBar.Value = 10
         '
-        'CaptionLabel66
+        'MouseWheelLabel78
         '
-        Me.CaptionLabel66.AutoSize = True
-        Me.CaptionLabel66.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel66.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel66.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel66.Location = New System.Drawing.Point(355, 126)
-        Me.CaptionLabel66.Name = "Label78"
-        Me.CaptionLabel66.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel66.TabIndex = 10
-        Me.CaptionLabel66.Text = "大"
+        Me.MouseWheelLabel78.AutoSize = True
+        Me.MouseWheelLabel78.BackColor = System.Drawing.Color.Transparent
+        Me.MouseWheelLabel78.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseWheelLabel78.ForeColor = System.Drawing.Color.DarkCyan
+        Me.MouseWheelLabel78.Location = New System.Drawing.Point(355, 126)
+        Me.MouseWheelLabel78.Name = "Label78"
+        Me.MouseWheelLabel78.Size = New System.Drawing.Size(20, 13)
+        Me.MouseWheelLabel78.TabIndex = 10
+        Me.MouseWheelLabel78.Text = "大"
         '
-        'CaptionLabel67
+        'MouseWheelLabel79
         '
-        Me.CaptionLabel67.AutoSize = True
-        Me.CaptionLabel67.BackColor = System.Drawing.Color.Transparent
-        Me.CaptionLabel67.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CaptionLabel67.ForeColor = System.Drawing.Color.DarkCyan
-        Me.CaptionLabel67.Location = New System.Drawing.Point(118, 126)
-        Me.CaptionLabel67.Name = "Label79"
-        Me.CaptionLabel67.Size = New System.Drawing.Size(20, 13)
-        Me.CaptionLabel67.TabIndex = 9
-        Me.CaptionLabel67.Text = "小"
+        Me.MouseWheelLabel79.AutoSize = True
+        Me.MouseWheelLabel79.BackColor = System.Drawing.Color.Transparent
+        Me.MouseWheelLabel79.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MouseWheelLabel79.ForeColor = System.Drawing.Color.DarkCyan
+        Me.MouseWheelLabel79.Location = New System.Drawing.Point(118, 126)
+        Me.MouseWheelLabel79.Name = "Label79"
+        Me.MouseWheelLabel79.Size = New System.Drawing.Size(20, 13)
+        Me.MouseWheelLabel79.TabIndex = 9
+        Me.MouseWheelLabel79.Text = "小"
         '
         'SettingsForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(404, 690)
-        Me.Controls.Add(Me.ActionButton9)
-        Me.Controls.Add(Me.ActionButton8)
-        Me.Controls.Add(Me.ActionButton7)
+        Me.Controls.Add(Me.RestoreDefaultButton)
+        Me.Controls.Add(Me.OKButton)
+        Me.Controls.Add(Me.CancelCloseButton)
         Me.Controls.Add(Me.MainPanel)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
@@ -2585,47 +2585,47 @@ Partial Class SettingsForm
         Me.ShowInTaskbar = False
         Me.Text = "全体設定"
         Me.MainPanel.ResumeLayout(False)
-        Me.SectionGroup2.ResumeLayout(False)
-        Me.SectionGroup2.PerformLayout()
-        Me.AdvancedGroup.ResumeLayout(False)
-        Me.AdvancedGroup.PerformLayout()
-        CType(Me.ValueSlider1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.SectionGroup3.ResumeLayout(False)
-        Me.SectionGroup3.PerformLayout()
-        Me.SectionGroup1.ResumeLayout(False)
-        Me.SectionGroup1.PerformLayout()
-        Me.FooterGroup.ResumeLayout(False)
-        Me.FooterGroup.PerformLayout()
-        CType(Me.NumericSpinner, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ActionsGroup.ResumeLayout(False)
-        Me.ActionsGroup.PerformLayout()
-        Me.MarginGroup.ResumeLayout(False)
-        Me.MarginGroup.PerformLayout()
-        Me.TimeoutGroup.ResumeLayout(False)
-        Me.TimeoutGroup.PerformLayout()
-        Me.BorderGroup.ResumeLayout(False)
-        Me.BorderGroup.PerformLayout()
-        Me.ColorGroup.ResumeLayout(False)
-        Me.ColorGroup.PerformLayout()
-        CType(Me.PreviewUpDown, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.QualityUpDown, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.CountUpDown, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.LimitTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ScaleTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.OffsetTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.GainTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TintTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.WidthTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.DetailsGroup.ResumeLayout(False)
-        Me.DetailsGroup.PerformLayout()
-        CType(Me.VolumeTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.BrightnessTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ContrastTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.OptionsGroup.ResumeLayout(False)
-        Me.OptionsGroup.PerformLayout()
-        CType(Me.SpeedTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.DepthTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ValueSlider2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TriggerGroupBox11.ResumeLayout(False)
+        Me.TriggerGroupBox11.PerformLayout()
+        Me.RenderGroupBox.ResumeLayout(False)
+        Me.RenderGroupBox.PerformLayout()
+        CType(Me.AnimationEffectSpeedRateBar, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ExtendFolderGroupBox12.ResumeLayout(False)
+        Me.ExtendFolderGroupBox12.PerformLayout()
+        Me.GuidanceGroupBox10.ResumeLayout(False)
+        Me.GuidanceGroupBox10.PerformLayout()
+        Me.RadarGroupBox9.ResumeLayout(False)
+        Me.RadarGroupBox9.PerformLayout()
+        CType(Me.RadarWidthPixelNumericUpDown, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.CaptionGroupBox8.ResumeLayout(False)
+        Me.CaptionGroupBox8.PerformLayout()
+        Me.TenkeyGroupBox7.ResumeLayout(False)
+        Me.TenkeyGroupBox7.PerformLayout()
+        Me.LayerTitleGroupBox6.ResumeLayout(False)
+        Me.LayerTitleGroupBox6.PerformLayout()
+        Me.ThumbnailGroupBox5.ResumeLayout(False)
+        Me.ThumbnailGroupBox5.PerformLayout()
+        Me.GridGroupBox4.ResumeLayout(False)
+        Me.GridGroupBox4.PerformLayout()
+        CType(Me.TipSizePixelNumericUpDown, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BitmapThumbnailMaxSizeNumericUpDown, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RenderingDepthNumericUpDown, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.FogDensityBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PerspectiveYRatioBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PerspectiveXRatioBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PerspectivePowerBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.IconMerginPixelBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TipSpanZBar, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BackGroundGroupBox.ResumeLayout(False)
+        Me.BackGroundGroupBox.PerformLayout()
+        CType(Me.BackGroundOpacityBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BackGroundSizeYBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BackGroundSizeXBar, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.MouseGroupBox.ResumeLayout(False)
+        Me.MouseGroupBox.PerformLayout()
+        CType(Me.MouseMoveYBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.MouseMoveXBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.MouseWheelZoomBar, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
