@@ -13,11 +13,11 @@ Partial Public Class SettingsForm
     ''' The events carry no arguments, so a listener has to read the current values from
     ''' ExtraSettings itself.
     ''' </summary>
-    Public Delegate Sub GuidanceState()
+    Public Delegate Sub ValueChangedHandler()
     Public Delegate Sub ImmediateChangeHandler()
     Public Delegate Sub CloseRequestHandler()
 
-    Public Event ValueChanged As GuidanceState
+    Public Event ValueChanged As ValueChangedHandler
     Public Event ImmediateChange As ImmediateChangeHandler
     Public Event CloseRequested As CloseRequestHandler
 
@@ -311,14 +311,14 @@ Partial Public Class SettingsForm
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnIntervalChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles IconMerginPixelBar.Scroll
+    Private Sub OnIconMarginChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles IconMerginPixelBar.Scroll
         ExtraSettings.IconMargin = IconMerginPixelBar.Value
         IconMerginPixelLabel.Text = ExtraSettings.IconMargin
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnRatioChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TipSpanZBar.Scroll
+    Private Sub OnLayerSpanZChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TipSpanZBar.Scroll
         ' The inverse of the load scaling: position 25 stores 2.5.
         ExtraSettings.LayerSpanZ = TipSpanZBar.Value / 10.0
         TipSpanZLabel.Text = ExtraSettings.LayerSpanZ.ToString("F1")
@@ -326,14 +326,14 @@ Partial Public Class SettingsForm
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnFactorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerspectivePowerBar.Scroll
+    Private Sub OnPerspectivePowerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerspectivePowerBar.Scroll
         ExtraSettings.PerspectivePower = PerspectivePowerBar.Value / 20.0
         PerspectivePowerLabel.Text = ExtraSettings.PerspectivePower.ToString("F2")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnSpeedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundOpacityBar.Scroll
+    Private Sub OnBackgroundOpacityChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundOpacityBar.Scroll
         ' Position 37 stores 0.74.
         ExtraSettings.BackgroundOpacity = BackGroundOpacityBar.Value / 50.0
         BackGroundOpacityLabel.Text = ExtraSettings.BackgroundOpacity.ToString("F2")
@@ -341,7 +341,7 @@ Partial Public Class SettingsForm
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnWeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerspectiveXRatioBar.Scroll
+    Private Sub OnPerspectiveXRatioChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerspectiveXRatioBar.Scroll
         ' Raises ImmediateChange instead of ValueChanged; only this bar and the Y ratio bar do so.
         ExtraSettings.PerspectiveXRatio = PerspectiveXRatioBar.Value / 20.0
         PerspectiveXRatioLabel.Text = ExtraSettings.PerspectiveXRatio.ToString("F2")
@@ -349,28 +349,28 @@ Partial Public Class SettingsForm
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnDensityChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerspectiveYRatioBar.Scroll
+    Private Sub OnPerspectiveYRatioChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PerspectiveYRatioBar.Scroll
         ExtraSettings.PerspectiveYRatio = PerspectiveYRatioBar.Value / 20.0
         PerspectiveYRatioLabel.Text = ExtraSettings.PerspectiveYRatio.ToString("F2")
         RaiseChanged(True)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnWidthChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseMoveXBar.Scroll
+    Private Sub OnMouseMoveRateXChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseMoveXBar.Scroll
         ExtraSettings.MouseMoveRateX = MouseMoveXBar.Value / 10.0
         MouseMoveXLabel.Text = ExtraSettings.MouseMoveRateX.ToString("F1")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnHeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseMoveYBar.Scroll
+    Private Sub OnMouseMoveRateYChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseMoveYBar.Scroll
         ExtraSettings.MouseMoveRateY = MouseMoveYBar.Value / 10.0
         MouseMoveYLabel.Text = ExtraSettings.MouseMoveRateY.ToString("F1")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnScaleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseWheelZoomBar.Scroll
+    Private Sub OnMouseWheelZoomRateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseWheelZoomBar.Scroll
         ExtraSettings.MouseWheelZoomRate = MouseWheelZoomBar.Value / 20.0
         MouseWheelZoomLabel.Text = ExtraSettings.MouseWheelZoomRate.ToString("F2")
         RaiseChanged(False)
@@ -397,7 +397,7 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnInvertZChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseInvertedWheelCheckBox.CheckedChanged
+    Private Sub OnInvertWheelChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseInvertedWheelCheckBox.CheckedChanged
         If Me.MouseInvertedWheelCheckBox.Checked Then
             ExtraSettings.MouseInvertWheel = AppSettings.InvertMode.Inverted
         Else
@@ -407,74 +407,74 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnUseDefaultChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseRestoreAxisCheckBox.CheckedChanged
+    Private Sub OnMouseRestoreChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MouseRestoreAxisCheckBox.CheckedChanged
         ExtraSettings.MouseRestore = Me.MouseRestoreAxisCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnMarginChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundSizeXBar.Scroll
+    Private Sub OnBackgroundWidthChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundSizeXBar.Scroll
         ExtraSettings.BackgroundSizeWidth = Me.BackGroundSizeXBar.Value / 10.0
         Me.BackGroundSizeXLabel.Text = ExtraSettings.BackgroundSizeWidth.ToString("F1")
         RaiseChanged(False)
     End Sub
 
     'スクロールバーの値変更
-    Private Sub OnPaddingChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundSizeYBar.Scroll
+    Private Sub OnBackgroundHeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundSizeYBar.Scroll
         ExtraSettings.BackgroundSizeHeight = Me.BackGroundSizeYBar.Value / 10.0
         Me.BackGroundSizeYLabel.Text = ExtraSettings.BackgroundSizeHeight.ToString("F1")
         RaiseChanged(False)
     End Sub
 
     'ボタンクリック
-    Private Sub PickAccentColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundBackColorButton.Click
+    Private Sub PickBackgroundColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundBackColorButton.Click
         If ChooseColor(ExtraSettings.BackgroundColor) Then
             GraphicsUtil.StyleLabel(Me.BackGroundBackColorLabel, ExtraSettings.BackgroundColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub OnFirstButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileExecuteTriggerComboBox.SelectedIndexChanged
+    Private Sub OnFileExecuteTriggerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileExecuteTriggerComboBox.SelectedIndexChanged
         ExtraSettings.LauncherTriggerFileExecute = Me.IndexToMouseButtons(Me.FileExecuteTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnSecondButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileExplorerTriggerComboBox.SelectedIndexChanged
+    Private Sub OnFileExplorerTriggerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileExplorerTriggerComboBox.SelectedIndexChanged
         ExtraSettings.LauncherTriggerFileExplorer = Me.IndexToMouseButtons(Me.FileExplorerTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnThirdButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderExtendTriggerComboBox.SelectedIndexChanged
+    Private Sub OnFolderExtendTriggerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderExtendTriggerComboBox.SelectedIndexChanged
         ExtraSettings.LauncherTriggerFolderExtend = Me.IndexToMouseButtons(Me.FolderExtendTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnFourthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderExplorerTriggerComboBox.SelectedIndexChanged
+    Private Sub OnFolderExplorerTriggerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderExplorerTriggerComboBox.SelectedIndexChanged
         ExtraSettings.LauncherTriggerFolderExplorer = Me.IndexToMouseButtons(Me.FolderExplorerTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnFifthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextMenuTriggerComboBox.SelectedIndexChanged
+    Private Sub OnContextMenuTriggerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextMenuTriggerComboBox.SelectedIndexChanged
         ExtraSettings.LauncherTriggerContextMenu = Me.IndexToMouseButtons(Me.ContextMenuTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnSixthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackwardTriggerComboBox.SelectedIndexChanged
+    Private Sub OnBackwardTriggerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackwardTriggerComboBox.SelectedIndexChanged
         ExtraSettings.LauncherTriggerBackward = Me.IndexToMouseButtons(Me.BackwardTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnSeventhButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BlankVanishTriggerComboBox.SelectedIndexChanged
+    Private Sub OnBlankVanishTriggerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BlankVanishTriggerComboBox.SelectedIndexChanged
         ExtraSettings.LauncherTriggerBlankVanish = Me.IndexToMouseButtons(Me.BlankVanishTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnEighthButtonChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BlankBackwardTriggerComboBox.SelectedIndexChanged
+    Private Sub OnBlankBackwardTriggerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BlankBackwardTriggerComboBox.SelectedIndexChanged
         ExtraSettings.LauncherTriggerBlankBackward = Me.IndexToMouseButtons(Me.BlankBackwardTriggerComboBox.SelectedIndex)
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnDelayChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TipSizePixelNumericUpDown.ValueChanged
+    Private Sub OnIconSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TipSizePixelNumericUpDown.ValueChanged
         ' Returns without effect while ExtraSettings is Nothing, which would otherwise throw on
         ' the next line.
         If ExtraSettings Is Nothing Then Exit Sub
@@ -482,46 +482,46 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnStepChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FogDensityBar.Scroll
+    Private Sub OnFogDensityChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FogDensityBar.Scroll
         ' The inverse of the load: position 8 stores 32.
         ExtraSettings.FogDensity = Me.FogDensityBar.Value * 4
         Me.FogDensityLabel.Text = ExtraSettings.FogDensity
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnLimitChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenderingDepthNumericUpDown.ValueChanged
+    Private Sub OnRenderingDepthChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenderingDepthNumericUpDown.ValueChanged
         If ExtraSettings Is Nothing Then Exit Sub
         ExtraSettings.RenderingDepth = Convert.ToInt32(Me.RenderingDepthNumericUpDown.Value)
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickBorderColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectedRectColor1Button.Click
+    Private Sub PickSelectColor1(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectedRectColor1Button.Click
         If ChooseColor(ExtraSettings.SelectColor1) Then
             GraphicsUtil.StyleLabel(Me.SelectedRectColor1Label, ExtraSettings.SelectColor1)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickShadowColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectedRectColor2Button.Click
+    Private Sub PickSelectColor2(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectedRectColor2Button.Click
         If ChooseColor(ExtraSettings.SelectColor2) Then
             GraphicsUtil.StyleLabel(Me.SelectedRectColor2Label, ExtraSettings.SelectColor2)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub OnGapChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BitmapThumbnailMaxSizeNumericUpDown.ValueChanged
+    Private Sub OnThumbnailMaxSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BitmapThumbnailMaxSizeNumericUpDown.ValueChanged
         If ExtraSettings Is Nothing Then Exit Sub
         ExtraSettings.BitmapThumbnailMaxSize = Convert.ToInt32(Me.BitmapThumbnailMaxSizeNumericUpDown.Value)
         RaiseChanged(False)
     End Sub
 
     'チェック変更
-    Private Sub OnEnableHintChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtendFolderLayerCheckBox.CheckedChanged
+    Private Sub OnExtendFolderLayerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtendFolderLayerCheckBox.CheckedChanged
         ExtraSettings.ExtendFolderLayer = Me.ExtendFolderLayerCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickHighlightColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtendFolderFileDeployOrderButton.Click
+    Private Sub PickExtendFolderSymbolColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtendFolderFileDeployOrderButton.Click
         If ChooseColor(ExtraSettings.ExtendFolderSymbolColor) Then
             GraphicsUtil.StyleLabel(Me.ExtendFolderSymbolColorLabel, ExtraSettings.ExtendFolderSymbolColor)
             RaiseChanged(False)
@@ -529,19 +529,19 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnRepeatChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridVisibleCheckBox.CheckedChanged
+    Private Sub OnGridVisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridVisibleCheckBox.CheckedChanged
         ExtraSettings.GridVisible = Me.GridVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickBackgroundColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridColorButton.Click
+    Private Sub PickGridColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridColorButton.Click
         If ChooseColor(ExtraSettings.GridColor) Then
             GraphicsUtil.StyleLabel(Me.GridColorLabel, ExtraSettings.GridColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickMainFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionFontButton.Click
+    Private Sub PickCaptionFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionFontButton.Click
         If ChooseFont(ExtraSettings.CaptionFont) Then
             ExtraSettings.CaptionFont = Me.FontPicker.Font
             Me.CaptionFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.CaptionFont)
@@ -549,14 +549,14 @@ Partial Public Class SettingsForm
         End If
     End Sub
 
-    Private Sub PickTextColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionBackColorButton.Click
+    Private Sub PickCaptionBackColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionBackColorButton.Click
         If ChooseColor(ExtraSettings.CaptionBackColor) Then
             GraphicsUtil.StyleLabel(Me.CaptionBackColorLabel, ExtraSettings.CaptionBackColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickSecondaryColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionForeColorButton.Click
+    Private Sub PickCaptionForeColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionForeColorButton.Click
         If ChooseColor(ExtraSettings.CaptionForeColor) Then
             GraphicsUtil.StyleLabel(Me.CaptionForeColorLabel, ExtraSettings.CaptionForeColor)
             RaiseChanged(False)
@@ -569,12 +569,12 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnShowIconChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleVisibleCheckBox.CheckedChanged
+    Private Sub OnTitleVisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleVisibleCheckBox.CheckedChanged
         ExtraSettings.TitleVisible = Me.LayerTitleVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickSecondaryFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleFontButton.Click
+    Private Sub PickTitleFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleFontButton.Click
         If ChooseFont(ExtraSettings.TitleFont) Then
             ExtraSettings.TitleFont = Me.FontPicker.Font
             Me.LayerTitleFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TitleFont)
@@ -582,7 +582,7 @@ Partial Public Class SettingsForm
         End If
     End Sub
 
-    Private Sub PickIconColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleForeColorButton.Click
+    Private Sub PickTitleForeColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayerTitleForeColorButton.Click
         If ChooseColor(ExtraSettings.TitleForeColor) Then
             GraphicsUtil.StyleLabel(Me.LayerTitleForeColorLabel, ExtraSettings.TitleForeColor)
             RaiseChanged(False)
@@ -594,14 +594,14 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickFrameColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyOddNumberColorButton.Click
+    Private Sub PickTenkeyOddColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyOddNumberColorButton.Click
         If ChooseColor(ExtraSettings.TenkeyOddColor) Then
             GraphicsUtil.StyleLabel(Me.TenkeyOddNumberColorLabel, ExtraSettings.TenkeyOddColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickGridColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyEvenNumberColorButton.Click
+    Private Sub PickTenkeyEvenColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyEvenNumberColorButton.Click
         If ChooseColor(ExtraSettings.TenkeyEvenColor) Then
             GraphicsUtil.StyleLabel(Me.TenkeyEvenNumberColorLabel, ExtraSettings.TenkeyEvenColor)
             RaiseChanged(False)
@@ -613,7 +613,7 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickTitleFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyGuideFontButton.Click
+    Private Sub PickTenkeyFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenkeyGuideFontButton.Click
         If ChooseFont(ExtraSettings.TenkeyFont) Then
             ExtraSettings.TenkeyFont = Me.FontPicker.Font
             Me.TenkeyGuideFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.TenkeyFont)
@@ -622,12 +622,12 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnAntialiasChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CenterGuideVisibleCheckBox.CheckedChanged
+    Private Sub OnCenterGuideVisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CenterGuideVisibleCheckBox.CheckedChanged
         ExtraSettings.CenterGuideVisible = Me.CenterGuideVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickShadeColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CenterGuideColorButton.Click
+    Private Sub PickCenterGuideColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles CenterGuideColorButton.Click
         If ChooseColor(ExtraSettings.CenterGuideColor) Then
             GraphicsUtil.StyleLabel(Me.CenterGuideColorLabel, ExtraSettings.CenterGuideColor)
             RaiseChanged(False)
@@ -635,26 +635,26 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnSmoothChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarVisibleCheckBox.CheckedChanged
+    Private Sub OnRadarVisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarVisibleCheckBox.CheckedChanged
         ExtraSettings.RadarVisible = Me.RadarVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickLineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarBlipColorButton.Click
+    Private Sub PickRadarBlipColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarBlipColorButton.Click
         If ChooseColor(ExtraSettings.RadarBlipColor) Then
             GraphicsUtil.StyleLabel(Me.RadarBlipColorLabel, ExtraSettings.RadarBlipColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickFillColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarBackColorButton.Click
+    Private Sub PickRadarBackColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarBackColorButton.Click
         If ChooseColor(ExtraSettings.RadarBackColor) Then
             GraphicsUtil.StyleLabel(Me.RadarBackColorLabel, ExtraSettings.RadarBackColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickOutlineColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarVisibleAreaColorButton.Click
+    Private Sub PickRadarVisibleAreaColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadarVisibleAreaColorButton.Click
         If ChooseColor(ExtraSettings.RadarVisibleAreaColor) Then
             GraphicsUtil.StyleLabel(Me.RadarVisibleAreaColorLabel, ExtraSettings.RadarVisibleAreaColor)
             RaiseChanged(False)
@@ -666,19 +666,19 @@ Partial Public Class SettingsForm
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnOffsetChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadarWidthPixelNumericUpDown.ValueChanged
+    Private Sub OnRadarWidthChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadarWidthPixelNumericUpDown.ValueChanged
         If ExtraSettings Is Nothing Then Exit Sub
         ExtraSettings.RadarWidth = Convert.ToInt32(Me.RadarWidthPixelNumericUpDown.Value)
         RaiseChanged(False)
     End Sub
 
     'チェック変更
-    Private Sub OnCompactChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceVisibleCheckBox.CheckedChanged
+    Private Sub OnGuidanceVisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceVisibleCheckBox.CheckedChanged
         ExtraSettings.GuidanceVisible = Me.GuidanceVisibleCheckBox.Checked
         RaiseChanged(False)
     End Sub
 
-    Private Sub PickStatusFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceFontButton.Click
+    Private Sub PickGuidanceFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceFontButton.Click
         If ChooseFont(ExtraSettings.GuidanceFont) Then
             ExtraSettings.GuidanceFont = Me.FontPicker.Font
             Me.GuidanceFontLabel.Text = GraphicsUtil.DescribeFont(ExtraSettings.GuidanceFont)
@@ -686,14 +686,14 @@ Partial Public Class SettingsForm
         End If
     End Sub
 
-    Private Sub PickAltColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceForeColorButton.Click
+    Private Sub PickGuidanceForeColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceForeColorButton.Click
         If ChooseColor(ExtraSettings.GuidanceForeColor) Then
             GraphicsUtil.StyleLabel(Me.GuidanceForeColorLabel, ExtraSettings.GuidanceForeColor)
             RaiseChanged(False)
         End If
     End Sub
 
-    Private Sub PickCaptionColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceBackColorButton.Click
+    Private Sub PickGuidanceBackColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles GuidanceBackColorButton.Click
         If ChooseColor(ExtraSettings.GuidanceBackColor) Then
             GraphicsUtil.StyleLabel(Me.GuidanceBackColorLabel, ExtraSettings.GuidanceBackColor)
             RaiseChanged(False)
@@ -712,7 +712,7 @@ Partial Public Class SettingsForm
         ' writes into ExtraSettings at once for preview. _displaySettings is assigned only here,
         ' so closing can restore the old values only when the form is opened through this method.
         Me.TakeSnapshot()
-        ' Discard is the default, so every way of closing except ConfirmButton goes through the
+        ' Discard is the default, so every way of closing except OKButton goes through the
         ' restore path in HandleFormClosing.
         Me._closeMode = CloseMode.Discard
         ' Cleared on each opening, so the close prompt reflects only edits made while this dialog
@@ -725,7 +725,7 @@ Partial Public Class SettingsForm
 #Region "数値保存"
     '数値保存
     Private Sub TakeSnapshot()
-        ' This copy is what ApplyAndClose and HandleFormClosing pass to CopyFrom.
+        ' This copy is what CancelAndClose and HandleFormClosing pass to CopyFrom.
         Me._displaySettings = ExtraSettings.Clone
     End Sub
 #End Region
@@ -735,7 +735,7 @@ Partial Public Class SettingsForm
     ''' ShowModal. ValueChanged is raised so listeners pick up the restored values. Close then runs
     ''' HandleFormClosing in Discard mode, which still shows the prompt when changes are pending.
     ''' </summary>
-    Private Sub ApplyAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelCloseButton.Click
+    Private Sub CancelAndClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelCloseButton.Click
         ExtraSettings.CopyFrom(Me._displaySettings)
         If Me._hasPendingChanges = True Then
             RaiseChanged(False)
@@ -805,19 +805,19 @@ Partial Public Class SettingsForm
     End Sub
 #End Region
 
-    Private Sub OnTimeoutChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnimationEffectSpeedRateBar.Scroll
+    Private Sub OnAnimationSpeedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnimationEffectSpeedRateBar.Scroll
         ExtraSettings.AnimationEffectSpeedRate = AnimationEffectSpeedRateBar.Value / 10.0
         AnimationEffectSpeedRateLabel.Text = ExtraSettings.AnimationEffectSpeedRate
         RaiseChanged(False)
     End Sub
 
-    Private Sub OnViewModeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtendFolderFileDeployOrderComboBox.SelectedIndexChanged
+    Private Sub OnDeployOrderChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtendFolderFileDeployOrderComboBox.SelectedIndexChanged
         ExtraSettings.ExtendFolderFileDeployOrder = CType(ExtendFolderFileDeployOrderComboBox.SelectedIndex, AppSettings.DeployOrder)
         RaiseChanged(False)
     End Sub
 
     'チェック変更
-    Private Sub OnShowClockChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundUseScreenshotCheckBox.CheckedChanged
+    Private Sub OnUseScreenshotChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGroundUseScreenshotCheckBox.CheckedChanged
         ExtraSettings.UseScreenshot = BackGroundUseScreenshotCheckBox.Checked
         RaiseChanged(False)
     End Sub
@@ -864,7 +864,7 @@ Partial Public Class SettingsForm
     End Sub
 
     'チェック変更
-    Private Sub OnShowGridChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles KeepLastLayerCheckBox.CheckedChanged
+    Private Sub OnKeepLastLayerChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles KeepLastLayerCheckBox.CheckedChanged
         ExtraSettings.KeepLastLayer = KeepLastLayerCheckBox.Checked
         RaiseChanged(False)
     End Sub

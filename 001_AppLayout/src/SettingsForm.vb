@@ -261,7 +261,7 @@ Partial Public Class SettingsForm
     Private _displaySettings As AppSettings
     Private _hasPendingChanges As Boolean
     Private _savedSettings As AppSettings
-    Private _guidanceState As GuidanceState
+    Private _valueChangedHandler As ValueChangedHandler
     Private _immediateChangeHandler As ImmediateChangeHandler
     Private _closeRequestHandler As CloseRequestHandler
 #End Region
