@@ -235,7 +235,7 @@ Public Class EditorTests
                                                  End Sub)
             host.Editor.DefaultSettingsMenuItem.PerformClick()
             Assert.Equal(CType(1, AppSettings.GateFigure), host.Settings.GateChipDefaultFigure)
-            Assert.Equal(AppSettings.CaptionKind.Outline, host.Settings.TextChipDefaultCreateTextType)
+            Assert.Equal(AppSettings.CaptionKind.FullPath, host.Settings.TextChipDefaultCreateTextType)
             Assert.Equal(caption, host.Settings.CaptionDefaultType)
             host.Editor.Hide()
         End Using

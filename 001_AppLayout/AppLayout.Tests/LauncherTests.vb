@@ -31,7 +31,7 @@ Public Class LauncherTests
             Assert.True(Running.Pump(Function() Chip(host, 1, 0) Is host.Launcher.CurrentState.Focus))
             Dim panX As Double = host.Launcher.IconLayer.PanX, panY As Double = host.Launcher.IconLayer.PanY
             Running.Press("Home")
-            Assert.True(Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.StartPosCancelled))
+            Assert.True(Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.ReturnFocus))
             Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
             Assert.Equal(panX, host.Launcher.IconLayer.PanX, 1.0)
             Assert.Equal(panY, host.Launcher.IconLayer.PanY, 1.0)
@@ -102,7 +102,7 @@ Public Class LauncherTests
             host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyHome))
             Assert.True(Running.Pump(Function() host.Launcher.IconLayer.CurrentItem Is start))
             ' The step back ends by moving to the start position, which runs as an effect of its own.
-            Assert.True(Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.StartPosCancelled))
+            Assert.True(Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.ReturnFocus))
         End Using
     End Sub
 

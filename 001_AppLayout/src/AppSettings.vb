@@ -47,11 +47,9 @@ Public Class AppSettings
     ''' changes what existing files load as.
     ''' </summary>
     Public Enum CaptionKind
-        Plain = 0
-        Shadow = 1
-        Outline = 2
-        Filename = Plain
-        TrimExt = Shadow
+        Filename = 0
+        TrimExt = 1
+        FullPath = 2
     End Enum
 #End Region
 #Region "ファイル入出力"
@@ -130,8 +128,8 @@ Public Class AppSettings
         Me.TextChipDefaultForeColor = Color.White '文字チップ既定文字色
         Me.TextChipDefaultBackColor = Color.Transparent '文字チップ既定背景色
         Me.TextChipDefaultCreate = True '既定文字チップを優先に作成するか
-        Me.TextChipDefaultCreateDirection = CreateDirection.Right '文字方向の既定値
-        Me.TextChipDefaultCreateTextType = CaptionKind.Plain
+        Me.TextChipDefaultCreateDirection = CreateDirection.RightAbove '文字方向の既定値
+        Me.TextChipDefaultCreateTextType = CaptionKind.Filename
         ' Saved as width then height, as one joined field.
         Me.TextChipDefaultCreateSize = New Size(2, 1) '一文字の幅
         Me.TextChipDefaultCreateAlign = TextOverlay.AnchorPosition.MiddleLeft
@@ -153,7 +151,7 @@ Public Class AppSettings
         Me.MouseWheelZoomRate = 0.1 '奥行き量に乗ずる倍率
         '-----フォルダレイヤー展開
         Me.ExtendFolderLayer = True
-        Me.ExtendFolderFileDeployOrder = DeployOrder.Ascending 'ファイル配置順番
+        Me.ExtendFolderFileDeployOrder = DeployOrder.左右優先 'ファイル配置順番
         Me.ExtendFolderSymbolColor = Color.Cyan 'フォルダ記号の色
         '-----ランチャートリガーについて
         Me.LauncherTriggerFileExecute = MouseButtons.Left 'ファイルの実行
@@ -196,15 +194,15 @@ Public Class AppSettings
         Me.CaptionBackColor = Color.LightSlateGray
         Me.CaptionForeColor = Color.Linen
         Me.CaptionOffsetY = 40
-        Me.CaptionDefaultType = CaptionKind.Shadow
+        Me.CaptionDefaultType = CaptionKind.TrimExt
         '-----ゲートチップ
         Me.GateChipDefaultColor = Color.LawnGreen  '既定の色
-        Me.GateChipDefaultFigure = GateFigure.Diamond '既定の記号
+        Me.GateChipDefaultFigure = GateFigure.Polygon6 '既定の記号
         '-----タイトル
         Me.TitleVisible = True  '表示非表示
         Me.TitleFont = New Font("MS UI Gothic", 18)  'フォント
         Me.TitleForeColor = Color.Lavender  '文字色
-        Me.TitleDirection = TitlePlacement.Bottom  '文字方向
+        Me.TitleDirection = TitlePlacement.BottomRight  '文字方向
         '-----ガイダンス
         Me.TenkeyOddColor = Color.AliceBlue    '奇数色
         Me.TenkeyEvenColor = Color.MediumAquamarine  '偶数色
@@ -223,7 +221,7 @@ Public Class AppSettings
         '-----座標ガイド
         Me.GuidanceVisible = True ' 表示非表示
         Me.GuidanceFont = New Font("ＭＳ ゴシック", 10) '文字フォント
-        Me.GuidanceDirection = GuidancePlacement.Horizontal
+        Me.GuidanceDirection = GuidancePlacement.LeftTop
         Me.GuidanceForeColor = Color.NavajoWhite ' 文字色
         Me.GuidanceBackColor = Color.FromArgb(65, 65, 65) ' 背景色
 
@@ -243,7 +241,7 @@ Public Class AppSettings
             Me.MouseRestore = CBool(e_serialzeObject.SelectSingleNode("root/control/mouserestore").InnerText)
             Me.KeepLastLayer = CBool(e_serialzeObject.SelectSingleNode("root/control/keeplastlayer").InnerText)
             ' Enum values come back through CInt with no range check, so any integer is accepted.
-            ' For example, -1 gives InvertMode.Reversed, while 5 gives an InvertMode value that
+            ' For example, -1 gives InvertMode.Inverted, while 5 gives an InvertMode value that
             ' matches no member.
             Me.MouseInvertX = CInt(e_serialzeObject.SelectSingleNode("root/control/mouseinvertx").InnerText)
             Me.MouseInvertY = CInt(e_serialzeObject.SelectSingleNode("root/control/mouseinverty").InnerText)
@@ -614,16 +612,11 @@ Public Class AppSettings
     ''' files load as.
     ''' </summary>
     Public Enum DebugLevel
-        Off = 0
-        [Error] = 1
-        Warning = 2
-        Info = 3
-        Verbose = 4
-        None = Off
-        z = [Error]
-        fps = Warning
-        zFps = Info
-        zFpsXY = Verbose
+        None = 0
+        z = 1
+        fps = 2
+        zFps = 3
+        zFpsXY = 4
     End Enum
 #Region "コントロール"
 #Region "かく自然変換"
@@ -635,9 +628,8 @@ Public Class AppSettings
         ''' <summary>
         ''' The file holds -1 or 1 directly, since the value is written as its integer.
         ''' </summary>
-        Reversed = -1
+        Inverted = -1
         Normal = 1
-        Inverted = Reversed
     End Enum
     ''' <summary>
     ''' カーソルの左右変換度合を示す値を取得または設定します。
@@ -757,9 +749,8 @@ Public Class AppSettings
     ''' フォルダレイヤー展開時のファイル配置順番を示す値。
     ''' </summary>
     Public Enum DeployOrder
-        Ascending = 0
-        Descending = 1
-        左右優先 = Ascending
+        左右優先 = 0
+        上下優先 = 1
     End Enum
     Public Property ExtendFolderFileDeployOrder() As DeployOrder
         Get
@@ -1607,44 +1598,34 @@ Public Class AppSettings
     ''' stay stable.
     ''' </summary>
     Public Enum CreateDirection
-        Up = 0
-        Right = 1
-        Down = 2
-        Left = 3
-        Inner = Up
-        RightAbove = Right
-        Above = Down
-        LeftAbove = Left
+        Inner = 0
+        RightAbove = 1
+        Above = 2
+        LeftAbove = 3
     End Enum
     ''' <summary>
     ''' Stored in the file as its integer value for the title direction, so the numbers must stay
     ''' stable.
     ''' </summary>
     Public Enum TitlePlacement
-        Left = 0
-        Top = 1
-        Right = 2
-        Bottom = 3
-        Center = 4
-        Diagonal = 5
+        TopLeft = 0
+        TopCenter = 1
+        TopRight = 2
+        BottomRight = 3
+        BottomCenter = 4
+        BottomLeft = 5
     End Enum
     ''' <summary>
     ''' Stored in the file as its integer value for the guidance direction, so the numbers must stay
     ''' stable.
     ''' </summary>
     Public Enum GuidancePlacement
-        Horizontal = 0
-        Vertical = 1
-        Left = 2
-        Right = 3
-        Top = 4
-        Bottom = 5
-        LeftTop = Horizontal
-        RightTop = Vertical
-        RightCenter = Left
-        RightBottom = Right
-        LeftBottom = Top
-        LeftCenter = Bottom
+        LeftTop = 0
+        RightTop = 1
+        RightCenter = 2
+        RightBottom = 3
+        LeftBottom = 4
+        LeftCenter = 5
     End Enum
     ''' <summary>
     ''' Stored in the file as its integer value for the radar position, so the numbers must stay
@@ -1652,31 +1633,19 @@ Public Class AppSettings
     ''' </summary>
     Public Enum RadarAnchor
         TopLeft = 0
-        Top = 1
+        TopCenter = 1
         TopRight = 2
-        Right = 3
+        MiddleRight = 3
         BottomRight = 4
-        Bottom = 5
+        BottomCenter = 5
         BottomLeft = 6
-        Left = 7
-        TopCenter = Top
-        MiddleRight = Right
-        BottomCenter = Bottom
-        MiddleLeft = Left
+        MiddleLeft = 7
     End Enum
     ''' <summary>
     ''' Stored in the file as its integer value for the gate chip figure, so the numbers must stay
     ''' stable.
     ''' </summary>
     Public Enum GateFigure
-        Circle = 7
-        Square = 1
-        Triangle = 2
-        Diamond = 3
-        Pentagon = 4
-        Hexagon = 5
-        Star = 6
-        Cross = 7
         Polygon3 = 0
         Polygon4 = 1
         Polygon5 = 2
@@ -1684,24 +1653,11 @@ Public Class AppSettings
         Polygon8 = 4
         Polygon10 = 5
         Polygon12 = 6
+        Circle = 7
     End Enum
     Public Enum ShapeKind
-        Rectangle = 0
-        Ellipse = 1
-        Line = 2
-        Arrow = 3
-        Polygon = 4
-        Text = 5
-        Image = 6
-        Group = 7
-        Link = 8
-        Folder = 9
-        File = 10
-        Program = 11
-        Url = 12
-        Shortcut = 13
-        ExtraButton1 = 0
-        ExtraButton2 = 1
+        XButton1 = 0
+        XButton2 = 1
         MiddleButton = 2
         AltDouble = 3
         CtrlDouble = 4
@@ -1713,8 +1669,6 @@ Public Class AppSettings
         ShiftDouble = 10
         WheelUpDownUp = 11
         WheelDownUpDown = 12
-        XButton1 = ExtraButton1
-        XButton2 = ExtraButton2
     End Enum
     Public Enum SizeLevel
         Small = 0
@@ -1730,7 +1684,7 @@ Public Class AppSettings
     Public Sub New()
         Me.ExtendFolderLayer = True
         Me.KeepLastLayer = False
-        Me.DebugStatus = DebugLevel.Off
+        Me.DebugStatus = DebugLevel.None
         Me.ShowTutorial = False
 
         ' The cache is created before loading, so it exists whichever load result follows.

@@ -21,8 +21,6 @@ Partial Public Class ConfigMainForm
     Public Enum ClipboardAction As Integer
         Cut = 0
         Copy = 1
-        平行移動 = Cut
-        コピー配置 = Copy
     End Enum
 #End Region
 
@@ -410,7 +408,7 @@ Partial Public Class ConfigMainForm
             Dim gate As GradientShape = CType(Me.IconLayer.CurrentItem.NodeAt(BackgroundPoint.X, BackgroundPoint.Y), GradientShape)
             If gate.EndPort IsNot Nothing Then
                 Me.IconLayer.CurrentItem.Focus = gate
-                Me.StartEffect(DisplaySettings.ZoomLevel.EnterLayer)
+                Me.StartEffect(DisplaySettings.ZoomLevel.ZoomIn)
             End If
         End If
     End Sub
@@ -576,7 +574,7 @@ Partial Public Class ConfigMainForm
                     Me.TextTipPanel.BindRelation(Me.IconLayer.CurrentItem.NodeAt(p.X, p.Y))
                     Me.TextTipPanel.RelationSelected = False
                     Me.TextTipPanel.PrepareLayout()
-                    Me.StartEffect(DisplaySettings.ZoomLevel.RelationBound)
+                    Me.StartEffect(DisplaySettings.ZoomLevel.SelectionZoom)
                 Else
                     MessageBox.Show("チップのある箇所を選んでください。", "初期表示位置の選択", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End If
@@ -661,7 +659,7 @@ Partial Public Class ConfigMainForm
         ' 画面を更新
         Me.IconLayer.RefreshView()
 
-        Me.StartEffect(DisplaySettings.ZoomLevel.FileTipCreated)
+        Me.StartEffect(DisplaySettings.ZoomLevel.IconPulse)
         ResultFileTip = Nothing
     End Sub
 
@@ -678,7 +676,7 @@ Partial Public Class ConfigMainForm
     Private Sub On_LinkGateTipPanel_LinkTipSelected(ByVal targetLayer As NodeGraph) Handles LinkGateTipPanel.LinkTipSelected
         Me.LinkTargetLayer = targetLayer
         ' The actual linking happens when this effect completes, in OnEffectCompleted.
-        Me.StartEffect(DisplaySettings.ZoomLevel.LinkTargetSelected)
+        Me.StartEffect(DisplaySettings.ZoomLevel.Idle)
     End Sub
 
     ''' <summary>ゲートのリンク先に置かれたマーカーを外す</summary>
@@ -726,7 +724,7 @@ Partial Public Class ConfigMainForm
                 Me.LayersControl.Enabled = True
                 targetLayer.Pinned = Nothing
                 Me.IconLayer.CustomPatternItem = Me.IconLayer.CurrentItem
-                Me.StartEffect(DisplaySettings.ZoomLevel.LinkModeEnd)
+                Me.StartEffect(DisplaySettings.ZoomLevel.PatternHide)
             Case True
                 ' While a link target is chosen, the tree is locked so the current layer cannot
                 ' change. The target layer is drawn over the current one at the current scale.
@@ -735,7 +733,7 @@ Partial Public Class ConfigMainForm
                 Me.IconLayer.CustomPatternItem = targetLayer
                 Me.IconLayer.CustomPatternScale = Me.IconLayer.CurrentItem.Scale
                 Me.IconLayer.CurrentItem.Pinned = Nothing
-                Me.StartEffect(DisplaySettings.ZoomLevel.LinkModeStart)
+                Me.StartEffect(DisplaySettings.ZoomLevel.PatternShow)
         End Select
         Me.IconLayer.Invalidate()
     End Sub
@@ -823,7 +821,7 @@ Partial Public Class ConfigMainForm
     ''' <summary>画面効果が終わった時</summary>
     Protected Overrides Sub OnEffectCompleted(ByVal e As DisplaySettings.ZoomLevel)
         Select Case e
-            Case DisplaySettings.ZoomLevel.LinkTargetSelected
+            Case DisplaySettings.ZoomLevel.Idle
                 ' The gate is held in a local so that it can be restored as Focus after the tree
                 ' rebuild below.
                 Dim gate As GradientShape = CType(Me.LinkGateTipPanel.CurrentItem.Focus, GradientShape)
@@ -842,13 +840,13 @@ Partial Public Class ConfigMainForm
                 Me.IconLayer.CurrentItem.Focus = gate
                 Me.IconLayer.Invalidate()
                 Me.SuppressPanelUpdate = False
-                Me.StartEffect(DisplaySettings.ZoomLevel.LinkCompleted)
-            Case DisplaySettings.ZoomLevel.MoveToStartPosition
+                Me.StartEffect(DisplaySettings.ZoomLevel.FadeReset)
+            Case DisplaySettings.ZoomLevel.FocusShortcut
                 ' Setting Value outside Minimum..Maximum throws ArgumentOutOfRangeException, so
                 ' the pan after the move must lie inside the range from _SetScrollRange.
                 Me.HorizontalScrollBar.Value = CInt(Me.IconLayer.PanX)
                 Me.VerticalScrollBar.Value = CInt(Me.IconLayer.PanY)
-            Case DisplaySettings.ZoomLevel.EnterLayer
+            Case DisplaySettings.ZoomLevel.ZoomIn
                 Me.LayersControl.SelectedItem = Me.IconLayer.CurrentItem
         End Select
     End Sub
@@ -1121,7 +1119,7 @@ Partial Public Class ConfigMainForm
     ''' <summary>HotKeyの初期表示位置を表示する</summary>
     Private Sub On_HotKeyPanel_ViewStartPositionRequested() Handles HotKeyPanel.ViewStartPositionRequested
         Me.ViewAnchor = Me.HotKeyPanel.CurrentEntry
-        Me.StartEffect(DisplaySettings.ZoomLevel.MoveToStartPosition)
+        Me.StartEffect(DisplaySettings.ZoomLevel.FocusShortcut)
     End Sub
     ''' <summary>HotKeyのキーが変更された時、登録し直す</summary>
     Private Sub On_HotKeyPanel_TriggerChanged(ByVal newKey As AppSettings.ShapeKind) Handles HotKeyPanel.TriggerChanged

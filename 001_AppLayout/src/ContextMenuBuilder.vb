@@ -137,7 +137,7 @@ Public Class ContextMenuBuilder
 
         _titleLabel.OutlineColor = GraphicsUtil.AdjustBrightness(settings.BackgroundColor, -100)
         _titleLabel.Size = New System.Drawing.Size(7, 5)
-        _titleLabel.Alignment = TextOverlay.AnchorPosition.左中
+        _titleLabel.Alignment = TextOverlay.AnchorPosition.MiddleLeft
 
     End Sub
     ''' <summary>
@@ -174,7 +174,7 @@ Public Class ContextMenuBuilder
         _explorerLabel.OutlineColor = settings.TextChipDefaultBackColor
         _explorerLabel.TextColor = settings.TextChipDefaultForeColor
         _explorerLabel.TextFont = settings.TextChipDefaultFont
-        _explorerLabel.Alignment = TextOverlay.AnchorPosition.右中
+        _explorerLabel.Alignment = TextOverlay.AnchorPosition.MiddleRight
         _explorerLabel.Size = New System.Drawing.Size(2, 1)
 
         _explorerItem.Label = _explorerLabel
@@ -192,7 +192,7 @@ Public Class ContextMenuBuilder
         _configLabel.OutlineColor = settings.TextChipDefaultBackColor
         _configLabel.TextColor = settings.TextChipDefaultForeColor
         _configLabel.TextFont = settings.TextChipDefaultFont
-        _configLabel.Alignment = TextOverlay.AnchorPosition.右中
+        _configLabel.Alignment = TextOverlay.AnchorPosition.MiddleRight
         _configLabel.Size = New System.Drawing.Size(2, 1)
 
         _configItem.Label = _configLabel
@@ -211,7 +211,7 @@ Public Class ContextMenuBuilder
         _refreshLabel.OutlineColor = settings.TextChipDefaultBackColor
         _refreshLabel.TextColor = settings.TextChipDefaultForeColor
         _refreshLabel.TextFont = settings.TextChipDefaultFont
-        _refreshLabel.Alignment = TextOverlay.AnchorPosition.左上
+        _refreshLabel.Alignment = TextOverlay.AnchorPosition.TopLeft
         _refreshLabel.Size = New System.Drawing.Size(2, 1)
 
         _refreshItem.Label = _refreshLabel
@@ -230,7 +230,7 @@ Public Class ContextMenuBuilder
         _startPositionLabel.OutlineColor = settings.TextChipDefaultBackColor
         _startPositionLabel.TextColor = settings.TextChipDefaultForeColor
         _startPositionLabel.TextFont = settings.TextChipDefaultFont
-        _startPositionLabel.Alignment = TextOverlay.AnchorPosition.左上
+        _startPositionLabel.Alignment = TextOverlay.AnchorPosition.TopLeft
         _startPositionLabel.Size = New System.Drawing.Size(2, 1)
         _startPositionItem.Label = _startPositionLabel
         _startPositionLabel.Label = _startPositionItem

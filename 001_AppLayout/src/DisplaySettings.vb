@@ -6,74 +6,30 @@ Option Explicit On
 ''' </summary>
 Public Class DisplaySettings
     ''' <summary>
-    ''' Each level's value equals its number, 0 to 21, so a level can be cast straight to an
-    ''' integer.
+    ''' The effect that MainFormBase.StartEffect starts and its timer steps through.
     ''' </summary>
     Public Enum ZoomLevel
-        Level0 = 0
-        Level1 = 1
-        Level2 = 2
-        Level3 = 3
-        Level4 = 4
-        Level5 = 5
-        Level6 = 6
-        Level7 = 7
-        Level8 = 8
-        Level9 = 9
-        Level10 = 10
-        Level11 = 11
-        Level12 = 12
-        Level13 = 13
-        Level14 = 14
-        Level15 = 15
-        Level16 = 16
-        Level17 = 17
-        Level18 = 18
-        Level19 = 19
-        Level20 = 20
-        Level21 = 21
-        None = Level0
-        Idle = Level1
-        BigToSmall = Level2
-        SmallToBig = Level3
-        JumpToFocus = Level4
-        JumpToFocusAndReturn = Level5
-        ReturnStep = Level6
-        ReturnFocus = Level7
-        FocusShortcut = Level8
-        Launch = Level9
-        ZoomIn = Level10
-        ZoomInFit = Level11
-        ZoomOut = Level12
-        ZoomFit = Level13
-        PatternShow = Level14
-        PatternHide = Level15
-        FadeReset = Level16
-        IconPulse = Level17
-        FitView = Level18
-        SelectionZoom = Level19
-        StepUp = Level20
-        Opened = BigToSmall
-        StartingLaunch = SmallToBig
-        BadLaunch = Launch
-        EnterFolder = ZoomIn
-        DynamicFolderStuffed = ZoomInFit
-        EnterLayer = ZoomIn
-        Backward = ZoomOut
-        ReturnPrevious = ZoomOut
-        ChangeCurrentFolder = FitView
-        CloseMenu = JumpToFocus
-        MoveStartPosition = JumpToFocusAndReturn
-        StartPosCancelled = ReturnFocus
-        ToStartPoint = ReturnStep
-        WorkspaceReplaced = ZoomFit
-        MoveToStartPosition = FocusShortcut
-        LinkModeStart = PatternShow
-        LinkModeEnd = PatternHide
-        FileTipCreated = IconPulse
-        RelationBound = SelectionZoom
-        LinkTargetSelected = Idle
-        LinkCompleted = FadeReset
+        None = 0
+        Idle = 1
+        BigToSmall = 2
+        SmallToBig = 3
+        JumpToFocus = 4
+        JumpToFocusAndReturn = 5
+        ReturnStep = 6
+        ReturnFocus = 7
+        FocusShortcut = 8
+        Launch = 9
+        ZoomIn = 10
+        ZoomInFit = 11
+        ZoomOut = 12
+        ZoomFit = 13
+        PatternShow = 14
+        PatternHide = 15
+        FadeReset = 16
+        IconPulse = 17
+        FitView = 18
+        SelectionZoom = 19
+        StepUp = 20
 
     End Enum
     ''' <summary>

@@ -135,7 +135,7 @@ Public Class ElementSelection
         Try
             '平行移動　選択中の全てのアイテムを指定された座標に配置　多重選択は考慮しない
             DetachFromOwner()
-            MoveElements(graph, columnDelta, rowDelta, ConfigMainForm.ClipboardAction.平行移動)
+            MoveElements(graph, columnDelta, rowDelta, ConfigMainForm.ClipboardAction.Cut)
 
         Finally
             element = Nothing
@@ -166,7 +166,7 @@ Public Class ElementSelection
     ''' <param name="rowDelta">上端からの数</param>
     Public Sub MoveElements(ByVal target As NodeGraph, ByVal columnDelta As Integer, ByVal rowDelta As Integer, ByVal action As ConfigMainForm.ClipboardAction)
 
-        ' 平行移動 places the same objects. Any other action places clones and records them in copies
+        ' Cut places the same objects. Any other action places clones and records them in copies
         ' for label remapping. New position is old position plus delta.
         Dim shape As GradientShape
         Dim placed As DiagramElement = Nothing
@@ -184,7 +184,7 @@ Public Class ElementSelection
                 '依存先の複数行情報を削除しておく
                 Me.Item(index).Parent.EndPort = Nothing
             Else
-                If action = ConfigMainForm.ClipboardAction.平行移動 Then
+                If action = ConfigMainForm.ClipboardAction.Cut Then
                     placed = CType(Me.Item(index), DiagramElement)
                 Else
                     placed = Me.Item(index).Clone()
@@ -202,7 +202,7 @@ Public Class ElementSelection
 
                     Else
                         '違う図面レイヤーに移動した場合は依存関係を無視
-                        If action = ConfigMainForm.ClipboardAction.平行移動 Then
+                        If action = ConfigMainForm.ClipboardAction.Cut Then
                             '移動の場合に移動前の依存情報を消す
                             placed.Parent.EndPort = Nothing
                             ' Nothing assigned to a Double stores 0.
@@ -230,7 +230,7 @@ Public Class ElementSelection
         Next
 
         'コピーの場合
-        If action = ConfigMainForm.ClipboardAction.コピー配置 Then
+        If action = ConfigMainForm.ClipboardAction.Copy Then
             RemapLabels(copies)
         End If
 

@@ -28,7 +28,6 @@ Public Class FileSystemScanner
         Success = 0
         DirectoryMissing = 1
         Empty = 2
-        FolderNotFound = DirectoryMissing
     End Enum
     ''' <summary>
     ''' Only LayoutFolder sets this. IO and access errors leave the value from the previous call in

@@ -15,14 +15,11 @@ Public Class GraphicsUtil
     End Enum
 
     Public Enum NodeKind
-        Plain = 0
-        Labeled = 1
-        Linked = 2
-        e子アイテムを展開しない = Plain
-        e動的にフォルダーを展開する = Labeled
-        e静的にフォルダーを展開する = Linked
-        フォルダー = Labeled
-        ファイル = Linked
+        e子アイテムを展開しない = 0
+        e動的にフォルダーを展開する = 1
+        e静的にフォルダーを展開する = 2
+        フォルダー = e動的にフォルダーを展開する
+        ファイル = e静的にフォルダーを展開する
 
     End Enum
 
@@ -340,7 +337,7 @@ Public Class GraphicsUtil
         Return String.Join(",", fields)
     End Function
     Public Shared Function CreateNode(ByVal graph As NodeGraph, ByVal text As String, ByVal x As Int32, ByVal y As Int32, ByVal withCaption As Boolean, ByVal settings As AppSettings) As IconItem
-        Return CreateNodeWithKind(graph, text, x, y, withCaption, settings, NodeKind.Plain)
+        Return CreateNodeWithKind(graph, text, x, y, withCaption, settings, NodeKind.e子アイテムを展開しない)
     End Function
 
     ''' <summary>

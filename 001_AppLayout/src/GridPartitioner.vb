@@ -30,11 +30,6 @@ Public Class GridPartitioner
         TopLeft
         TopCenter
         TopRight
-        Top = TopCenter
-        Left = MiddleLeft
-        Center = MiddleCenter
-        Right = MiddleRight
-        Bottom = BottomCenter
     End Enum
 
     ''' <summary>

@@ -90,9 +90,9 @@ Public Class HotKeyPropertyForm
     ''' </summary>
     Private Function GetIndexFromTrigger(ByVal trigger As AppSettings.ShapeKind) As Object
         Select Case (trigger)
-            Case AppSettings.ShapeKind.ExtraButton1
+            Case AppSettings.ShapeKind.XButton1
                 Return 0
-            Case AppSettings.ShapeKind.ExtraButton2
+            Case AppSettings.ShapeKind.XButton2
                 Return 1
             Case AppSettings.ShapeKind.MiddleButton
                 Return 2
@@ -128,9 +128,9 @@ Public Class HotKeyPropertyForm
     Private Function GetTriggerFromIndex(ByVal index As Integer) As AppSettings.ShapeKind
         Select Case (index)
             Case 0
-                Return AppSettings.ShapeKind.ExtraButton1
+                Return AppSettings.ShapeKind.XButton1
             Case 1
-                Return AppSettings.ShapeKind.ExtraButton2
+                Return AppSettings.ShapeKind.XButton2
             Case 2
                 Return AppSettings.ShapeKind.MiddleButton
             Case 3

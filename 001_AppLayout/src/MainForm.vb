@@ -34,8 +34,8 @@ Partial Public Class MainForm
     End Property
 
     Public Sub ResetCursor()
-        ' The Opened effect always starts; the cursor is restored only when the setting allows it.
-        StartEffect(DisplaySettings.ZoomLevel.Opened)
+        ' The BigToSmall effect always starts; the cursor is restored only when the setting allows it.
+        StartEffect(DisplaySettings.ZoomLevel.BigToSmall)
 
         If Not App.MouseRestore Then Exit Sub
         Cursor.Position = SavedCursor
@@ -60,7 +60,7 @@ Partial Public Class MainForm
             End If
         End If
 
-        StartEffect(DisplaySettings.ZoomLevel.StartingLaunch)
+        StartEffect(DisplaySettings.ZoomLevel.SmallToBig)
         Show()
         Activate()
     End Sub
@@ -154,7 +154,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnLauncherFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles IconLayer.Closing
-        StartEffect(DisplaySettings.ZoomLevel.Opened)
+        StartEffect(DisplaySettings.ZoomLevel.BigToSmall)
     End Sub
 
     Private Sub OnLauncher_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles IconLayer.KeyPress, Me.KeyPress
@@ -192,7 +192,7 @@ Partial Public Class MainForm
         Dim ascii As Integer = Asc(e.KeyChar)
         If ascii = 8 Then
             If NodeHistory.Count > 0 Then
-                StartEffect(DisplaySettings.ZoomLevel.Backward)
+                StartEffect(DisplaySettings.ZoomLevel.ZoomOut)
             End If
         End If
     End Sub
@@ -211,7 +211,7 @@ Partial Public Class MainForm
             Case Else
                 IconLayer.ViewStateHistory.Push(IconLayer.ActiveViewState)
                 IconLayer.SetViewport(IconLayer.ActiveViewState.GetCellBounds(type))
-                StartEffect(DisplaySettings.ZoomLevel.ChangeCurrentFolder)
+                StartEffect(DisplaySettings.ZoomLevel.FitView)
 
         End Select
     End Sub
@@ -224,13 +224,13 @@ Partial Public Class MainForm
         ' first, then node history.
         If condition = (IconLayer.ViewStateHistory.Count > 0) Then
             IconLayer.ActiveViewState = IconLayer.ViewStateHistory.Pop
-            StartEffect(DisplaySettings.ZoomLevel.ChangeCurrentFolder)
+            StartEffect(DisplaySettings.ZoomLevel.FitView)
 
         ElseIf condition = (NodeHistory.Count > 0) Then
-            StartEffect(DisplaySettings.ZoomLevel.ReturnPrevious)
+            StartEffect(DisplaySettings.ZoomLevel.ZoomOut)
 
         Else
-            StartEffect(DisplaySettings.ZoomLevel.ChangeCurrentFolder)
+            StartEffect(DisplaySettings.ZoomLevel.FitView)
 
         End If
 
@@ -254,7 +254,7 @@ Partial Public Class MainForm
         If TypeOf IconLayer.CurrentItem.Focus Is IconItem Then
             Dim focusedItem As IconItem = CType(IconLayer.CurrentItem.Focus, IconItem)
 
-            StartEffect(DisplaySettings.ZoomLevel.Opened)
+            StartEffect(DisplaySettings.ZoomLevel.BigToSmall)
 
             System.Diagnostics.Process.Start("explorer.exe", GraphicsUtil.GetExplorerArgument(focusedItem))
         End If
@@ -281,14 +281,14 @@ Partial Public Class MainForm
 
             file.EndPort = folderMaker.LayoutFolder(file.DirectoryPath, file.Column, file.Row, App, horizonBlockNum, verticalBlockNum)
 
-            If folderMaker.LastStatus = FileSystemScanner.ScanStatus.FolderNotFound Then
+            If folderMaker.LastStatus = FileSystemScanner.ScanStatus.DirectoryMissing Then
                 ' OnEffectStarting hides both forms first, so the message box is not left behind
                 ' the topmost overlay.
                 OnEffectStarting()
                 MessageBox.Show("指定されたフォルダーは見つかりませんでした", "Prospector", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
-            ' A failed layout without FolderNotFound returns False silently.
+            ' A failed layout without DirectoryMissing returns False silently.
             If file.EndPort Is Nothing Then Return False
 
             file.OffsetX = file.Column
@@ -306,7 +306,7 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' A True condition gives the DynamicFolderStuffed effect; False gives EnterFolder.
+    ''' A True condition gives the ZoomInFit effect; False gives ZoomIn.
     ''' </summary>
     Private Sub StartLaunch(ByVal condition As Boolean)
 
@@ -324,23 +324,23 @@ Partial Public Class MainForm
             If file.IsFolder AndAlso file.EndPort Is Nothing AndAlso App.ExtendFolderLayer Then
                 If SetupFolders(file) Then
                     If condition Then
-                        StartEffect(DisplaySettings.ZoomLevel.DynamicFolderStuffed)
+                        StartEffect(DisplaySettings.ZoomLevel.ZoomInFit)
                     Else
-                        StartEffect(DisplaySettings.ZoomLevel.EnterFolder)
+                        StartEffect(DisplaySettings.ZoomLevel.ZoomIn)
                     End If
                 End If
 
             ElseIf file.IsFolder AndAlso file.EndPort IsNot Nothing Then
                 If condition Then
-                    StartEffect(DisplaySettings.ZoomLevel.DynamicFolderStuffed)
+                    StartEffect(DisplaySettings.ZoomLevel.ZoomInFit)
                 Else
-                    StartEffect(DisplaySettings.ZoomLevel.EnterFolder)
+                    StartEffect(DisplaySettings.ZoomLevel.ZoomIn)
                 End If
                 Exit Sub
 
             Else
                 IconLayer.CurrentItem.Hover = Nothing
-                StartEffect(DisplaySettings.ZoomLevel.BadLaunch)
+                StartEffect(DisplaySettings.ZoomLevel.Launch)
                 Exit Sub
             End If
         End If
@@ -348,9 +348,9 @@ Partial Public Class MainForm
         If TypeOf IconLayer.CurrentItem.Focus Is GradientShape Then
             If CType(IconLayer.CurrentItem.Focus, GradientShape).EndPort IsNot Nothing Then
                 If condition Then
-                    StartEffect(DisplaySettings.ZoomLevel.DynamicFolderStuffed)
+                    StartEffect(DisplaySettings.ZoomLevel.ZoomInFit)
                 Else
-                    StartEffect(DisplaySettings.ZoomLevel.EnterFolder)
+                    StartEffect(DisplaySettings.ZoomLevel.ZoomIn)
                 End If
             End If
 
@@ -365,10 +365,10 @@ Partial Public Class MainForm
         ' These cases must match the Text of the menu items exactly; "ShowProperty" does nothing.
         Select Case IconLayer.CurrentItem.Focus.Text
             Case "Backward"
-                StartEffect(DisplaySettings.ZoomLevel.CloseMenu)
+                StartEffect(DisplaySettings.ZoomLevel.JumpToFocus)
 
             Case "Explorer"
-                StartEffect(DisplaySettings.ZoomLevel.BadLaunch)
+                StartEffect(DisplaySettings.ZoomLevel.Launch)
 
             Case "GotoConfig"
                 lastFolder = ContextMenuBuilder.FindFirstFocusable(IconLayer.CurrentItem)
@@ -389,16 +389,16 @@ Partial Public Class MainForm
                 FileSystemScanner.RemoveContainerTree(CType(backFolder.EndPort.NodeAt(backFolder.Column, backFolder.Row), IconItem), SceneNodes)
                 SetupFolders(CType(backFolder.EndPort.NodeAt(backFolder.Column, backFolder.Row), IconItem))
                 RaiseEffectFinished()
-                StartEffect(DisplaySettings.ZoomLevel.CloseMenu)
+                StartEffect(DisplaySettings.ZoomLevel.JumpToFocus)
 
             Case "MoveStartPosition"
-                StartEffect(DisplaySettings.ZoomLevel.MoveStartPosition)
+                StartEffect(DisplaySettings.ZoomLevel.JumpToFocusAndReturn)
         End Select
     End Sub
 
     Private Sub GoDynamicFolder()
         If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.Backgnd Then
-            StartEffect(DisplaySettings.ZoomLevel.CloseMenu)
+            StartEffect(DisplaySettings.ZoomLevel.JumpToFocus)
             Exit Sub
         End If
 
@@ -410,7 +410,7 @@ Partial Public Class MainForm
             builder.BuildMenu(IconLayer.CurrentItem, IconLayer.CurrentItem.Focus, backgndFolder, App)
 
             IconLayer.CurrentItem = backgndFolder
-            StartEffect(DisplaySettings.ZoomLevel.WorkspaceReplaced)
+            StartEffect(DisplaySettings.ZoomLevel.ZoomFit)
         End If
     End Sub
 
@@ -461,13 +461,13 @@ Partial Public Class MainForm
         If IconLayer.CurrentItem.Focus Is Nothing Then
             Select Case e.Button
                 Case App.LauncherTriggerBlankVanish
-                    StartEffect(DisplaySettings.ZoomLevel.Opened)
+                    StartEffect(DisplaySettings.ZoomLevel.BigToSmall)
                     Exit Sub
 
                 ' With no history this falls through to the button tests below.
                 Case App.LauncherTriggerBlankBackward
                     If NodeHistory.Count > 0 Then
-                        StartEffect(DisplaySettings.ZoomLevel.Backward)
+                        StartEffect(DisplaySettings.ZoomLevel.ZoomOut)
                         Exit Sub
                     End If
 
@@ -495,9 +495,9 @@ Partial Public Class MainForm
 
         ElseIf condition = (e.Button = App.LauncherTriggerBackward) Then
             If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.Backgnd Then
-                StartEffect(DisplaySettings.ZoomLevel.CloseMenu)
+                StartEffect(DisplaySettings.ZoomLevel.JumpToFocus)
             ElseIf NodeHistory.Count > 0 Then
-                StartEffect(DisplaySettings.ZoomLevel.Backward)
+                StartEffect(DisplaySettings.ZoomLevel.ZoomOut)
             End If
 
         End If
@@ -517,11 +517,11 @@ Partial Public Class MainForm
 
     Public Sub ShowFavorites()
         If NodeHistory.Count = 0 Then
-            StartEffect(DisplaySettings.ZoomLevel.StartPosCancelled)
+            StartEffect(DisplaySettings.ZoomLevel.ReturnFocus)
         Else
             ' The ratio is set before the effect starts so ToStartPoint uses it.
             CurrentEffect.Ratio = 6.0
-            StartEffect(DisplaySettings.ZoomLevel.ToStartPoint)
+            StartEffect(DisplaySettings.ZoomLevel.ReturnStep)
         End If
     End Sub
 End Class

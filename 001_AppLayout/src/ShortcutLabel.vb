@@ -45,13 +45,10 @@ Public Class ShortcutLabel
     End Property
 
     Public Enum HintState
-        Idle = 0
-        Pending = 1
-        Armed = 2
-        Fired = 3
-        Numbers = Pending
-        Whole = Armed
-        Letters = Fired
+        None = 0
+        Numbers = 1
+        Whole = 2
+        Letters = 3
     End Enum
 
     Dim _history As Stack(Of NodeGraph)

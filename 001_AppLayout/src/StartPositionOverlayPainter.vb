@@ -27,13 +27,13 @@ Public Class StartPositionOverlayPainter
         ' Corners and the center use primaryColor and the edge cells use secondaryColor, which
         ' gives a checkerboard. Swapping the colors in a call breaks the pattern.
         Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.TopLeft, primaryColor, hint, font)
-        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.Top, secondaryColor, hint, font)
+        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.TopCenter, secondaryColor, hint, font)
         Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.TopRight, primaryColor, hint, font)
-        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.Left, secondaryColor, hint, font)
-        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.Center, primaryColor, hint, font)
-        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.Right, secondaryColor, hint, font)
+        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.MiddleLeft, secondaryColor, hint, font)
+        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.MiddleCenter, primaryColor, hint, font)
+        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.MiddleRight, secondaryColor, hint, font)
         Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.BottomLeft, primaryColor, hint, font)
-        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.Bottom, secondaryColor, hint, font)
+        Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.BottomCenter, secondaryColor, hint, font)
         Call Me.DrawCell(e, grid, baseX, baseY, graph, nextX, nextY, cellWidth, cellHeight, GridPartitioner.GridCell.BottomRight, primaryColor, hint, font)
     End Sub
 
@@ -112,7 +112,7 @@ Public Class StartPositionOverlayPainter
                 'テンキー7
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Top, drawBounds, hotKeyText, frameColor, font)
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Left, drawBounds, hotKeyText, frameColor, font)
-            Case GridPartitioner.GridCell.Top
+            Case GridPartitioner.GridCell.TopCenter
                 'テンキー8
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Top, drawBounds, hotKeyText, frameColor, font)
 
@@ -121,14 +121,14 @@ Public Class StartPositionOverlayPainter
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Top, drawBounds, hotKeyText, frameColor, font)
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Right, drawBounds, hotKeyText, frameColor, font)
 
-            Case GridPartitioner.GridCell.Left
+            Case GridPartitioner.GridCell.MiddleLeft
                 'テンキー4
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Left, drawBounds, hotKeyText, frameColor, font)
 
-            Case GridPartitioner.GridCell.Center
+            Case GridPartitioner.GridCell.MiddleCenter
                 'テンキー5
 
-            Case GridPartitioner.GridCell.Right
+            Case GridPartitioner.GridCell.MiddleRight
                 'テンキー6
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Right, drawBounds, hotKeyText, frameColor, font)
 
@@ -137,7 +137,7 @@ Public Class StartPositionOverlayPainter
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Bottom, drawBounds, hotKeyText, frameColor, font)
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Left, drawBounds, hotKeyText, frameColor, font)
 
-            Case GridPartitioner.GridCell.Bottom
+            Case GridPartitioner.GridCell.BottomCenter
                 'テンキー2
                 Call Me.DrawHotKeyLabel(e, LabelPlacement.Bottom, drawBounds, hotKeyText, frameColor, font)
 

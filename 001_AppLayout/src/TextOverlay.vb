@@ -5,7 +5,7 @@ Public Class TextOverlay
 
     Public Sub New()
         ScaledImages = New List(Of Bitmap)
-        Me.Shape = TextOverlay.OutlineShape.RoundedRectangle
+        Me.Shape = TextOverlay.OutlineShape.fg_roundRect
         _initialize()
         ScaledImages = New List(Of Bitmap)
     End Sub
@@ -14,7 +14,7 @@ Public Class TextOverlay
     ''' </summary>
     Public Sub New(ByVal initialText As String)
         ScaledImages = New List(Of Bitmap)
-        Me.Shape = TextOverlay.OutlineShape.RoundedRectangle
+        Me.Shape = TextOverlay.OutlineShape.fg_roundRect
         _text2 = initialText
         Me._initialize()
     End Sub
@@ -31,26 +31,16 @@ Public Class TextOverlay
     End Sub
 
     Public Enum OutlineShape
-        Rectangle = 0
-        PentagonLeftTop = 1
-        PentagonRightTop = 2
-        PentagonRightBottom = 3
-        PentagonLeftBottom = 4
-        HexagonPointedLeftRight = 5
-        HexagonPointedTopBottom = 6
-        HexagonPointedVertical = 7
-        HexagonPointedHorizontal = 8
-        RoundedRectangle = 9
-        fg_tetragon = Rectangle
-        fg_lackTopLeft = PentagonLeftTop
-        fg_lackTopRight = PentagonRightTop
-        fg_lackBottomRight = PentagonRightBottom
-        fg_lacktBottomLeft = PentagonLeftBottom
-        fg_ArrowLeft = HexagonPointedLeftRight
-        fg_ArrowRight = HexagonPointedTopBottom
-        fg_ArrowUp = HexagonPointedVertical
-        fg_ArrowBottom = HexagonPointedHorizontal
-        fg_roundRect = RoundedRectangle
+        fg_tetragon = 0
+        fg_lackTopLeft = 1
+        fg_lackTopRight = 2
+        fg_lackBottomRight = 3
+        fg_lacktBottomLeft = 4
+        fg_ArrowLeft = 5
+        fg_ArrowRight = 6
+        fg_ArrowUp = 7
+        fg_ArrowBottom = 8
+        fg_roundRect = 9
     End Enum
 
     ''' <summary>
@@ -67,9 +57,6 @@ Public Class TextOverlay
         TopLeft = 6
         TopCenter = 7
         TopRight = 8
-        左中 = MiddleLeft
-        右中 = MiddleRight
-        左上 = TopLeft
     End Enum
 
     ''' <summary>
@@ -252,12 +239,12 @@ Public Class TextOverlay
         ' The fill runs diagonally at 45 degrees, from OutlineColor to a shade 50 darker.
         borderLine = New LinearGradientBrush(outlineRect, Me.OutlineColor, GraphicsUtil.AdjustBrightness(Me.OutlineColor, -50), 45)
 
-        ' Every shape except RoundedRectangle is built from polygon points. The rounded one
+        ' Every shape except fg_roundRect is built from polygon points. The rounded one
         ' uses a path with corner radius 10.
         ' The border is drawn 160 brighter than the fill so that the edge stands out from the
         ' gradient.
         Dim borderPen As New Pen(GraphicsUtil.AdjustBrightness(Me.OutlineColor, 160), 1)
-        If Not Shape = OutlineShape.RoundedRectangle Then
+        If Not Shape = OutlineShape.fg_roundRect Then
             Dim p As Point() = Me.GetOutlinePoints(outlineRect)
             e.Graphics.FillPolygon(borderLine, p)
             e.Graphics.DrawPolygon(borderPen, p)
@@ -274,14 +261,14 @@ Public Class TextOverlay
     End Sub
 
     ''' <summary>
-    ''' Points run clockwise from the top-left. Any shape without a case here, RoundedRectangle
-    ''' included, returns Nothing, and DrawOutline sends RoundedRectangle to the path branch
+    ''' Points run clockwise from the top-left. Any shape without a case here, fg_roundRect
+    ''' included, returns Nothing, and DrawOutline sends fg_roundRect to the path branch
     ''' instead.
     ''' </summary>
     Private Function GetOutlinePoints(ByRef rect As Rectangle) As Point()
         Dim points As Point()
         Select Case Me.Shape
-            Case OutlineShape.Rectangle
+            Case OutlineShape.fg_tetragon
                 ReDim points(3)
                 points(0).X = rect.X
                 points(0).Y = rect.Y
@@ -291,7 +278,7 @@ Public Class TextOverlay
                 points(2).Y = rect.Bottom
                 points(3).X = rect.X
                 points(3).Y = rect.Bottom
-            Case OutlineShape.PentagonLeftTop
+            Case OutlineShape.fg_lackTopLeft
                 ReDim points(4)
                 points(0).X = rect.X
                 points(0).Y = rect.Y + rect.Height / (Me.Size.Height) / 6
@@ -305,7 +292,7 @@ Public Class TextOverlay
                 points(3).Y = rect.Bottom
                 points(4).X = rect.X
                 points(4).Y = rect.Bottom
-            Case OutlineShape.PentagonRightTop
+            Case OutlineShape.fg_lackTopRight
                 ReDim points(4)
                 points(0).X = rect.X
                 points(0).Y = rect.Y
@@ -317,7 +304,7 @@ Public Class TextOverlay
                 points(3).Y = rect.Bottom
                 points(4).X = rect.X
                 points(4).Y = rect.Bottom
-            Case OutlineShape.PentagonRightBottom
+            Case OutlineShape.fg_lackBottomRight
                 ReDim points(4)
                 points(0).X = rect.X
                 points(0).Y = rect.Y
@@ -329,7 +316,7 @@ Public Class TextOverlay
                 points(3).Y = rect.Bottom
                 points(4).X = rect.X
                 points(4).Y = rect.Bottom
-            Case OutlineShape.PentagonLeftBottom
+            Case OutlineShape.fg_lacktBottomLeft
                 ReDim points(4)
                 points(0).X = rect.X
                 points(0).Y = rect.Y
@@ -341,7 +328,7 @@ Public Class TextOverlay
                 points(3).Y = rect.Bottom
                 points(4).X = rect.X
                 points(4).Y = rect.Bottom - rect.Width / (Me.Size.Width) / 6
-            Case OutlineShape.HexagonPointedLeftRight
+            Case OutlineShape.fg_ArrowLeft
                 ReDim points(5)
                 points(0).X = rect.X + rect.Width / (Me.Size.Width) / 6
                 points(0).Y = rect.Y
@@ -355,7 +342,7 @@ Public Class TextOverlay
                 points(4).Y = rect.Bottom
                 points(5).X = rect.X
                 points(5).Y = rect.Y + (rect.Bottom - rect.Y) / 2
-            Case OutlineShape.HexagonPointedTopBottom
+            Case OutlineShape.fg_ArrowRight
                 ReDim points(5)
                 points(0).X = rect.X
                 points(0).Y = rect.Y
@@ -369,7 +356,7 @@ Public Class TextOverlay
                 points(4).Y = rect.Bottom
                 points(5).X = rect.X + rect.Width / (Me.Size.Width) / 6
                 points(5).Y = rect.Y + (rect.Bottom - rect.Y) / 2
-            Case OutlineShape.HexagonPointedVertical
+            Case OutlineShape.fg_ArrowUp
                 ReDim points(5)
                 points(0).X = rect.X
                 points(0).Y = rect.Y + rect.Height / (Me.Size.Height) / 6
@@ -383,7 +370,7 @@ Public Class TextOverlay
                 points(4).Y = rect.Bottom - rect.Height / (Me.Size.Height) / 6
                 points(5).X = rect.X
                 points(5).Y = rect.Bottom
-            Case OutlineShape.HexagonPointedHorizontal
+            Case OutlineShape.fg_ArrowBottom
                 ReDim points(5)
                 points(0).X = rect.X
                 points(0).Y = rect.Y

@@ -33,13 +33,9 @@ End Enum
 ''' Not marked as flags, although the values are powers of two.
 ''' </summary>
 Public Enum AnchorMode
-None = 0
-First = 1
-Second = 2
-Third = 4
-i小さなアイコン = None
-小 = First
-i大きなアイコン = Second
-i超大きなアイコン = Third
+i小さなアイコン = 0
+小 = 1
+i大きなアイコン = 2
+i超大きなアイコン = 4
 End Enum
 End Namespace
