@@ -37,27 +37,27 @@ Public Class DisplaySettings
     ''' </summary>
     Public Property ZoomFactors As Double() = {1.6, 1.2, 1, 1, 1.06, 1.08, 1.09, 1.08, 1.06, 1.03, 1}
     Public Property CurrentZoom As ZoomLevel
-    Public Property BaseScale As Double
-    Public Property OffsetX As Double
-    Public Property OffsetY As Double
-    Public Property LineWidth As Single
-    Public Property CellWidth As Double
-    Public Property CellHeight As Double
-    Public Property Padding As Double
-    Public Property Opacity As Single
-    Public Property Threshold As Double
-    Public Property Tolerance As Double
-    Public Property Spacing As Double
-    Public Property Gap As Double
-    Public Property OffsetDelta As Double
-    Public Property Distance As Double
-    Public Property IsEnabled As Boolean
+    Public Property StepsTaken As Double
+    Public Property SavedOpacity As Double
+    Public Property SavedProgress As Double
+    Public Property SavedZoom As Single
+    Public Property FogDensity As Double
+    Public Property TargetOpacity As Double
+    Public Property TargetProgress As Double
+    Public Property TargetZoom As Single
+    Public Property StepCount As Double
+    Public Property TargetScale As Double
+    Public Property TargetPanX As Double
+    Public Property TargetPanY As Double
+    Public Property TargetPatternScale As Double
+    Public Property TargetFadeFactor As Double
+    Public Property SavedShowBackground As Boolean
     Public Property SelectedCommand As IconItem
     ''' <summary>
     ''' 画面表示矩形
     ''' </summary>
     Public Property Bounds As Rectangle
     Public Property IsVisible As Boolean
-    Public Property Ratio As Double
+    Public Property ReturnStepCount As Double
 
 End Class

@@ -520,7 +520,7 @@ Partial Public Class MainForm
             StartEffect(DisplaySettings.ZoomLevel.ReturnFocus)
         Else
             ' The ratio is set before the effect starts so ToStartPoint uses it.
-            CurrentEffect.Ratio = 6.0
+            CurrentEffect.ReturnStepCount = 6.0
             StartEffect(DisplaySettings.ZoomLevel.ReturnStep)
         End If
     End Sub

@@ -186,8 +186,8 @@ Public Class MainFormBase
     End Function
 
     ''' <summary>
-    ''' Returns the pan position used as the Spacing and Gap target, which FinishEffect copies into
-    ''' PanX and PanY.
+    ''' Returns the pan position used as the TargetPanX and TargetPanY, which FinishEffect copies
+    ''' into PanX and PanY.
     ''' </summary>
     Private Function GetAnchorPoint(ByVal graph As NodeGraph, ByVal partitioner As GridPartitioner) As Point
         Dim cellHeight As Double
@@ -277,9 +277,9 @@ Public Class MainFormBase
     End Sub
 
     ''' <summary>
-    ''' Starts one effect. Each tick moves values by the remaining distance divided by (Threshold -
-    ''' BaseScale), and BaseScale grows by AnimationEffectSpeedRate. Example: Threshold 4 and rate 1
-    ''' give the divisors 4, 3, 2, 1, so a value goes 0, 0.25, 0.5, 0.75, 1.
+    ''' Starts one effect. Each tick moves values by the remaining distance divided by (StepCount -
+    ''' StepsTaken), and StepsTaken grows by AnimationEffectSpeedRate. Example: StepCount 4 and
+    ''' rate 1 give the divisors 4, 3, 2, 1, so a value goes 0, 0.25, 0.5, 0.75, 1.
     ''' </summary>
     Protected Sub StartEffect(ByVal effect As DisplaySettings.ZoomLevel)
         Dim emptyBounds As Rectangle
@@ -323,10 +323,10 @@ Public Class MainFormBase
         _pendingLink = IconLayer.CurrentItem.Focus
         ' Snapshot of progress, opacity and zoom. FinishEffect restores these three values at the
         ' end of every effect.
-        CurrentEffect.OffsetY = EffectProgress
-        CurrentEffect.OffsetX = IconLayer.Opacity
-        CurrentEffect.LineWidth = IconLayer.CurrentItem.Zoom
-        CurrentEffect.BaseScale = 0
+        CurrentEffect.SavedProgress = EffectProgress
+        CurrentEffect.SavedOpacity = IconLayer.Opacity
+        CurrentEffect.SavedZoom = IconLayer.CurrentItem.Zoom
+        CurrentEffect.StepsTaken = 0
         CurrentEffect.CurrentZoom = effect
         ' An empty Bounds turns off the SelectionRect animation. Only SelectionZoom sets a real
         ' rectangle.
@@ -336,20 +336,20 @@ Public Class MainFormBase
             Case DisplaySettings.ZoomLevel.Idle, DisplaySettings.ZoomLevel.JumpToFocus
             Case Else
                 If effect <> DisplaySettings.ZoomLevel.JumpToFocusAndReturn Then
-                    CurrentEffect.CellWidth = App.FogDensity
+                    CurrentEffect.FogDensity = App.FogDensity
                 End If
         End Select
 
         Select Case effect
             Case DisplaySettings.ZoomLevel.Launch
-                CurrentEffect.Spacing = IconLayer.PanX
-                CurrentEffect.Gap = IconLayer.PanY
-                CurrentEffect.Padding = 0
-                CurrentEffect.Opacity = CSng(CurrentEffect.LineWidth + 0.8)
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = IconLayer.CurrentItem.Scale
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 3
+                CurrentEffect.TargetPanX = IconLayer.PanX
+                CurrentEffect.TargetPanY = IconLayer.PanY
+                CurrentEffect.TargetProgress = 0
+                CurrentEffect.TargetZoom = CSng(CurrentEffect.SavedZoom + 0.8)
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = IconLayer.CurrentItem.Scale
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 3
                 ' Assigning the value to itself still runs the overridable setter with the current
                 ' value.
                 EffectProgress = EffectProgress
@@ -360,27 +360,27 @@ Public Class MainFormBase
                 ' offset.
                 target = link.EndPort.NodeAt(link.OffsetX, link.OffsetY)
                 position = link.EndPort.GetNodePosition(target)
-                CurrentEffect.Spacing = position.X
-                CurrentEffect.Gap = position.Y
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = CurrentEffect.LineWidth
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = -(App.LayerSpanZ - App.InitialZ)
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 7
+                CurrentEffect.TargetPanX = position.X
+                CurrentEffect.TargetPanY = position.Y
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = CurrentEffect.SavedZoom
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = -(App.LayerSpanZ - App.InitialZ)
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 7
 
             Case DisplaySettings.ZoomLevel.ZoomInFit
                 link = IconLayer.CurrentItem.Focus
                 partitioner = New GridPartitioner(link.EndPort)
-                CurrentEffect.Tolerance = -(App.LayerSpanZ - GetFitZoom(link.EndPort, partitioner))
+                CurrentEffect.TargetScale = -(App.LayerSpanZ - GetFitZoom(link.EndPort, partitioner))
                 position = GetAnchorPoint(link.EndPort, partitioner)
-                CurrentEffect.Spacing = position.X
-                CurrentEffect.Gap = position.Y
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = CurrentEffect.LineWidth
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 7
+                CurrentEffect.TargetPanX = position.X
+                CurrentEffect.TargetPanY = position.Y
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = CurrentEffect.SavedZoom
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 7
                 partitioner = Nothing
 
             Case DisplaySettings.ZoomLevel.ZoomOut, DisplaySettings.ZoomLevel.ReturnStep
@@ -394,156 +394,156 @@ Public Class MainFormBase
                 ' animates to InitialZ while panning to where the left graph's root node sits.
                 IconLayer.CurrentItem = NodeHistory.Pop()
                 IconLayer.CurrentItem.Scale = -(App.LayerSpanZ - App.InitialZ)
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = CurrentEffect.LineWidth
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = App.InitialZ
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = CurrentEffect.SavedZoom
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = App.InitialZ
                 position = IconLayer.CurrentItem.GetNodePosition(previousRoot)
-                CurrentEffect.Spacing = position.X
-                CurrentEffect.Gap = position.Y
-                CurrentEffect.Distance = App.FogDensity
+                CurrentEffect.TargetPanX = position.X
+                CurrentEffect.TargetPanY = position.Y
+                CurrentEffect.TargetFadeFactor = App.FogDensity
                 If effect = DisplaySettings.ZoomLevel.ZoomOut Then
-                    CurrentEffect.Threshold = 7
+                    CurrentEffect.StepCount = 7
                 Else
-                    ' Each chained step shortens by 0.5 while Ratio is above 3. Starting from 6,
-                    ' the thresholds run 6, 5.5, 5, 4.5, 4, 3.5, then stay at 3.
-                    CurrentEffect.Threshold = CurrentEffect.Ratio
-                    If CurrentEffect.Ratio > 3 Then
-                        CurrentEffect.Ratio -= 0.5
+                    ' Each chained step shortens by 0.5 while ReturnStepCount is above 3. Starting from 6,
+                    ' the step counts run 6, 5.5, 5, 4.5, 4, 3.5, then stay at 3.
+                    CurrentEffect.StepCount = CurrentEffect.ReturnStepCount
+                    If CurrentEffect.ReturnStepCount > 3 Then
+                        CurrentEffect.ReturnStepCount -= 0.5
                     End If
                 End If
 
             Case DisplaySettings.ZoomLevel.ZoomFit
                 previousRoot = IconLayer.CurrentItem.Root
                 IconLayer.CurrentItem.Scale = -(App.LayerSpanZ - App.InitialZ)
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = CurrentEffect.LineWidth
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = GetFitZoom()
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = CurrentEffect.SavedZoom
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = GetFitZoom()
                 position = GetAnchorPoint()
-                CurrentEffect.Spacing = position.X
-                CurrentEffect.Gap = position.Y
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 7
+                CurrentEffect.TargetPanX = position.X
+                CurrentEffect.TargetPanY = position.Y
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 7
 
             Case DisplaySettings.ZoomLevel.SmallToBig
                 ErrorLogger.LogError("Debug,StartEffect,PopupLauncher:ZAxis=" & App.InitialZ & ":" & IconLayer.Visible)
-                CurrentEffect.Padding = App.BackgroundOpacity
-                CurrentEffect.Opacity = 1
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = App.InitialZ
-                CurrentEffect.Spacing = IconLayer.PanX
-                CurrentEffect.Gap = IconLayer.PanY
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 4
-                ' The scale starts at 10 and settles at InitialZ. OffsetX = 1 makes FinishEffect
-                ' restore full opacity.
+                CurrentEffect.TargetProgress = App.BackgroundOpacity
+                CurrentEffect.TargetZoom = 1
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = App.InitialZ
+                CurrentEffect.TargetPanX = IconLayer.PanX
+                CurrentEffect.TargetPanY = IconLayer.PanY
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 4
+                ' The scale starts at 10 and settles at InitialZ. SavedOpacity = 1 makes
+                ' FinishEffect restore full opacity.
                 IconLayer.CurrentItem.Scale = 10
-                CurrentEffect.OffsetX = 1
-                ' The background is hidden for the effect and restored from IsEnabled in
-                ' FinishEffect.
-                CurrentEffect.IsEnabled = IconLayerForm.ShowBackground
+                CurrentEffect.SavedOpacity = 1
+                ' The background is hidden for the effect and restored from SavedShowBackground
+                ' in FinishEffect.
+                CurrentEffect.SavedShowBackground = IconLayerForm.ShowBackground
                 IconLayerForm.ShowBackground = False
                 EffectProgress = 0
 
             Case DisplaySettings.ZoomLevel.BigToSmall
-                CurrentEffect.Padding = 0
-                CurrentEffect.Opacity = 1
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = 10
-                CurrentEffect.Spacing = IconLayer.PanX
-                CurrentEffect.Gap = IconLayer.PanY
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 6
-                CurrentEffect.OffsetX = 1
-                CurrentEffect.IsEnabled = IconLayerForm.ShowBackground
+                CurrentEffect.TargetProgress = 0
+                CurrentEffect.TargetZoom = 1
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = 10
+                CurrentEffect.TargetPanX = IconLayer.PanX
+                CurrentEffect.TargetPanY = IconLayer.PanY
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 6
+                CurrentEffect.SavedOpacity = 1
+                CurrentEffect.SavedShowBackground = IconLayerForm.ShowBackground
                 IconLayerForm.ShowBackground = False
 
             ' The pattern scale animates toward the scale of CustomPatternItem.
             Case DisplaySettings.ZoomLevel.PatternShow, DisplaySettings.ZoomLevel.PatternHide
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = 1
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = IconLayer.CurrentItem.Scale
-                CurrentEffect.Spacing = IconLayer.PanX
-                CurrentEffect.Gap = IconLayer.PanY
-                CurrentEffect.OffsetDelta = IconLayer.CustomPatternItem.Scale
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 8
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = 1
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = IconLayer.CurrentItem.Scale
+                CurrentEffect.TargetPanX = IconLayer.PanX
+                CurrentEffect.TargetPanY = IconLayer.PanY
+                CurrentEffect.TargetPatternScale = IconLayer.CustomPatternItem.Scale
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 8
                 If effect = DisplaySettings.ZoomLevel.PatternShow Then
-                    CurrentEffect.IsEnabled = IconLayerForm.ShowBackground
+                    CurrentEffect.SavedShowBackground = IconLayerForm.ShowBackground
                     IconLayerForm.ShowBackground = True
                 End If
 
             Case DisplaySettings.ZoomLevel.FadeReset
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = 1
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = IconLayer.CurrentItem.Scale
-                CurrentEffect.Spacing = IconLayer.PanX
-                CurrentEffect.Gap = IconLayer.PanY
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = 1
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = IconLayer.CurrentItem.Scale
+                CurrentEffect.TargetPanX = IconLayer.PanX
+                CurrentEffect.TargetPanY = IconLayer.PanY
                 ' A fixed fade target, which FinishEffect then sets exactly.
-                CurrentEffect.Distance = 300
-                CurrentEffect.Threshold = 15
+                CurrentEffect.TargetFadeFactor = 300
+                CurrentEffect.StepCount = 15
 
             Case DisplaySettings.ZoomLevel.Idle
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = 1
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = IconLayer.CurrentItem.Scale
-                CurrentEffect.Spacing = IconLayer.PanX
-                CurrentEffect.Gap = IconLayer.PanY
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 15
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = 1
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = IconLayer.CurrentItem.Scale
+                CurrentEffect.TargetPanX = IconLayer.PanX
+                CurrentEffect.TargetPanY = IconLayer.PanY
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 15
 
             Case DisplaySettings.ZoomLevel.IconPulse
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = IconLayer.CurrentItem.Zoom
-                CurrentEffect.CellHeight = IconLayer.Opacity
-                CurrentEffect.Tolerance = IconLayer.CurrentItem.Scale
-                CurrentEffect.Spacing = IconLayer.PanX
-                CurrentEffect.Gap = IconLayer.PanY
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 10
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = IconLayer.CurrentItem.Zoom
+                CurrentEffect.TargetOpacity = IconLayer.Opacity
+                CurrentEffect.TargetScale = IconLayer.CurrentItem.Scale
+                CurrentEffect.TargetPanX = IconLayer.PanX
+                CurrentEffect.TargetPanY = IconLayer.PanY
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 10
                 ' The focus must be an IconItem, otherwise DirectCast throws. ZoomFactors needs an
-                ' entry for CInt of every BaseScale below Threshold, for example 0 to 9 at rate 1.
+                ' entry for CInt of every StepsTaken below StepCount, for example 0 to 9 at rate 1.
                 CurrentEffect.SelectedCommand = DirectCast(IconLayer.CurrentItem.Focus, IconItem)
-                CurrentEffect.SelectedCommand.IconScale = CurrentEffect.ZoomFactors(CInt(CurrentEffect.BaseScale))
+                CurrentEffect.SelectedCommand.IconScale = CurrentEffect.ZoomFactors(CInt(CurrentEffect.StepsTaken))
 
             Case DisplaySettings.ZoomLevel.FitView
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = IconLayer.CurrentItem.Zoom
-                CurrentEffect.CellHeight = IconLayer.Opacity
-                CurrentEffect.Tolerance = GetFitZoom()
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = IconLayer.CurrentItem.Zoom
+                CurrentEffect.TargetOpacity = IconLayer.Opacity
+                CurrentEffect.TargetScale = GetFitZoom()
                 position = GetAnchorPoint()
-                CurrentEffect.Spacing = position.X
-                CurrentEffect.Gap = position.Y
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 4
+                CurrentEffect.TargetPanX = position.X
+                CurrentEffect.TargetPanY = position.Y
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 4
 
             Case DisplaySettings.ZoomLevel.FocusShortcut, DisplaySettings.ZoomLevel.ReturnFocus
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = IconLayer.CurrentItem.Zoom
-                CurrentEffect.CellHeight = IconLayer.Opacity
-                CurrentEffect.Tolerance = IconLayer.CurrentItem.Scale
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = IconLayer.CurrentItem.Zoom
+                CurrentEffect.TargetOpacity = IconLayer.Opacity
+                CurrentEffect.TargetScale = IconLayer.CurrentItem.Scale
                 position = IconLayer.CurrentItem.GetNodePosition(IconLayer.CurrentItem.NodeAt(ViewAnchor.Location.X, ViewAnchor.Location.Y))
-                CurrentEffect.Spacing = position.X
-                CurrentEffect.Gap = position.Y
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 10
+                CurrentEffect.TargetPanX = position.X
+                CurrentEffect.TargetPanY = position.Y
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 10
 
             Case DisplaySettings.ZoomLevel.SelectionZoom
                 ' SelectionRect starts as the whole layer and shrinks toward the focused label's
                 ' bounds. It is cleared when the effect finishes.
                 CurrentEffect.Bounds = IconLayer.CurrentItem.Focus.Label.Bounds
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = IconLayer.CurrentItem.Zoom
-                CurrentEffect.CellHeight = IconLayer.Opacity
-                CurrentEffect.Tolerance = IconLayer.CurrentItem.Scale
-                CurrentEffect.Spacing = IconLayer.PanX
-                CurrentEffect.Gap = IconLayer.PanY
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 7
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = IconLayer.CurrentItem.Zoom
+                CurrentEffect.TargetOpacity = IconLayer.Opacity
+                CurrentEffect.TargetScale = IconLayer.CurrentItem.Scale
+                CurrentEffect.TargetPanX = IconLayer.PanX
+                CurrentEffect.TargetPanY = IconLayer.PanY
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 7
                 IconLayer.SelectionRect = New Rectangle(0, 0, IconLayer.Width, IconLayer.Height)
 
             Case DisplaySettings.ZoomLevel.StepUp
@@ -552,15 +552,15 @@ Public Class MainFormBase
                 ' from a third of the usual depth.
                 IconLayer.CurrentItem = IconLayer.CurrentItem.Root.StartPort
                 IconLayer.CurrentItem.Scale = -(App.LayerSpanZ / 3 - App.InitialZ)
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = CurrentEffect.LineWidth
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = App.InitialZ
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = CurrentEffect.SavedZoom
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = App.InitialZ
                 position = IconLayer.CurrentItem.GetNodePosition(previousRoot)
-                CurrentEffect.Spacing = position.X
-                CurrentEffect.Gap = position.Y
-                CurrentEffect.Distance = 500
-                CurrentEffect.Threshold = 5
+                CurrentEffect.TargetPanX = position.X
+                CurrentEffect.TargetPanY = position.Y
+                CurrentEffect.TargetFadeFactor = 500
+                CurrentEffect.StepCount = 5
 
             Case DisplaySettings.ZoomLevel.JumpToFocus, DisplaySettings.ZoomLevel.JumpToFocusAndReturn
                 link = ContextMenuBuilder.FindFirstFocusable(IconLayer.CurrentItem)
@@ -569,14 +569,14 @@ Public Class MainFormBase
                 ' Detaching the target node here matches what FinishEffect does to the new focus.
                 target.Parent = Nothing
                 position = link.EndPort.GetNodePosition(target)
-                CurrentEffect.Spacing = position.X
-                CurrentEffect.Gap = position.Y
-                CurrentEffect.Padding = EffectProgress
-                CurrentEffect.Opacity = CurrentEffect.LineWidth
-                CurrentEffect.CellHeight = 1
-                CurrentEffect.Tolerance = -(App.LayerSpanZ / 3 - App.InitialZ)
-                CurrentEffect.Distance = App.FogDensity
-                CurrentEffect.Threshold = 5
+                CurrentEffect.TargetPanX = position.X
+                CurrentEffect.TargetPanY = position.Y
+                CurrentEffect.TargetProgress = EffectProgress
+                CurrentEffect.TargetZoom = CurrentEffect.SavedZoom
+                CurrentEffect.TargetOpacity = 1
+                CurrentEffect.TargetScale = -(App.LayerSpanZ / 3 - App.InitialZ)
+                CurrentEffect.TargetFadeFactor = App.FogDensity
+                CurrentEffect.StepCount = 5
         End Select
 
         IconLayer.FadeAlpha = -TransitionSpan
@@ -604,7 +604,7 @@ Public Class MainFormBase
     End Function
 
     ''' <summary>
-    ''' At tick start BaseScale is always below Threshold, because reaching Threshold finishes the
+    ''' At tick start StepsTaken is always below StepCount, because reaching StepCount finishes the
     ''' effect. Every divisor below is therefore positive.
     ''' </summary>
     Private Sub EffectTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles EffectTimer.Tick
@@ -628,38 +628,38 @@ Public Class MainFormBase
 
         Select Case CurrentEffect.CurrentZoom
             Case DisplaySettings.ZoomLevel.IconPulse
-                CurrentEffect.SelectedCommand.IconScale = CurrentEffect.ZoomFactors(CInt(CurrentEffect.BaseScale))
+                CurrentEffect.SelectedCommand.IconScale = CurrentEffect.ZoomFactors(CInt(CurrentEffect.StepsTaken))
             ' ReturnStep animates only opacity, pan and scale, and all of them linearly.
             Case DisplaySettings.ZoomLevel.ReturnStep
                 IconLayer.Opacity = IconLayer.Opacity + _
-                                    (CurrentEffect.CellHeight - IconLayer.Opacity) / _
-                                    (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                IconLayer.PanX = IconLayer.PanX + (CurrentEffect.Spacing - IconLayer.PanX) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                IconLayer.PanY = IconLayer.PanY + (CurrentEffect.Gap - IconLayer.PanY) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                IconLayer.CurrentItem.Scale = IconLayer.CurrentItem.Scale + (CurrentEffect.Tolerance - IconLayer.CurrentItem.Scale) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
+                                    (CurrentEffect.TargetOpacity - IconLayer.Opacity) / _
+                                    (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                IconLayer.PanX = IconLayer.PanX + (CurrentEffect.TargetPanX - IconLayer.PanX) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                IconLayer.PanY = IconLayer.PanY + (CurrentEffect.TargetPanY - IconLayer.PanY) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                IconLayer.CurrentItem.Scale = IconLayer.CurrentItem.Scale + (CurrentEffect.TargetScale - IconLayer.CurrentItem.Scale) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
             Case Else
-                EffectProgress = EffectProgress + (CurrentEffect.Padding - EffectProgress) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                IconLayer.CurrentItem.Zoom = IconLayer.CurrentItem.Zoom + (CurrentEffect.Opacity - IconLayer.CurrentItem.Zoom) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                IconLayer.Opacity = IconLayer.Opacity + (CurrentEffect.CellHeight - IconLayer.Opacity) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                IconLayer.CustomPatternScale = IconLayer.CustomPatternScale + (CurrentEffect.OffsetDelta - IconLayer.CustomPatternScale) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                IconLayerForm.FadeFactor += (CurrentEffect.Distance - IconLayerForm.FadeFactor) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
+                EffectProgress = EffectProgress + (CurrentEffect.TargetProgress - EffectProgress) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                IconLayer.CurrentItem.Zoom = IconLayer.CurrentItem.Zoom + (CurrentEffect.TargetZoom - IconLayer.CurrentItem.Zoom) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                IconLayer.Opacity = IconLayer.Opacity + (CurrentEffect.TargetOpacity - IconLayer.Opacity) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                IconLayer.CustomPatternScale = IconLayer.CustomPatternScale + (CurrentEffect.TargetPatternScale - IconLayer.CustomPatternScale) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                IconLayerForm.FadeFactor += (CurrentEffect.TargetFadeFactor - IconLayerForm.FadeFactor) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
                 ' Pan and scale halve the remaining distance each tick, so they only approach
                 ' their target. FinishEffect sets the exact end values for the navigation effects.
-                IconLayer.PanX = IconLayer.PanX + (CurrentEffect.Spacing - IconLayer.PanX) / 2
-                IconLayer.PanY = IconLayer.PanY + (CurrentEffect.Gap - IconLayer.PanY) / 2
-                IconLayer.CurrentItem.Scale = IconLayer.CurrentItem.Scale + (CurrentEffect.Tolerance - IconLayer.CurrentItem.Scale) / 2
+                IconLayer.PanX = IconLayer.PanX + (CurrentEffect.TargetPanX - IconLayer.PanX) / 2
+                IconLayer.PanY = IconLayer.PanY + (CurrentEffect.TargetPanY - IconLayer.PanY) / 2
+                IconLayer.CurrentItem.Scale = IconLayer.CurrentItem.Scale + (CurrentEffect.TargetScale - IconLayer.CurrentItem.Scale) / 2
                 If Not CurrentEffect.Bounds.IsEmpty Then
-                    zoomRegion.X = IconLayer.SelectionRect.Left + (CurrentEffect.Bounds.Left - IconLayer.SelectionRect.Left) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                    zoomRegion.Y = IconLayer.SelectionRect.Top + (CurrentEffect.Bounds.Top - IconLayer.SelectionRect.Top) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                    zoomRegion.Width = IconLayer.SelectionRect.Width + (CurrentEffect.Bounds.Width - IconLayer.SelectionRect.Width) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
-                    zoomRegion.Height = IconLayer.SelectionRect.Height + (CurrentEffect.Bounds.Height - IconLayer.SelectionRect.Height) / (CurrentEffect.Threshold - CurrentEffect.BaseScale)
+                    zoomRegion.X = IconLayer.SelectionRect.Left + (CurrentEffect.Bounds.Left - IconLayer.SelectionRect.Left) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                    zoomRegion.Y = IconLayer.SelectionRect.Top + (CurrentEffect.Bounds.Top - IconLayer.SelectionRect.Top) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                    zoomRegion.Width = IconLayer.SelectionRect.Width + (CurrentEffect.Bounds.Width - IconLayer.SelectionRect.Width) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
+                    zoomRegion.Height = IconLayer.SelectionRect.Height + (CurrentEffect.Bounds.Height - IconLayer.SelectionRect.Height) / (CurrentEffect.StepCount - CurrentEffect.StepsTaken)
                     IconLayer.SelectionRect = zoomRegion
                 End If
         End Select
 
-        CurrentEffect.BaseScale += App.AnimationEffectSpeedRate
+        CurrentEffect.StepsTaken += App.AnimationEffectSpeedRate
 
-        If CurrentEffect.BaseScale >= CurrentEffect.Threshold Then
+        If CurrentEffect.StepsTaken >= CurrentEffect.StepCount Then
 
             FinishEffect()
         End If
@@ -722,20 +722,20 @@ Public Class MainFormBase
                     ' The fit scale is computed after the switch, so it uses the new graph.
                     IconLayer.CurrentItem.Scale = GetFitZoom()
                 End If
-                IconLayer.PanX = CurrentEffect.Spacing
-                IconLayer.PanY = CurrentEffect.Gap
+                IconLayer.PanX = CurrentEffect.TargetPanX
+                IconLayer.PanY = CurrentEffect.TargetPanY
                 IconLayer.Invalidate()
 
             Case DisplaySettings.ZoomLevel.ZoomOut
                 IconLayer.CurrentItem.Scale = App.InitialZ
-                IconLayer.PanX = CurrentEffect.Spacing
-                IconLayer.PanY = CurrentEffect.Gap
+                IconLayer.PanX = CurrentEffect.TargetPanX
+                IconLayer.PanY = CurrentEffect.TargetPanY
                 IconLayer.Invalidate()
 
             Case DisplaySettings.ZoomLevel.ReturnStep
                 IconLayer.CurrentItem.Scale = App.InitialZ
-                IconLayer.PanX = CurrentEffect.Spacing
-                IconLayer.PanY = CurrentEffect.Gap
+                IconLayer.PanX = CurrentEffect.TargetPanX
+                IconLayer.PanY = CurrentEffect.TargetPanY
                 IconLayer.Invalidate()
                 ' CurrentZoom is cleared first so that StartEffect does not call FinishEffect
                 ' again. Steps repeat until the history is empty, and then ReturnFocus runs; either
@@ -750,18 +750,18 @@ Public Class MainFormBase
 
             Case DisplaySettings.ZoomLevel.ZoomFit
                 IconLayer.CurrentItem.Scale = GetFitZoom()
-                IconLayer.PanX = CurrentEffect.Spacing
-                IconLayer.PanY = CurrentEffect.Gap
+                IconLayer.PanX = CurrentEffect.TargetPanX
+                IconLayer.PanY = CurrentEffect.TargetPanY
                 IconLayer.Invalidate()
 
             Case DisplaySettings.ZoomLevel.SmallToBig
-                IconLayerForm.ShowBackground = CurrentEffect.IsEnabled
+                IconLayerForm.ShowBackground = CurrentEffect.SavedShowBackground
                 IconLayer.CurrentItem.Scale = App.InitialZ
                 IconLayer.Invalidate()
                 ErrorLogger.LogError("Debug,EndEffect:ZAxis=" & IconLayer.CurrentItem.Scale & ":" & IconLayer.Visible)
 
             Case DisplaySettings.ZoomLevel.BigToSmall
-                IconLayerForm.ShowBackground = CurrentEffect.IsEnabled
+                IconLayerForm.ShowBackground = CurrentEffect.SavedShowBackground
                 OnEffectStarting()
                 ' The queued link is sent once and then dropped.
                 If QueuedLink IsNot Nothing Then
@@ -770,23 +770,23 @@ Public Class MainFormBase
                 End If
 
             Case DisplaySettings.ZoomLevel.PatternShow
-                IconLayer.CustomPatternItem.Scale = CurrentEffect.OffsetDelta
+                IconLayer.CustomPatternItem.Scale = CurrentEffect.TargetPatternScale
 
             Case DisplaySettings.ZoomLevel.PatternHide
                 IconLayer.UseCustomPattern = False
-                IconLayerForm.ShowBackground = CurrentEffect.IsEnabled
+                IconLayerForm.ShowBackground = CurrentEffect.SavedShowBackground
 
             Case DisplaySettings.ZoomLevel.FadeReset
-                IconLayerForm.FadeFactor = CurrentEffect.Distance
+                IconLayerForm.FadeFactor = CurrentEffect.TargetFadeFactor
 
             Case DisplaySettings.ZoomLevel.IconPulse
                 CurrentEffect.SelectedCommand.IconScale = 1
                 CurrentEffect.SelectedCommand = Nothing
 
             Case DisplaySettings.ZoomLevel.FitView
-                IconLayer.PanX = CurrentEffect.Spacing
-                IconLayer.PanY = CurrentEffect.Gap
-                IconLayer.CurrentItem.Scale = CurrentEffect.Tolerance
+                IconLayer.PanX = CurrentEffect.TargetPanX
+                IconLayer.PanY = CurrentEffect.TargetPanY
+                IconLayer.CurrentItem.Scale = CurrentEffect.TargetScale
                 IconLayer.Invalidate()
 
             Case DisplaySettings.ZoomLevel.SelectionZoom
@@ -794,8 +794,8 @@ Public Class MainFormBase
 
             Case DisplaySettings.ZoomLevel.StepUp
                 IconLayer.CurrentItem.Scale = App.InitialZ
-                IconLayer.PanX = CurrentEffect.Spacing
-                IconLayer.PanY = CurrentEffect.Gap
+                IconLayer.PanX = CurrentEffect.TargetPanX
+                IconLayer.PanY = CurrentEffect.TargetPanY
                 IconLayerForm.FadeFactor = 500
                 IconLayer.Invalidate()
 
@@ -806,24 +806,24 @@ Public Class MainFormBase
                 IconLayer.CurrentItem.Focus = IconLayer.CurrentItem.NodeAt(link.OffsetX, link.OffsetY)
                 IconLayer.CurrentItem.Focus.Parent = Nothing
                 IconLayer.CurrentItem.Scale = App.InitialZ
-                IconLayer.PanX = CurrentEffect.Spacing
-                IconLayer.PanY = CurrentEffect.Gap
+                IconLayer.PanX = CurrentEffect.TargetPanX
+                IconLayer.PanY = CurrentEffect.TargetPanY
                 IconLayer.Invalidate()
                 ' The snapshot is restored and the hook is called here, because the chained return
-                ' exits before the shared reset below. Ratio 6 restarts the shortening step
+                ' exits before the shared reset below. ReturnStepCount 6 restarts the shortening step
                 ' lengths.
                 If CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.JumpToFocusAndReturn Then
                     finishedEffect = CurrentEffect.CurrentZoom
                     CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None
-                    IconLayer.Opacity = CurrentEffect.OffsetX
-                    IconLayer.CurrentItem.Zoom = CurrentEffect.LineWidth
-                    EffectProgress = CurrentEffect.OffsetY
+                    IconLayer.Opacity = CurrentEffect.SavedOpacity
+                    IconLayer.CurrentItem.Zoom = CurrentEffect.SavedZoom
+                    EffectProgress = CurrentEffect.SavedProgress
                     OnEffectCompleted(finishedEffect)
                     If NodeHistory.Count = 0 Then
                         StartEffect(DisplaySettings.ZoomLevel.ReturnFocus)
                         Return
                     End If
-                    CurrentEffect.Ratio = 6
+                    CurrentEffect.ReturnStepCount = 6
                     StartEffect(DisplaySettings.ZoomLevel.ReturnStep)
                     Return
                 End If
@@ -831,9 +831,9 @@ Public Class MainFormBase
 
         finishedEffect = CurrentEffect.CurrentZoom
         CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None
-        IconLayer.Opacity = CurrentEffect.OffsetX
-        IconLayer.CurrentItem.Zoom = CurrentEffect.LineWidth
-        EffectProgress = CurrentEffect.OffsetY
+        IconLayer.Opacity = CurrentEffect.SavedOpacity
+        IconLayer.CurrentItem.Zoom = CurrentEffect.SavedZoom
+        EffectProgress = CurrentEffect.SavedProgress
         OnEffectCompleted(finishedEffect)
     End Sub
 
