@@ -118,8 +118,8 @@ Public Class ContextMenuBuilder
         menu.PlaceNode(_startPositionItem, focusCopy.Column + 1, focusCopy.Row + 1) '表示位置に戻る
         menu.PlaceNode(_startPositionLabel, _startPositionItem.Column + 1, _startPositionItem.Row) '表示位置に戻る　ラベル
 
-        ' The editor link appears only when the menu was opened from a 上位 graph.
-        If source.Mode = NodeGraph.NodeMode.上位 Then
+        ' The editor link appears only when the menu was opened from a Normal graph.
+        If source.Mode = NodeGraph.NodeMode.Normal Then
             menu.PlaceNode(_configItem, focusCopy.Column - 1, focusCopy.Row + 1) '編集画面へ
             menu.PlaceNode(_configLabel, _configItem.Column - 2, _configItem.Row) '編集画面へ　ラベル
         End If

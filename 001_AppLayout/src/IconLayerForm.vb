@@ -254,8 +254,8 @@ Public Class IconLayerForm
             ' Root is the focused item, or when it has a Root whose StartPort is in this
             ' frame's list. Any other mode off depth 0 is skipped.
             If shp.Depth <> 0 AndAlso shp.Mode <> NodeGraph.NodeMode.Normal Then
-                If shp.Mode = NodeGraph.NodeMode.Paste AndAlso (shp.Root Is Me.CurrentItem.Focus) Then GoTo Draw
-                If shp.Mode <> NodeGraph.NodeMode.Paste OrElse shp.Root Is Nothing OrElse Not shtList.Contains(shp.Root.StartPort) Then GoTo NoDraw
+                If shp.Mode = NodeGraph.NodeMode.下位 AndAlso (shp.Root Is Me.CurrentItem.Focus) Then GoTo Draw
+                If shp.Mode <> NodeGraph.NodeMode.下位 OrElse shp.Root Is Nothing OrElse Not shtList.Contains(shp.Root.StartPort) Then GoTo NoDraw
             End If
 
 Draw:
@@ -312,8 +312,8 @@ NoDraw:
         End If
 
         If Settings.GuidanceVisible Then
-            ' In EndImage mode the four-line help replaces the full twelve-line one.
-            If Me.CurrentItem.Mode = NodeGraph.NodeMode.EndImage Then
+            ' In コンテキストメニュー mode the four-line help replaces the full twelve-line one.
+            If Me.CurrentItem.Mode = NodeGraph.NodeMode.コンテキストメニュー Then
                 Me.DrawHelpRightContext(e)
             Else
                 Me.DrawHelpLeftContext(e)

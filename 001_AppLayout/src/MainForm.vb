@@ -246,8 +246,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ShowPropertyOfFocusedItem()
-        ' Menu items in Backgnd mode are not file system items, so no Explorer window is opened.
-        If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.Backgnd Then
+        ' Menu items in コンテキストメニュー mode are not file system items, so no Explorer window is opened.
+        If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.コンテキストメニュー Then
             Exit Sub
         End If
 
@@ -311,7 +311,7 @@ Partial Public Class MainForm
     Private Sub StartLaunch(ByVal condition As Boolean)
 
         If IconLayer.CurrentItem.Focus Is Nothing Then Exit Sub
-        If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.Backgnd Then
+        If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.コンテキストメニュー Then
             LaunchSpecialCommand()
             Exit Sub
         End If
@@ -397,7 +397,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub GoDynamicFolder()
-        If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.Backgnd Then
+        If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.コンテキストメニュー Then
             StartEffect(DisplaySettings.ZoomLevel.JumpToFocus)
             Exit Sub
         End If
@@ -494,7 +494,7 @@ Partial Public Class MainForm
             GoDynamicFolder()
 
         ElseIf condition = (e.Button = App.LauncherTriggerBackward) Then
-            If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.Backgnd Then
+            If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.コンテキストメニュー Then
                 StartEffect(DisplaySettings.ZoomLevel.JumpToFocus)
             ElseIf NodeHistory.Count > 0 Then
                 StartEffect(DisplaySettings.ZoomLevel.ZoomOut)

@@ -11,17 +11,9 @@ Public Class NodeGraph
     Implements IDisposable
 
     Public Enum NodeMode
-        Plain
-        Primary
-        Secondary
-        Normal = Plain
-        AUTOMATIC = Plain
-        上位 = Plain
-        下位 = Primary
-        Paste = Primary
-        Backgnd = Secondary
-        EndImage = Secondary
-        コンテキストメニュー = Secondary
+        Normal
+        下位
+        コンテキストメニュー
     End Enum
 
     Public Delegate Sub NodeEventHandler(ByVal node As DiagramElement)
@@ -400,14 +392,14 @@ Public Class NodeGraph
                             node.EndPort.NodeAt(node.OffsetX, node.OffsetY).Parent = node
 
 
-                            ' Plain and Secondary layers are always followed. A Primary layer is
+                            ' Normal and コンテキストメニュー layers are always followed. A 下位 layer is
                             ' followed only when followFocus is set and this node is the focus.
-                            If (followFocus AndAlso node.EndPort.Mode = NodeGraph.NodeMode.Primary AndAlso node Is Focus) OrElse node.EndPort.Mode = NodeGraph.NodeMode.Plain OrElse node.EndPort.Mode = NodeGraph.NodeMode.Secondary Then
+                            If (followFocus AndAlso node.EndPort.Mode = NodeGraph.NodeMode.下位 AndAlso node Is Focus) OrElse node.EndPort.Mode = NodeGraph.NodeMode.Normal OrElse node.EndPort.Mode = NodeGraph.NodeMode.コンテキストメニュー Then
                                 If Not visited.Contains(node.EndPort) Then
-                                    ' A Secondary graph spaces its children a third of a layer
+                                    ' A コンテキストメニュー graph spaces its children a third of a layer
                                     ' deeper, others a full layer. With distance 2 and LayerSpanZ
                                     ' 9 that is 5 versus 11.
-                                    If Mode = NodeGraph.NodeMode.Secondary Then
+                                    If Mode = NodeGraph.NodeMode.コンテキストメニュー Then
                                         anchorOffset = distance + Settings.LayerSpanZ / 3.0
                                     Else
                                         anchorOffset = distance + Settings.LayerSpanZ

@@ -277,9 +277,9 @@ Public Class SettingsStore
         pnode.AppendChild(lsNode)
 
         For Each lr As NodeGraph In Me.Layers.Values
-            ' Only layers in AUTOMATIC mode are written. Layers in any other mode are absent from
+            ' Only layers in Normal mode are written. Layers in any other mode are absent from
             ' the saved file and gone after the next load, and SaveGate writes no link to them.
-            If lr.Mode = NodeGraph.NodeMode.AUTOMATIC Then
+            If lr.Mode = NodeGraph.NodeMode.Normal Then
                 Me.SaveLayer(xdoc, lsNode, lr)
             End If
         Next
@@ -376,7 +376,7 @@ Public Class SettingsStore
         pnode.AppendChild(gtNode)
         Me.AddAttribute(xdoc, gtNode, "position", Me.JoinValues(gt.Column, gt.Row))
         Me.AddAttribute(xdoc, gtNode, "size", Me.JoinValues(gt.Size.Width, gt.Size.Height))
-        If gt.EndPort Is Nothing OrElse gt.EndPort.Mode <> NodeGraph.NodeMode.AUTOMATIC Then
+        If gt.EndPort Is Nothing OrElse gt.EndPort.Mode <> NodeGraph.NodeMode.Normal Then
             Me.AddAttribute(xdoc, gtNode, "tolayer", "")
         Else
             ' The layer's Caption is written because LoadLayers keys Layers by Caption, and
