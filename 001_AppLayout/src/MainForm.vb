@@ -217,16 +217,12 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnLauncher_KeyPressMinus()
-        Dim condition As Boolean
-
-        condition = True
-        ' ElseIf branches compare against True, so the first true test wins: cell zoom history
-        ' first, then node history.
-        If condition = (IconLayer.ViewStateHistory.Count > 0) Then
+        ' The cell zoom history goes back first, then the node history.
+        If IconLayer.ViewStateHistory.Count > 0 Then
             IconLayer.ActiveViewState = IconLayer.ViewStateHistory.Pop
             StartEffect(DisplaySettings.ZoomLevel.FitView)
 
-        ElseIf condition = (NodeHistory.Count > 0) Then
+        ElseIf NodeHistory.Count > 0 Then
             StartEffect(DisplaySettings.ZoomLevel.ZoomOut)
 
         Else
@@ -306,9 +302,9 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' A True condition gives the ZoomInFit effect; False gives ZoomIn.
+    ''' A True fitToView gives the ZoomInFit effect; False gives ZoomIn.
     ''' </summary>
-    Private Sub StartLaunch(ByVal condition As Boolean)
+    Private Sub StartLaunch(ByVal fitToView As Boolean)
 
         If IconLayer.CurrentItem.Focus Is Nothing Then Exit Sub
         If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.コンテキストメニュー Then
@@ -323,7 +319,7 @@ Partial Public Class MainForm
             ' an IconItem.
             If file.IsFolder AndAlso file.EndPort Is Nothing AndAlso App.ExtendFolderLayer Then
                 If SetupFolders(file) Then
-                    If condition Then
+                    If fitToView Then
                         StartEffect(DisplaySettings.ZoomLevel.ZoomInFit)
                     Else
                         StartEffect(DisplaySettings.ZoomLevel.ZoomIn)
@@ -331,7 +327,7 @@ Partial Public Class MainForm
                 End If
 
             ElseIf file.IsFolder AndAlso file.EndPort IsNot Nothing Then
-                If condition Then
+                If fitToView Then
                     StartEffect(DisplaySettings.ZoomLevel.ZoomInFit)
                 Else
                     StartEffect(DisplaySettings.ZoomLevel.ZoomIn)
@@ -347,7 +343,7 @@ Partial Public Class MainForm
 
         If TypeOf IconLayer.CurrentItem.Focus Is GradientShape Then
             If CType(IconLayer.CurrentItem.Focus, GradientShape).EndPort IsNot Nothing Then
-                If condition Then
+                If fitToView Then
                     StartEffect(DisplaySettings.ZoomLevel.ZoomInFit)
                 Else
                     StartEffect(DisplaySettings.ZoomLevel.ZoomIn)
@@ -429,7 +425,7 @@ Partial Public Class MainForm
         ' item changes.
         Static lastMouseWheeledItem As DiagramElement = Nothing
         If lastMouseWheeledItem IsNot IconLayer.CurrentItem.Focus Then
-            IconLayer.FadeAlpha = -150
+            IconLayer.FadeAlpha = -TransitionSpan
             IconLayer.CaptionTimer.Start()
 
             lastMouseWheeledItem = IconLayer.CurrentItem.Focus
@@ -474,9 +470,6 @@ Partial Public Class MainForm
             End Select
         End If
 
-        ' Same pattern: the first ElseIf whose test is true runs.
-        Const condition = True
-
         If (TypeOf IconLayer.CurrentItem.Focus Is IconItem AndAlso _
             CType(IconLayer.CurrentItem.Focus, IconItem).IsFolder AndAlso _
             e.Button = App.LauncherTriggerFolderExtend) OrElse _
@@ -490,10 +483,10 @@ Partial Public Class MainForm
                 StartLaunch()
             End If
 
-        ElseIf condition = (e.Button = App.LauncherTriggerContextMenu) Then
+        ElseIf e.Button = App.LauncherTriggerContextMenu Then
             GoDynamicFolder()
 
-        ElseIf condition = (e.Button = App.LauncherTriggerBackward) Then
+        ElseIf e.Button = App.LauncherTriggerBackward Then
             If IconLayer.CurrentItem.Mode = NodeGraph.NodeMode.コンテキストメニュー Then
                 StartEffect(DisplaySettings.ZoomLevel.JumpToFocus)
             ElseIf NodeHistory.Count > 0 Then
@@ -511,7 +504,7 @@ Partial Public Class MainForm
     End Sub
 
     Protected Overrides Sub OnEffectCompleted(ByVal e As DisplaySettings.ZoomLevel)
-        IconLayer.FadeAlpha = -150
+        IconLayer.FadeAlpha = -TransitionSpan
         IconLayer.CaptionTimer.Start()
     End Sub
 
