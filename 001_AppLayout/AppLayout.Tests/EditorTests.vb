@@ -356,7 +356,7 @@ Public Class EditorTests
             host.Editor.TextTipMenuItem.PerformClick()
             Dim text As TextOverlay = CType(Layer(host, 0).NodeAt(4, 4), TextOverlay)
             host.Editor.TextTipPanel.TextBox.Text = "メモ"
-            Assert.Equal("メモ", text.Text2)
+            Assert.Equal("メモ", text.Content)
             host.Editor.TextTipPanel.RelationSelectCheck.Checked = True
             Mouse(host, "OnMouseMove", MouseButtons.None, 1, 0)
             Mouse(host, "OnMouseUp", MouseButtons.Left, 1, 0)

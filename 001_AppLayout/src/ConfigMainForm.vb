@@ -880,7 +880,7 @@ Partial Public Class ConfigMainForm
         newTextTip.OutlineColor = AppConfig.TextChipDefaultBackColor
         newTextTip.Alignment = AppConfig.TextChipDefaultCreateAlign
 
-        newTextTip.Text2 = "テキストを入力してください"
+        newTextTip.Content = "テキストを入力してください"
 
         ' As for gate chips, a marker at the cell is replaced and its gate link is kept through
         ' Parent.

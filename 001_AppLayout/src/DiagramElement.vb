@@ -76,35 +76,35 @@ Public Class DiagramElement
     End Property
     Private _label As DiagramElement
 
-    Public Property IsFlagged() As Boolean
+    Public Property HasRelatedPosition() As Boolean
         Get
-            Return _isFlagged
+            Return _hasRelatedPosition
         End Get
         Set(ByVal value As Boolean)
-            _isFlagged = value
+            _hasRelatedPosition = value
         End Set
     End Property
-    Private _isFlagged As Boolean
+    Private _hasRelatedPosition As Boolean
 
-    Public Property Origin() As Point
+    Public Property RelatedPosition() As Point
         Get
-            Return _origin
+            Return _relatedPosition
         End Get
         Set(ByVal value As Point)
-            _origin = value
+            _relatedPosition = value
         End Set
     End Property
-    Private _origin As Point
+    Private _relatedPosition As Point
 
-    Public Property Weight() As Double
+    Public Property LayerScale() As Double
         Get
-            Return _weight
+            Return _layerScale
         End Get
         Set(ByVal value As Double)
-            _weight = value
+            _layerScale = value
         End Set
     End Property
-    Private _weight As Double
+    Private _layerScale As Double
 
     Public Property IsVisible() As Boolean
         Get

@@ -478,7 +478,7 @@ Public Class NodeGraph
             ' Only nodes with a positive scale and non-empty bounds that overlap the view are
             ' painted.
             If Scale > 0.0 AndAlso node.Bounds <> Nothing AndAlso Overlaps(New Rectangle(0, 0, _viewWidth, _viewHeight), node.Bounds) Then
-                node.Weight = Scale
+                node.LayerScale = Scale
                 If node Is Hover Then
                     node.Paint(e, True)
                 Else

@@ -134,12 +134,12 @@ Public Class SettingsStore
         ic.WindowStyle = node.Attributes("windowstyle").Value
         ic.DisplayName = node.Attributes("caption").Value
         ' An empty relateposition means no related element. Otherwise the stored Column,Row goes
-        ' into Origin, and ResolveLinks turns it into Label via NodeAt.
+        ' into RelatedPosition, and ResolveLinks turns it into Label via NodeAt.
         If node.Attributes("relateposition").Value <> "" Then
-            ic.IsFlagged = True
-            ic.Origin = New System.Drawing.Point(GraphicsUtil.SplitField(node.Attributes("relateposition").Value, 0), GraphicsUtil.SplitField(node.Attributes("relateposition").Value, 1))
+            ic.HasRelatedPosition = True
+            ic.RelatedPosition = New System.Drawing.Point(GraphicsUtil.SplitField(node.Attributes("relateposition").Value, 0), GraphicsUtil.SplitField(node.Attributes("relateposition").Value, 1))
         Else
-            ic.IsFlagged = False
+            ic.HasRelatedPosition = False
         End If
         ic.DirectoryPath = node.InnerText
 
@@ -179,10 +179,10 @@ Public Class SettingsStore
         tx.OutlineColor = System.Drawing.Color.FromArgb(GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 0), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 1), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 2), GraphicsUtil.SplitField(node.Attributes("backcolor").Value, 3))
         tx.Alignment = node.Attributes("align").Value
         If node.Attributes("relateposition").Value <> "" Then
-            tx.IsFlagged = True
-            tx.Origin = New System.Drawing.Point(GraphicsUtil.SplitField(node.Attributes("relateposition").Value, 0), GraphicsUtil.SplitField(node.Attributes("relateposition").Value, 1))
+            tx.HasRelatedPosition = True
+            tx.RelatedPosition = New System.Drawing.Point(GraphicsUtil.SplitField(node.Attributes("relateposition").Value, 0), GraphicsUtil.SplitField(node.Attributes("relateposition").Value, 1))
         Else
-            tx.IsFlagged = False
+            tx.HasRelatedPosition = False
         End If
         ' Files without a backgroundfigure attribute make .Value throw on Nothing. Resuming skips
         ' only this assignment and leaves Shape at its default. Errors raised before this line
@@ -190,7 +190,7 @@ Public Class SettingsStore
         On Error Resume Next
         tx.Shape = node.Attributes("backgroundfigure").Value
         On Error GoTo 0
-        tx.Text2 = node.InnerText
+        tx.Content = node.InnerText
 
         Return tx
     End Function
@@ -220,10 +220,10 @@ Public Class SettingsStore
     Private Sub ResolveLinks()
         For Each lr As NodeGraph In Me.Layers.Values
             For Each c As DiagramElement In lr.Values
-                If c.IsFlagged Then
-                    ' The Origin column and row are replaced by the element found there in the
+                If c.HasRelatedPosition Then
+                    ' The RelatedPosition column and row are replaced by the element found there in the
                     ' same layer.
-                    c.Label = lr.NodeAt(c.Origin.X, c.Origin.Y)
+                    c.Label = lr.NodeAt(c.RelatedPosition.X, c.RelatedPosition.Y)
                 End If
                 If TypeOf c Is GradientShape Then
                     Dim gt As GradientShape = CType(c, GradientShape)
@@ -369,7 +369,7 @@ Public Class SettingsStore
             Me.AddAttribute(xdoc, txNode, "relateposition", "")
         End If
         Me.AddAttribute(xdoc, txNode, "backgroundfigure", tx.Shape)
-        txNode.InnerText = tx.Text2
+        txNode.InnerText = tx.Content
     End Sub
     Private Sub SaveGate(ByVal xdoc As XmlDocument, ByVal pnode As XmlNode, ByVal gt As GradientShape)
         Dim gtNode As XmlElement = xdoc.CreateElement("gate")

@@ -10,18 +10,18 @@ Public Class TextOverlay
         ScaledImages = New List(Of Bitmap)
     End Sub
     ''' <summary>
-    ''' Text2 is stored before the theme defaults are applied. _initialize does not touch it.
+    ''' Content is stored before the theme defaults are applied. _initialize does not touch it.
     ''' </summary>
     Public Sub New(ByVal initialText As String)
         ScaledImages = New List(Of Bitmap)
         Me.Shape = TextOverlay.OutlineShape.fg_roundRect
-        _text2 = initialText
+        _content = initialText
         Me._initialize()
     End Sub
 
     ''' <summary>
     ''' These theme defaults overwrite font, colors and alignment, so any of these set before
-    ''' this call are lost. Text2 is left untouched.
+    ''' this call are lost. Content is left untouched.
     ''' </summary>
     Private Sub _initialize()
         Me.TextFont = DiagramElement.Theme.TextChipDefaultFont
@@ -108,7 +108,7 @@ Public Class TextOverlay
         Dim viewFont As Font = New Font(Me.TextFont.FontFamily, CType(Me.TextFont.Size / ratio, Single), Me.TextFont.Style)
         Dim stringBrush As SolidBrush = New SolidBrush(Me.TextColor)
 
-        Dim imutiSize As SizeF = measureGraphics.MeasureString(Me.Text2, viewFont, CType(scale * Me.Size.Width, Integer))
+        Dim imutiSize As SizeF = measureGraphics.MeasureString(Me.Content, viewFont, CType(scale * Me.Size.Width, Integer))
         Dim stringRectangle As New Rectangle(0, 0, 0, 0)
         Select Case Me.Alignment
             Case AnchorPosition.BottomLeft, AnchorPosition.MiddleLeft, AnchorPosition.TopLeft
@@ -141,7 +141,7 @@ Public Class TextOverlay
         ' bitmap's transparent background carry no partial alpha.
         scaledGraphics.TextRenderingHint = Drawing.Text.TextRenderingHint.SingleBitPerPixel
         scaledGraphics.CompositingQuality = Drawing.Drawing2D.CompositingQuality.AssumeLinear
-        scaledGraphics.DrawString(Me.Text2, viewFont, stringBrush, stringRectangle)
+        scaledGraphics.DrawString(Me.Content, viewFont, stringBrush, stringRectangle)
 
         ' After this point ScaledImages holds the only reference to the bitmap, so the bitmap
         ' is not disposed here.
@@ -167,13 +167,13 @@ Public Class TextOverlay
             Return
         End If
 
-        ' Text shrinks as Weight grows. A 12-point TextFont with Weight 2 draws at 6 points.
-        Dim viewFont As Font = New Font(Me.TextFont.FontFamily, CType(Me.TextFont.Size / Me.Weight, Single), Me.TextFont.Style)
+        ' Text shrinks as LayerScale grows. A 12-point TextFont with LayerScale 2 draws at 6 points.
+        Dim viewFont As Font = New Font(Me.TextFont.FontFamily, CType(Me.TextFont.Size / Me.LayerScale, Single), Me.TextFont.Style)
         Dim stringBrush As SolidBrush = New SolidBrush(Me.TextColor)
 
         ' Passing Bounds.Width as the layout width makes the measured text wrap at the
         ' element's width, so the height grows with each wrapped line.
-        Dim imutiSize As SizeF = e.Graphics.MeasureString(Me.Text2, viewFont, CType(Me.Bounds.Width, Integer))
+        Dim imutiSize As SizeF = e.Graphics.MeasureString(Me.Content, viewFont, CType(Me.Bounds.Width, Integer))
         Dim stringRectangle As New Rectangle(0, 0, 0, 0)
         Select Case Me.Alignment
             Case AnchorPosition.BottomLeft, AnchorPosition.MiddleLeft, AnchorPosition.TopLeft
@@ -202,7 +202,7 @@ Public Class TextOverlay
         stringRectangle.Height = Math.Ceiling(imutiSize.Height)
 
         ' --- draw 文字
-        e.Graphics.DrawString(Me.Text2, viewFont, stringBrush, stringRectangle)
+        e.Graphics.DrawString(Me.Content, viewFont, stringBrush, stringRectangle)
 
         ' The brush and the scaled font are created on every paint and released here. TextFont
         ' itself stays alive until Dispose.
@@ -405,13 +405,13 @@ Public Class TextOverlay
         End Set
     End Property
 
-    Dim _text2 As String
-    Public Property Text2 As String
+    Dim _content As String
+    Public Property Content As String
         Get
-            Return Me._text2
+            Return Me._content
         End Get
         Set(ByVal value As String)
-            Me._text2 = value
+            Me._content = value
         End Set
     End Property
 

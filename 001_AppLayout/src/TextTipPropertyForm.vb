@@ -77,8 +77,8 @@ Public Class TextTipPropertyForm
         BackColorLabel.Text = GraphicsUtil.GetColorName(CastedTarget.OutlineColor)
         AlignCombo.SelectedIndex = Match2Combo(CastedTarget.Alignment)
         ShapeCombo.SelectedIndex = Match2BackgroundCombo(CastedTarget.Shape)
-        ' This assignment fires TextChanged, which writes Text2 back and calls OnChanged.
-        TextBox.Text = CastedTarget.Text2
+        ' This assignment fires TextChanged, which writes Content back and calls OnChanged.
+        TextBox.Text = CastedTarget.Content
         If CastedTarget.Label IsNot Nothing Then
             RelationTipLabel.Text = GraphicsUtil.FormatCoordinates(CastedTarget.Label.Column, CastedTarget.Label.Row)
         Else
@@ -215,7 +215,7 @@ Public Class TextTipPropertyForm
     End Function
 
     Private Sub TextTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox.TextChanged
-        CastedTarget.Text2 = TextBox.Text
+        CastedTarget.Content = TextBox.Text
         MyBase.OnChanged()
     End Sub
 
