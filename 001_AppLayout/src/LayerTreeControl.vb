@@ -28,43 +28,43 @@ Public Class LayerTreeControl
             Return Nothing
         End Get
         Set(value As NodeGraph)
-            LayerTree.SelectedNode = Write_SelectedNode(value, LayerTree.Nodes)
+            LayerTree.SelectedNode = FindNode(value, LayerTree.Nodes)
         End Set
     End Property
 
     Sub SelectItem(ByVal register As NodeGraph, ByVal viewing As ShortcutLabel)
-        Dim tn As System.Windows.Forms.TreeNode = Write_SelectedNode(register, LayerTree.Nodes, viewing)
+        Dim tn As System.Windows.Forms.TreeNode = FindNode(register, LayerTree.Nodes, viewing)
         LayerTree.SelectedNode = tn
     End Sub
 
-    Private Function Write_SelectedNode(ByVal value As NodeGraph, ByVal viewing As ShortcutLabel, ByVal nodes As System.Windows.Forms.TreeNodeCollection) As System.Windows.Forms.TreeNode
+    Private Function FindNode(ByVal value As NodeGraph, ByVal viewing As ShortcutLabel, ByVal nodes As System.Windows.Forms.TreeNodeCollection) As System.Windows.Forms.TreeNode
         For Each parentNode As System.Windows.Forms.TreeNode In nodes
 
             If parentNode.Tag Is value And CBool(viewing.Caption) Then
                 Return parentNode
             ElseIf parentNode.Nodes.Count > 0 Then
-                Dim layerNode As System.Windows.Forms.TreeNode = Write_SelectedNode(value, parentNode.Nodes)
+                Dim layerNode As System.Windows.Forms.TreeNode = FindNode(value, parentNode.Nodes)
                 If layerNode IsNot Nothing Then Return layerNode
             End If
         Next
         Return Nothing
     End Function
-    Private Function Write_SelectedNode(ByVal value As NodeGraph, ByVal nodes As System.Windows.Forms.TreeNodeCollection) As System.Windows.Forms.TreeNode
-        Return Write_SelectedNode(value, nodes, Nothing)
+    Private Function FindNode(ByVal value As NodeGraph, ByVal nodes As System.Windows.Forms.TreeNodeCollection) As System.Windows.Forms.TreeNode
+        Return FindNode(value, nodes, Nothing)
     End Function
     ''' <summary>
     ''' Searches depth first, and the first match wins. With a ShortcutLabel, the node text must
     ''' also contain its DisplayText, which tells a hotkey node apart from the plain node of the
     ''' same graph.
     ''' </summary>
-    Private Function Write_SelectedNode(ByVal value As NodeGraph, ByVal nodes As System.Windows.Forms.TreeNodeCollection, ByVal viewing As ShortcutLabel) As System.Windows.Forms.TreeNode
+    Private Function FindNode(ByVal value As NodeGraph, ByVal nodes As System.Windows.Forms.TreeNodeCollection, ByVal viewing As ShortcutLabel) As System.Windows.Forms.TreeNode
         For Each parentNode As System.Windows.Forms.TreeNode In nodes
             If parentNode.Tag Is value Then
                 If viewing Is Nothing Then Return parentNode
                 If parentNode.Text.Contains(viewing.DisplayText) Then Return parentNode
             End If
             If parentNode.Nodes.Count > 0 Then
-                Dim layerNode As System.Windows.Forms.TreeNode = Write_SelectedNode(value, parentNode.Nodes, viewing)
+                Dim layerNode As System.Windows.Forms.TreeNode = FindNode(value, parentNode.Nodes, viewing)
                 If layerNode IsNot Nothing Then Return layerNode
             End If
         Next
@@ -83,26 +83,26 @@ Public Class LayerTreeControl
         NodeEntries.Clear()
         Dim addedNode As System.Windows.Forms.TreeNode
         For Each s In Catalog.Hotkeys.Values
-            addedNode = Write_LayerNode(LayerTree.Nodes, _
+            addedNode = AddLayerNode(LayerTree.Nodes, _
                                            (Catalog.Layers(s.Caption)), _
                                            "(" & s.DisplayText & ")")
-            Write_RegisterNode(addedNode, Catalog.Layers(s.Caption))
+            AddLinkedNodes(addedNode, Catalog.Layers(s.Caption))
             NodeEntries.Add(addedNode, s)
         Next
         ' A Normal layer that already has a hotkey node at the root is skipped, since
-        ' Write_LayerNode matches siblings by Tag.
+        ' AddLayerNode matches siblings by Tag.
         For Each l In Catalog.Layers.Values
             If l.Mode = NodeGraph.NodeMode.Normal Then
-                addedNode = Write_LayerNode(LayerTree.Nodes, l, "")
-                If addedNode IsNot Nothing Then Write_RegisterNode(addedNode, l)
+                addedNode = AddLayerNode(LayerTree.Nodes, l, "")
+                If addedNode IsNot Nothing Then AddLinkedNodes(addedNode, l)
             End If
         Next
         If selectedPath <> "" Then
-            Write_SelectedNode(selectedPath)
+            SelectNodeByPath(selectedPath)
         End If
         addedNode = Nothing
     End Sub
-    Private Function Write_LayerNode(ByVal node As System.Windows.Forms.TreeNodeCollection, ByVal value As NodeGraph, ByVal vs As String) As System.Windows.Forms.TreeNode
+    Private Function AddLayerNode(ByVal node As System.Windows.Forms.TreeNodeCollection, ByVal value As NodeGraph, ByVal vs As String) As System.Windows.Forms.TreeNode
         ' Only a plain node is skipped for a sibling of the same graph, so each hotkey of a
         ' graph gets a node of its own.
         For Each ownNode As System.Windows.Forms.TreeNode In node
@@ -121,19 +121,19 @@ Public Class LayerTreeControl
     ''' Adds only one level, a child for each GradientShape with an EndPort. Deeper levels are
     ''' filled in by BeforeExpand.
     ''' </summary>
-    Private Sub Write_RegisterNode(ByVal node As System.Windows.Forms.TreeNode, ByVal value As NodeGraph)
+    Private Sub AddLinkedNodes(ByVal node As System.Windows.Forms.TreeNode, ByVal value As NodeGraph)
         For Each values In value.Values
             If TypeOf values Is GradientShape AndAlso CType(values, GradientShape).EndPort IsNot Nothing Then
-                Write_LayerNode(node.Nodes, CType(values, GradientShape).EndPort, "")
+                AddLayerNode(node.Nodes, CType(values, GradientShape).EndPort, "")
             End If
         Next
     End Sub
-    Private Sub Write_SelectedNode(ByVal path As String)
+    Private Sub SelectNodeByPath(ByVal path As String)
         ' Splits on the TreeView's default path separator. A title containing a backslash gives
         ' extra segments that will not match.
         Dim path_str As String() = path.Split(CChar("\"))
         Dim n As System.Windows.Forms.TreeNodeCollection = LayerTree.Nodes
-        LayerTree.SelectedNode = Write_SelectedNode(n, path_str, 0)
+        LayerTree.SelectedNode = FindNodeByPath(n, path_str, 0)
         n = Nothing
         path_str = Nothing
     End Sub
@@ -141,13 +141,13 @@ Public Class LayerTreeControl
     ''' Follows only the first sibling whose text equals the segment. If that branch fails, Nothing
     ''' is returned and later siblings with the same text are not tried.
     ''' </summary>
-    Private Function Write_SelectedNode(ByVal node As System.Windows.Forms.TreeNodeCollection, ByVal path() As String, ByVal depth As Integer) As System.Windows.Forms.TreeNode
+    Private Function FindNodeByPath(ByVal node As System.Windows.Forms.TreeNodeCollection, ByVal path() As String, ByVal depth As Integer) As System.Windows.Forms.TreeNode
         For Each layerNode As System.Windows.Forms.TreeNode In node
             If layerNode.Text = path(depth) Then
                 If depth = path.GetUpperBound(0) Then
                     Return layerNode
                 Else
-                    Return Write_SelectedNode(layerNode.Nodes, path, depth + 1)
+                    Return FindNodeByPath(layerNode.Nodes, path, depth + 1)
                 End If
             End If
         Next
@@ -183,7 +183,7 @@ Public Class LayerTreeControl
         ' gets no children is scanned again on each expand.
         For Each node As System.Windows.Forms.TreeNode In e.Node.Nodes
             If node.Nodes.Count = 0 Then
-                Write_RegisterNode(node, CType(node.Tag, NodeGraph))
+                AddLinkedNodes(node, CType(node.Tag, NodeGraph))
             End If
         Next
     End Sub
