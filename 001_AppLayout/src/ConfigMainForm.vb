@@ -852,7 +852,7 @@ Partial Public Class ConfigMainForm
     End Sub
 
     ''' <summary>ゲートチップの追加</summary>
-    Private Sub _AddPullDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GateTipMenuItem.Click
+    Private Sub _AddGatePullDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GateTipMenuItem.Click
         Dim newGate As GradientShape = New GradientShape()
         newGate.OutlineColor = AppConfig.GateChipDefaultColor
         newGate.Transform = AppConfig.GateChipDefaultFigure
@@ -897,7 +897,7 @@ Partial Public Class ConfigMainForm
         Me.IconLayer.Invalidate()
     End Sub
     ''' <summary>ファイルチップの追加</summary>
-    Private Sub _AddQuestionPullDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileTipMenuItem.Click
+    Private Sub _AddFilePullDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileTipMenuItem.Click
         Dim newFileTip As IconItem = New IconItem()
 
         ' As for gate chips, a marker at the cell is replaced and its gate link is kept through
@@ -1142,7 +1142,7 @@ Partial Public Class ConfigMainForm
 
 #Region "コンテキストメニューの操作"
     ''' <summary>レイヤーセットを新規で作成</summary>
-    Private Sub _AddNewLayer(ByVal sender As Object, ByVal e As EventArgs) Handles NewLayerSetMenuItem.Click
+    Private Sub _NewLayerSet(ByVal sender As Object, ByVal e As EventArgs) Handles NewLayerSetMenuItem.Click
         If MessageBox.Show("現在の編集内容を破棄して、新規ﾚｲﾔｰｾｯﾄを開きます。" & vbNewLine & _
         "よろしいですか？", "新規ﾚｲﾔｰｾｯﾄ作成確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
@@ -1208,7 +1208,7 @@ Partial Public Class ConfigMainForm
     End Sub
 
     ''' <summary>選択中のチップを切り取る</summary>
-    Private Sub CallSelectPasteType(ByVal sender As Object, ByVal e As EventArgs) Handles CutMenuItem.Click
+    Private Sub CutClick(ByVal sender As Object, ByVal e As EventArgs) Handles CutMenuItem.Click
         Me.PastingType = ClipboardAction.Cut
         Me.SauseClipboard = Me.CopyAndPasteQueue.Clone()
     End Sub

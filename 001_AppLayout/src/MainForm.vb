@@ -33,7 +33,7 @@ Partial Public Class MainForm
         End Set
     End Property
 
-    Public Sub ResetCursor()
+    Public Sub CloseLauncher()
         ' The BigToSmall effect always starts; the cursor is restored only when the setting allows it.
         StartEffect(DisplaySettings.ZoomLevel.BigToSmall)
 
@@ -43,7 +43,7 @@ Partial Public Class MainForm
 
     Public Overrides Sub UpdateClipRegions()
         MyBase.UpdateClipRegions()
-        ' The position saved here is what ResetCursor puts back.
+        ' The position saved here is what CloseLauncher puts back.
         SavedCursor = Cursor.Position
 
         'BackImagePathが""のときにのみ、CaptureBackImageする
@@ -79,7 +79,7 @@ Partial Public Class MainForm
 
     Private Sub OnUpdateControllerClosing(ByVal sender As Object, ByVal e As EventArgs) Handles IconLayer.Refreshed
         QueuedLink = Nothing
-        ResetCursor()
+        CloseLauncher()
     End Sub
 
     Private Sub OnItemMouseEnter(ByVal e As DiagramElement) Handles IconLayer.ItemChosen
@@ -374,7 +374,7 @@ Partial Public Class MainForm
                 lastFolder.EndPort.NodeAt(lastFolder.Column, lastFolder.Row).Parent = Nothing
                 QueuedLink = lastFolder.EndPort.NodeAt(lastFolder.Column, lastFolder.Row)
 
-                ResetCursor()
+                CloseLauncher()
 
             Case "ShowProperty"
 

@@ -121,7 +121,7 @@ Public Class TrayHost
 
     Private Sub CloseLauncher()
         Me._openKey = Nothing
-        Me.Launcher.ResetCursor()
+        Me.Launcher.CloseLauncher()
     End Sub
 
     Private Shared Function Now() As Double
