@@ -237,7 +237,7 @@ Public Class IconLayerForm
         For Each shp In shtList
             If shp.Depth < oldTips.Depth Then
                 ' The fade uses the Scale of the layer just finished, not of the new one.
-                Me.DrawOpacity(e, oldTips.Scale)
+                Me.DrawFade(e, oldTips.Scale)
                 oldTips = shp
             End If
             ' The grid is painted when the depth-0 node is reached: after the deeper layers
@@ -308,7 +308,7 @@ NoDraw:
         ' Color.FromArgb throws for alpha outside 0–255. This check covers the low end, so a
         ' negative FadeAlpha hides the caption, and CaptionTimer clamps the high end.
         If Me._activeTips.Focus IsNot Nothing AndAlso TypeOf Me._activeTips.Focus Is IconItem AndAlso Me.FadeAlpha >= 0 Then
-            Me.DrawVeryLargeNumber(e, Me.Width / 2, Me.Height / 2 + Settings.CaptionOffsetY, CType(Me._activeTips.Focus, IconItem).DisplayName, Color.FromArgb(Me._FadeAlpha, Settings.CaptionForeColor), Color.FromArgb(Me._FadeAlpha, Settings.CaptionBackColor))
+            Me.DrawCaption(e, Me.Width / 2, Me.Height / 2 + Settings.CaptionOffsetY, CType(Me._activeTips.Focus, IconItem).DisplayName, Color.FromArgb(Me._FadeAlpha, Settings.CaptionForeColor), Color.FromArgb(Me._FadeAlpha, Settings.CaptionBackColor))
         End If
 
         If Settings.GuidanceVisible Then
@@ -351,9 +351,9 @@ NoDraw:
                     kibaY = 75
 
             End Select
-            ' DrawVeryLargeNumber centres on x. kibaY grows with the string chosen above (20
+            ' DrawCaption centres on x. kibaY grows with the string chosen above (20
             ' to 75), so longer readouts stay clear of the left edge.
-            Me.DrawVeryLargeNumber(e, kibaY, Me.Height / 2, shtBuilder.ToString, Color.Black, Color.White)
+            Me.DrawCaption(e, kibaY, Me.Height / 2, shtBuilder.ToString, Color.Black, Color.White)
 
         End If
 
@@ -418,7 +418,7 @@ NoDraw:
         gridBrush = Nothing
     End Sub
 
-    Private Sub DrawOpacity(ByVal e As PaintEventArgs, ByVal depthScale As Double)
+    Private Sub DrawFade(ByVal e As PaintEventArgs, ByVal depthScale As Double)
         ' Fade opacity is Scale × FadeFactor, clamped to 0–255. For example, 0.5 × 300 gives
         ' 150.
         Dim alpha As Integer = CInt(depthScale * FadeFactor)
@@ -440,7 +440,7 @@ NoDraw:
     ''' shadow offset by (1, 1), an inner pill, then the text. With pad 8 the pill is 16 px
     ''' taller than the text.
     ''' </summary>
-    Private Sub DrawVeryLargeNumber(ByVal e As PaintEventArgs, ByVal x As Double, ByVal y As Double, ByVal caption As String, ByVal foreClr As Color, ByVal backClr As Color)
+    Private Sub DrawCaption(ByVal e As PaintEventArgs, ByVal x As Double, ByVal y As Double, ByVal caption As String, ByVal foreClr As Color, ByVal backClr As Color)
         Dim fillBrush, shadowBrush, outerBrush As SolidBrush
         Dim pad As Integer
         Dim fmt As New StringFormat()
@@ -689,12 +689,12 @@ NoDraw:
         Dim font As System.Drawing.Font = Settings.GuidanceFont
         Dim hasText As String
         Dim shtText As String
-        Dim russSize4 As SizeF
+        Dim lineSize As SizeF
 
         ' The box width is fixed by the measured width of 25 digits, not by the actual lines.
-        russSize4 = e.Graphics.MeasureString("8888888888888888888888888", font)
+        lineSize = e.Graphics.MeasureString("8888888888888888888888888", font)
 
-        rect.Width = russSize4.Width + 8
+        rect.Width = lineSize.Width + 8
         Dim hasPoint As Point
         Select Case Settings.GuidanceDirection
             Case AppSettings.GuidancePlacement.LeftTop, AppSettings.GuidancePlacement.LeftCenter, AppSettings.GuidancePlacement.LeftBottom
@@ -703,13 +703,13 @@ NoDraw:
             Case AppSettings.GuidancePlacement.RightTop, AppSettings.GuidancePlacement.RightCenter, AppSettings.GuidancePlacement.RightBottom
                 ' The box is 8 px wider than the text, so its right edge sits 18 px inside the
                 ' window.
-                rect.X = Me.Width - 10 - russSize4.Width - 16
-                hasPoint.X = Me.Width - 10 - russSize4.Width - 8
+                rect.X = Me.Width - 10 - lineSize.Width - 16
+                hasPoint.X = Me.Width - 10 - lineSize.Width - 8
         End Select
 
 
         ' Twelve text lines plus 8 px padding above and below.
-        rect.Height = russSize4.Height * 12 + 16
+        rect.Height = lineSize.Height * 12 + 16
 
         Select Case Settings.GuidanceDirection
             Case AppSettings.GuidancePlacement.LeftTop, AppSettings.GuidancePlacement.RightTop
@@ -730,22 +730,22 @@ NoDraw:
         hasText = "ﾌｧｲﾙ実行　　 :" & GraphicsUtil.GetMouseButtonName(Settings.LauncherTriggerFileExecute)
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "ﾌｧｲﾙ場所開く :" & GraphicsUtil.GetMouseButtonName(Settings.LauncherTriggerFileExplorer)
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "ﾌｫﾙﾀﾞ展開 　 :" & GraphicsUtil.GetMouseButtonName(Settings.LauncherTriggerFolderExtend)
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "ﾌｫﾙﾀﾞ場所開く:" & GraphicsUtil.GetMouseButtonName(Settings.LauncherTriggerFolderExplorer)
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
         ' Without CloseItemInfo the Close row shows only its label.
         If Me.CloseItemInfo Is Nothing Then
             shtText = ""
@@ -756,38 +756,38 @@ NoDraw:
         hasText = "閉じる　　　 :" & shtText
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         ' Padded so the key name lines up under the value column of the row above.
         hasText = "       　　 　Escｷｰ"
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "戻り　　　　 :" & GraphicsUtil.GetMouseButtonName(Settings.LauncherTriggerBackward)
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "         　　 Backspace"
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "ﾒﾆｭｰ　　　　 :" & GraphicsUtil.GetMouseButtonName(Settings.LauncherTriggerContextMenu)
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "絞込み　　　 :ﾃﾝｷｰ"
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "ﾃﾝｷｰ戻り　　 :ﾏｲﾅｽｷｰ"
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "初期位置移動 :Homeｷｰ"
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
@@ -804,24 +804,24 @@ NoDraw:
         Dim font As System.Drawing.Font = Settings.GuidanceFont
         Dim hasText As String
         Dim shtText As String
-        Dim russSize4 As SizeF
+        Dim lineSize As SizeF
 
         ' The short help is 17 digits wide and four lines tall.
-        russSize4 = e.Graphics.MeasureString("88888888888888888", font)
+        lineSize = e.Graphics.MeasureString("88888888888888888", font)
 
-        rect.Width = russSize4.Width + 8
+        rect.Width = lineSize.Width + 8
         Dim hasPoint As Point
         Select Case Settings.GuidanceDirection
             Case AppSettings.GuidancePlacement.LeftTop, AppSettings.GuidancePlacement.LeftCenter, AppSettings.GuidancePlacement.LeftBottom
                 rect.X = 10
                 hasPoint.X = 18
             Case AppSettings.GuidancePlacement.RightTop, AppSettings.GuidancePlacement.RightCenter, AppSettings.GuidancePlacement.RightBottom
-                rect.X = Me.Width - 10 - russSize4.Width - 16
-                hasPoint.X = Me.Width - 10 - russSize4.Width - 8
+                rect.X = Me.Width - 10 - lineSize.Width - 16
+                hasPoint.X = Me.Width - 10 - lineSize.Width - 8
         End Select
 
 
-        rect.Height = russSize4.Height * 4 + 16
+        rect.Height = lineSize.Height * 4 + 16
 
         Select Case Settings.GuidanceDirection
             Case AppSettings.GuidancePlacement.LeftTop, AppSettings.GuidancePlacement.RightTop
@@ -841,7 +841,7 @@ NoDraw:
         hasText = "実行　:" & GraphicsUtil.GetMouseButtonName(Settings.LauncherTriggerFileExecute)
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
         If Me.CloseItemInfo Is Nothing Then
             shtText = ""
         Else
@@ -851,17 +851,17 @@ NoDraw:
         hasText = "閉じる:" & shtText
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "戻り　:" & GraphicsUtil.GetMouseButtonName(Settings.LauncherTriggerBackward)
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
         hasText = "　　　 " & GraphicsUtil.GetMouseButtonName(Settings.LauncherTriggerContextMenu)
         e.Graphics.DrawString(hasText, Settings.GuidanceFont, New SolidBrush(Settings.GuidanceForeColor), hasPoint)
 
-        hasPoint.Y = hasPoint.Y + russSize4.Height
+        hasPoint.Y = hasPoint.Y + lineSize.Height
 
     End Sub
 
