@@ -711,7 +711,7 @@ Partial Public Class ConfigMainForm
             ' Parent ties the marker back to its gate so that deleting the marker clears the
             ' gate's EndPort. The marker's shape and color follow the gate.
             marker.Parent = gate
-            marker.ShapeKind = gate.Transform
+            marker.Figure = gate.Figure
             marker.FillColor = gate.OutlineColor
         End If
         gate.OffsetX = x
@@ -855,7 +855,7 @@ Partial Public Class ConfigMainForm
     Private Sub _AddGatePullDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GateTipMenuItem.Click
         Dim newGate As GradientShape = New GradientShape()
         newGate.OutlineColor = AppConfig.GateChipDefaultColor
-        newGate.Transform = AppConfig.GateChipDefaultFigure
+        newGate.Figure = AppConfig.GateChipDefaultFigure
         newGate.EndPort = Nothing
 
         ' The left-click menu opens only on an empty cell or a link marker, so a node found here

@@ -165,7 +165,7 @@ Public Class ContextMenuBuilder
         _explorerItem = New IconItem("explorer.exe")
         _explorerItem.Text = InputConstants.Explorer
         ' The explorer item carries its command-line argument in Title, built from the target.
-        _explorerItem.Title = GraphicsUtil.GetExplorerArgument(target)
+        _explorerItem.Arguments = GraphicsUtil.GetExplorerArgument(target)
         _explorerItem.UseSmallIcon = False
         _explorerItem.UseMediumIcon = False
         _explorerItem.UseLargeIcon = True

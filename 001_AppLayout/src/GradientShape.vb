@@ -3,15 +3,15 @@ Imports System.Drawing.Drawing2D
 Public Class GradientShape
     Inherits DiagramElement
 
-    Public Property Title() As String
+    Public Property TargetLayerKey() As String
         Get
-            Return _title
+            Return _targetLayerKey
         End Get
         Set(ByVal value As String)
-            _title = value
+            _targetLayerKey = value
         End Set
     End Property
-    Private _title As String
+    Private _targetLayerKey As String
 
     Public Property OutlineColor() As Color
         Get
@@ -23,15 +23,15 @@ Public Class GradientShape
     End Property
     Private _outlineColor As Color
 
-    Public Property Transform() As AppSettings.GateFigure
+    Public Property Figure() As AppSettings.GateFigure
         Get
-            Return _transform
+            Return _figure
         End Get
         Set(ByVal value As AppSettings.GateFigure)
-            _transform = value
+            _figure = value
         End Set
     End Property
-    Private _transform As AppSettings.GateFigure
+    Private _figure As AppSettings.GateFigure
 
     Private _middleBounds As Rectangle
     Public _innerBounds As Rectangle
@@ -54,16 +54,16 @@ Public Class GradientShape
         ' disposed at the end.
         Dim pen As New Pen(GraphicsUtil.AdjustBrightness(OutlineColor, -100), 2)
         Dim ringBrush As New SolidBrush(Color.FromArgb(100, OutlineColor))
-        Dim points() As Point = GraphicsUtil.GetPolygonPoints(_innerBounds, Transform)
+        Dim points() As Point = GraphicsUtil.GetPolygonPoints(_innerBounds, Figure)
         ' Polygons are filled only while EndPort is set. Outlines are always drawn.
         If EndPort IsNot Nothing Then e.Graphics.FillPolygon(ringBrush, points)
         e.Graphics.DrawPolygon(pen, points)
 
-        points = GraphicsUtil.GetPolygonPoints(_middleBounds, Transform)
+        points = GraphicsUtil.GetPolygonPoints(_middleBounds, Figure)
         If EndPort IsNot Nothing Then e.Graphics.FillPolygon(ringBrush, points)
         e.Graphics.DrawPolygon(pen, points)
 
-        points = GraphicsUtil.GetPolygonPoints(Bounds, Transform)
+        points = GraphicsUtil.GetPolygonPoints(Bounds, Figure)
         brush = New PathGradientBrush(points)
         brush.CenterColor = Color.FromArgb(100, Theme.BackgroundColor)
         With brush
@@ -139,7 +139,7 @@ Public Class GradientShape
 
     Public Sub New()
         OutlineColor = Theme.GateChipDefaultColor
-        Transform = Theme.GateChipDefaultFigure
+        Figure = Theme.GateChipDefaultFigure
     End Sub
 
 End Class

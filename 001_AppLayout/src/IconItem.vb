@@ -4,7 +4,7 @@ Public Class IconItem
     Inherits DiagramElement
 
     Private _directoryPath As String
-    Private _title As String
+    Private _arguments As String
     Private _parentDirectory As String
     Private _displayName As String
     Private _iconScale As Double
@@ -70,12 +70,12 @@ Public Class IconItem
         End Set
     End Property
 
-    Public Property Title() As String
+    Public Property Arguments() As String
         Get
-            Return _title
+            Return _arguments
         End Get
         Set(value As String)
-            _title = value
+            _arguments = value
         End Set
     End Property
 

@@ -29,7 +29,7 @@ Public Class IconTipPropertyControl
         Me.SizeXPieceCombo.SelectedIndex = Me.targetItem.Size.Width - 1
         Me.SizeYPieceCombo.SelectedIndex = Me.targetItem.Size.Height - 1
         Me.ExecuteFileTextBox.Text = Me.targetItem.DirectoryPath
-        Me.ArgumentTextbox.Text = Me.targetItem.Title
+        Me.ArgumentTextbox.Text = Me.targetItem.Arguments
         Me.InitialDirectoryTextbox.Text = Me.targetItem.ParentDirectory
         Me.WindowStateComboBox.SelectedIndex = Me.ToWindowStyleIndex(Me.targetItem.WindowStyle)
         Me.CaptionTextBox.Text = Me.targetItem.DisplayName
@@ -277,7 +277,7 @@ Public Class IconTipPropertyControl
     End Sub
 
     Private Sub ArgumentTextbox_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles ArgumentTextbox.Validated
-        Me.targetItem.Title = Me.ArgumentTextbox.Text
+        Me.targetItem.Arguments = Me.ArgumentTextbox.Text
     End Sub
 
     Private Sub CaptionTextBox_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaptionTextBox.Validated

@@ -846,14 +846,14 @@ Public Class MainFormBase
         Try
             Dim proc As Process = New Process()
             proc.StartInfo.WorkingDirectory = item.ParentDirectory
-            proc.StartInfo.Arguments = item.Title
+            proc.StartInfo.Arguments = item.Arguments
             proc.StartInfo.FileName = item.DirectoryPath
             proc.StartInfo.WindowStyle = item.WindowStyle
             proc.Start()
             proc.Dispose()
             proc = Nothing
         Catch ex As Exception
-            ErrorLogger.LogError("exeFilename=" & item.DirectoryPath & ":Argument=" & item.Title & ":WorkingDirectory=" & item.ParentDirectory)
+            ErrorLogger.LogError("exeFilename=" & item.DirectoryPath & ":Argument=" & item.Arguments & ":WorkingDirectory=" & item.ParentDirectory)
             ErrorLogger.LogError(ex.ToString())
             MessageBox.Show(ex.Message, "Prospector", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

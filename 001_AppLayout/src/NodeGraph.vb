@@ -275,7 +275,7 @@ Public Class NodeGraph
         placeholder.Parent = existing.Parent
         placeholder.Size = existing.Size
         placeholder.FillColor = gradient.OutlineColor
-        placeholder.ShapeKind = gradient.Transform
+        placeholder.Figure = gradient.Figure
 
         ' The placeholder takes the parent's outline colour and transform and the old node's size,
         ' and PlaceNode sets its StartPort to this graph.

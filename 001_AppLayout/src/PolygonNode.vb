@@ -11,16 +11,16 @@ Public Class PolygonNode
 
     Private _fillColor As Color
 
-    Public Property ShapeKind() As AppSettings.GateFigure
+    Public Property Figure() As AppSettings.GateFigure
         Get
-            Return _shapeKind
+            Return _figure
         End Get
         Set(ByVal value As AppSettings.GateFigure)
-            _shapeKind = value
+            _figure = value
         End Set
     End Property
 
-    Private _shapeKind As AppSettings.GateFigure
+    Private _figure As AppSettings.GateFigure
 
     Private _shapeRect As Rectangle
 
@@ -37,12 +37,12 @@ Public Class PolygonNode
         Dim shapePoints As Point(), shadowPoints As Point()
         Dim shadowRect As Rectangle = New Rectangle(Me._shapeRect.X + 3, Me._shapeRect.Y + 3, Me._shapeRect.Width, Me._shapeRect.Height)
 
-        shadowPoints = GraphicsUtil.GetPolygonPoints(shadowRect, Me.ShapeKind)
+        shadowPoints = GraphicsUtil.GetPolygonPoints(shadowRect, Me.Figure)
         Using shadowBrush As New SolidBrush(Color.FromArgb(150, Color.Black))
             e.Graphics.FillPolygon(shadowBrush, shadowPoints)
         End Using
 
-        shapePoints = GraphicsUtil.GetPolygonPoints(Me._shapeRect, Me.ShapeKind)
+        shapePoints = GraphicsUtil.GetPolygonPoints(Me._shapeRect, Me.Figure)
         Using fillBrush As New SolidBrush(Me.FillColor)
             e.Graphics.FillPolygon(fillBrush, shapePoints)
         End Using
@@ -85,6 +85,6 @@ Public Class PolygonNode
     ''' </summary>
     Public Sub New()
         Me.FillColor = DiagramElement.Theme.GateChipDefaultColor
-        Me.ShapeKind = DiagramElement.Theme.GateChipDefaultFigure
+        Me.Figure = DiagramElement.Theme.GateChipDefaultFigure
     End Sub
 End Class

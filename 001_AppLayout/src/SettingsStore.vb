@@ -129,7 +129,7 @@ Public Class SettingsStore
         ic.Column = GraphicsUtil.SplitField(node.Attributes("position").Value, 0)
         ic.Row = GraphicsUtil.SplitField(node.Attributes("position").Value, 1)
         ic.Size = New System.Drawing.Size(GraphicsUtil.SplitField(node.Attributes("size").Value, 0), GraphicsUtil.SplitField(node.Attributes("size").Value, 1))
-        ic.Title = node.Attributes("argument").Value
+        ic.Arguments = node.Attributes("argument").Value
         ic.ParentDirectory = node.Attributes("workingdirectory").Value
         ic.WindowStyle = node.Attributes("windowstyle").Value
         ic.DisplayName = node.Attributes("caption").Value
@@ -199,11 +199,11 @@ Public Class SettingsStore
         gt.Column = GraphicsUtil.SplitField(node.Attributes("position").Value, 0)
         gt.Row = GraphicsUtil.SplitField(node.Attributes("position").Value, 1)
         gt.Size = New System.Drawing.Size(GraphicsUtil.SplitField(node.Attributes("size").Value, 0), GraphicsUtil.SplitField(node.Attributes("size").Value, 1))
-        gt.Title = node.Attributes("tolayer").Value
+        gt.TargetLayerKey = node.Attributes("tolayer").Value
         gt.OffsetX = GraphicsUtil.SplitField(node.Attributes("toposition").Value, 0)
         gt.OffsetY = GraphicsUtil.SplitField(node.Attributes("toposition").Value, 1)
         gt.OutlineColor = System.Drawing.Color.FromArgb(GraphicsUtil.SplitField(node.Attributes("color").Value, 0), GraphicsUtil.SplitField(node.Attributes("color").Value, 1), GraphicsUtil.SplitField(node.Attributes("color").Value, 2), GraphicsUtil.SplitField(node.Attributes("color").Value, 3))
-        gt.Transform = node.Attributes("figure").Value
+        gt.Figure = node.Attributes("figure").Value
 
         Return gt
     End Function
@@ -213,7 +213,7 @@ Public Class SettingsStore
         gs.Row = GraphicsUtil.SplitField(node.Attributes("position").Value, 1)
         gs.Size = New System.Drawing.Size(GraphicsUtil.SplitField(node.Attributes("size").Value, 0), GraphicsUtil.SplitField(node.Attributes("size").Value, 1))
         gs.FillColor = System.Drawing.Color.FromArgb(GraphicsUtil.SplitField(node.Attributes("color").Value, 0), GraphicsUtil.SplitField(node.Attributes("color").Value, 1), GraphicsUtil.SplitField(node.Attributes("color").Value, 2), GraphicsUtil.SplitField(node.Attributes("color").Value, 3))
-        gs.ShapeKind = node.Attributes("figure").Value
+        gs.Figure = node.Attributes("figure").Value
 
         Return gs
     End Function
@@ -227,10 +227,10 @@ Public Class SettingsStore
                 End If
                 If TypeOf c Is GradientShape Then
                     Dim gt As GradientShape = CType(c, GradientShape)
-                    If gt.Title <> "" Then
-                        ' Title holds the target layer key read from tolayer. Empty means the gate
+                    If gt.TargetLayerKey <> "" Then
+                        ' TargetLayerKey holds the key read from tolayer. Empty means the gate
                         ' links nowhere.
-                        gt.EndPort = Me.Layers(gt.Title)
+                        gt.EndPort = Me.Layers(gt.TargetLayerKey)
                     End If
                 End If
             Next
@@ -319,7 +319,7 @@ Public Class SettingsStore
         pnode.AppendChild(icNode)
         Me.AddAttribute(xdoc, icNode, "position", Me.JoinValues(ic.Column, ic.Row))
         Me.AddAttribute(xdoc, icNode, "size", Me.JoinValues(ic.Size.Width, ic.Size.Height))
-        Me.AddAttribute(xdoc, icNode, "argument", ic.Title)
+        Me.AddAttribute(xdoc, icNode, "argument", ic.Arguments)
         Me.AddAttribute(xdoc, icNode, "workingdirectory", ic.ParentDirectory)
         Me.AddAttribute(xdoc, icNode, "windowstyle", ic.WindowStyle)
         Me.AddAttribute(xdoc, icNode, "caption", ic.DisplayName)
@@ -386,7 +386,7 @@ Public Class SettingsStore
         End If
         Me.AddAttribute(xdoc, gtNode, "toposition", Me.JoinValues(gt.OffsetX, gt.OffsetY))
         Me.AddAttribute(xdoc, gtNode, "color", Me.JoinValues(gt.OutlineColor.A, gt.OutlineColor.R, gt.OutlineColor.G, gt.OutlineColor.B))
-        Me.AddAttribute(xdoc, gtNode, "figure", gt.Transform)
+        Me.AddAttribute(xdoc, gtNode, "figure", gt.Figure)
     End Sub
     Private Sub SaveGhost(ByVal xdoc As XmlDocument, ByVal pnode As XmlNode, ByVal gh As PolygonNode)
         Dim ghNode As XmlElement = xdoc.CreateElement("ghost")
@@ -394,7 +394,7 @@ Public Class SettingsStore
         Me.AddAttribute(xdoc, ghNode, "position", Me.JoinValues(gh.Column, gh.Row))
         Me.AddAttribute(xdoc, ghNode, "size", Me.JoinValues(gh.Size.Width, gh.Size.Height))
         Me.AddAttribute(xdoc, ghNode, "color", Me.JoinValues(gh.FillColor.A, gh.FillColor.R, gh.FillColor.G, gh.FillColor.B))
-        Me.AddAttribute(xdoc, ghNode, "figure", gh.ShapeKind)
+        Me.AddAttribute(xdoc, ghNode, "figure", gh.Figure)
     End Sub
     Private Sub SaveHotkeys(ByVal xdoc As XmlDocument, ByVal pnode As XmlNode)
         Dim hksNode As XmlElement = xdoc.CreateElement("hotkeys")
