@@ -280,12 +280,12 @@ Public Class EditorTests
         Using host As TrayHost = Running.Editor()
             host.Editor.LayersControl.SelectedItem = Layer(host, 1)
             host.Editor.HotKeyPanel.HotKeyComboBox.SelectedIndex = 3
-            Assert.Equal(Layer(host, 1).Caption, host.Store.Hotkeys(AppSettings.ShapeKind.AltDouble).Caption)
+            Assert.Equal(Layer(host, 1).LayerKey, host.Store.Hotkeys(AppSettings.ShapeKind.AltDouble).LayerKey)
             ' The same layer, chosen through the gate below the first layer's hot key, takes a second one.
-            Dim firstKey As TreeNode = host.Editor.LayersControl.NodeEntries.Single(Function(n) n.Value.KeyCode = AppSettings.ShapeKind.MiddleButton).Key
+            Dim firstKey As TreeNode = host.Editor.LayersControl.NodeEntries.Single(Function(n) n.Value.Trigger = AppSettings.ShapeKind.MiddleButton).Key
             host.Editor.LayersControl.SelectedNode = firstKey.Nodes.Cast(Of TreeNode).Single(Function(n) n.Tag Is Layer(host, 1))
             host.Editor.HotKeyPanel.HotKeyComboBox.SelectedIndex = 4
-            Assert.Equal(Layer(host, 1).Caption, host.Store.Hotkeys(AppSettings.ShapeKind.CtrlDouble).Caption)
+            Assert.Equal(Layer(host, 1).LayerKey, host.Store.Hotkeys(AppSettings.ShapeKind.CtrlDouble).LayerKey)
             Assert.Equal(2, host.Editor.LayersControl.NodeEntries.Keys.Where(Function(n) n.Tag Is Layer(host, 1)).Count())
             host.Editor.Hide()
         End Using

@@ -7,7 +7,7 @@ Public Class LauncherTests
 
     ''' <summary>A hot key of the given kind that opens the tutorial's second layer.</summary>
     Private Shared Sub AddHotKey(ByVal host As TrayHost, ByVal trigger As AppSettings.ShapeKind)
-        host.Store.Hotkeys.Add(trigger, New ShortcutLabel With {.KeyCode = trigger, .Caption = "20260101000001"})
+        host.Store.Hotkeys.Add(trigger, New ShortcutLabel With {.Trigger = trigger, .LayerKey = "20260101000001"})
     End Sub
 
     <Fact>
@@ -21,8 +21,8 @@ Public Class LauncherTests
     <Fact>
     Public Sub AKeyTriggerNeedsTwoPressesAndOpensOnItsStartPositionAsHomeLeavesIt()
         Using host As TrayHost = Running.Start(Running.Tutorial)
-            Dim hotkey As New ShortcutLabel With {.KeyCode = AppSettings.ShapeKind.CtrlDouble, .Caption = "20260101000000", .Location = New Point(1, 0)}
-            host.Store.Hotkeys.Add(hotkey.KeyCode, hotkey)
+            Dim hotkey As New ShortcutLabel With {.Trigger = AppSettings.ShapeKind.CtrlDouble, .LayerKey = "20260101000000", .Location = New Point(1, 0)}
+            host.Store.Hotkeys.Add(hotkey.Trigger, hotkey)
             Running.Press("Control_L")
             Assert.True(Running.Pump(Function() hotkey.LastTime <> 0))
             Assert.False(host.Launcher.Visible)

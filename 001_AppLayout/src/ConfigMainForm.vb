@@ -1033,7 +1033,7 @@ Partial Public Class ConfigMainForm
     ''' <summary>チップを初期表示位置にしているHotKeyを探す</summary>
     Private Function FindHotKeyOf(ByVal layer As NodeGraph, ByVal chip As DiagramElement) As ShortcutLabel
         For Each hotKey As ShortcutLabel In Me.LayerSetDocument.Hotkeys.Values
-            If hotKey.Caption = layer.Caption Then
+            If hotKey.LayerKey = layer.LayerKey Then
                 If hotKey.Location.X = chip.Column AndAlso hotKey.Location.Y = chip.Row Then
                     Return hotKey
                 End If
@@ -1051,7 +1051,7 @@ Partial Public Class ConfigMainForm
         ' second get the same caption.
         Dim newLayerGuid As String = Now.ToString("yyyyMMddHHmmss")
         Dim newLayer As NodeGraph = New NodeGraph()
-        newLayer.Caption = newLayerGuid
+        newLayer.LayerKey = newLayerGuid
 
         ' 入力欄をレイヤー一覧の下に表示する
         Dim Point1 As Point = Me.LayersControl.Parent.PointToScreen(New Point(Me.LayersControl.Left, Me.LayersControl.Bottom))
@@ -1102,13 +1102,13 @@ Partial Public Class ConfigMainForm
         ' Only the first hotkey bound to this layer is removed. Exit For also stops enumerating
         ' Values right after Remove.
         For Each hotKey As ShortcutLabel In Me.LayerSetDocument.Hotkeys.Values
-            If hotKey.Caption = Me.LayersControl.SelectedItem.Caption Then
-                Me.LayerSetDocument.Hotkeys.Remove(hotKey.KeyCode)
+            If hotKey.LayerKey = Me.LayersControl.SelectedItem.LayerKey Then
+                Me.LayerSetDocument.Hotkeys.Remove(hotKey.Trigger)
 
                 Exit For
             End If
         Next
-        Me.LayerSetDocument.Layers.Remove(Me.LayersControl.SelectedItem.Caption)
+        Me.LayerSetDocument.Layers.Remove(Me.LayersControl.SelectedItem.LayerKey)
         Me.LayersControl.RebuildTree()
     End Sub
 
@@ -1127,12 +1127,12 @@ Partial Public Class ConfigMainForm
         Dim layer As NodeGraph = Me.LayersControl.SelectedItem
         newHotKey = New ShortcutLabel()
         ' The old entry is removed before the new key is added. The new ShortcutLabel carries only
-        ' KeyCode and Caption, so an earlier start position is not carried over.
-        If Me.HotKeyPanel.CurrentEntry IsNot Nothing AndAlso Me.LayerSetDocument.Hotkeys.ContainsKey(Me.HotKeyPanel.CurrentEntry.KeyCode) Then
-            Me.LayerSetDocument.Hotkeys.Remove(Me.HotKeyPanel.CurrentEntry.KeyCode)
+        ' Trigger and LayerKey, so an earlier start position is not carried over.
+        If Me.HotKeyPanel.CurrentEntry IsNot Nothing AndAlso Me.LayerSetDocument.Hotkeys.ContainsKey(Me.HotKeyPanel.CurrentEntry.Trigger) Then
+            Me.LayerSetDocument.Hotkeys.Remove(Me.HotKeyPanel.CurrentEntry.Trigger)
         End If
-        newHotKey.KeyCode = newKey
-        newHotKey.Caption = layer.Caption
+        newHotKey.Trigger = newKey
+        newHotKey.LayerKey = layer.LayerKey
         Me.LayerSetDocument.Hotkeys.Add(newKey, newHotKey)
         Me.HotKeyPanel.CurrentEntry = newHotKey
         Me.LayersControl.RebuildTree()

@@ -279,7 +279,7 @@ Public Class FileSystemScanner
         '下位画層を消す
         graph.Clear()
         'データを消す
-        graphs.Remove(graph.Caption)
+        graphs.Remove(graph.LayerKey)
 
     End Sub
 

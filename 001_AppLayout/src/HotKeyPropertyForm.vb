@@ -60,7 +60,7 @@ Public Class HotKeyPropertyForm
                 ViewStartPositionButton.Enabled = False
             Else
                 'レイヤーの選択があるとき
-                HotKeyComboBox.SelectedIndex = CInt(Me.GetIndexFromTrigger(Me.CurrentEntry.KeyCode))
+                HotKeyComboBox.SelectedIndex = CInt(Me.GetIndexFromTrigger(Me.CurrentEntry.Trigger))
 
                 TenkeyVisibleCheckBox.Checked = Me.CurrentEntry.IsDoubled
 

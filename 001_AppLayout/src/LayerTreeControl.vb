@@ -40,7 +40,7 @@ Public Class LayerTreeControl
     Private Function FindNode(ByVal value As NodeGraph, ByVal viewing As ShortcutLabel, ByVal nodes As System.Windows.Forms.TreeNodeCollection) As System.Windows.Forms.TreeNode
         For Each parentNode As System.Windows.Forms.TreeNode In nodes
 
-            If parentNode.Tag Is value And CBool(viewing.Caption) Then
+            If parentNode.Tag Is value And CBool(viewing.LayerKey) Then
                 Return parentNode
             ElseIf parentNode.Nodes.Count > 0 Then
                 Dim layerNode As System.Windows.Forms.TreeNode = FindNode(value, parentNode.Nodes)
@@ -84,9 +84,9 @@ Public Class LayerTreeControl
         Dim addedNode As System.Windows.Forms.TreeNode
         For Each s In Catalog.Hotkeys.Values
             addedNode = AddLayerNode(LayerTree.Nodes, _
-                                           (Catalog.Layers(s.Caption)), _
+                                           (Catalog.Layers(s.LayerKey)), _
                                            "(" & s.DisplayText & ")")
-            AddLinkedNodes(addedNode, Catalog.Layers(s.Caption))
+            AddLinkedNodes(addedNode, Catalog.Layers(s.LayerKey))
             NodeEntries.Add(addedNode, s)
         Next
         ' A Normal layer that already has a hotkey node at the root is skipped, since

@@ -290,7 +290,7 @@ Partial Public Class MainForm
             file.OffsetX = file.Column
             DirectCast(file, DiagramElement).OffsetY = file.Row
             file.EndPort.Title = file.DirectoryPath
-            file.EndPort.Caption = file.DirectoryPath
+            file.EndPort.LayerKey = file.DirectoryPath
             file.EndPort.Root = file
             ' This is reached only when ContainsKey was false, so Add never meets a duplicate key
             ' here.

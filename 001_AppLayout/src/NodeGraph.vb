@@ -52,12 +52,12 @@ Public Class NodeGraph
         End Set
     End Property
 
-    Public Property Caption() As String
+    Public Property LayerKey() As String
         Get
-            Return _caption
+            Return _layerKey
         End Get
         Set(ByVal value As String)
-            _caption = value
+            _layerKey = value
         End Set
     End Property
 
@@ -188,7 +188,7 @@ Public Class NodeGraph
     Private Shared _centerRect As Rectangle
 
     Private _mode As NodeMode
-    Private _title, _caption As String
+    Private _title, _layerKey As String
     Private _depth As Integer
     Private _root As DiagramElement
     Private _cellSize As Size

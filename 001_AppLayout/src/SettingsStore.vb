@@ -38,13 +38,13 @@ Public Class SettingsStore
         ' Hotkeys are cleared as well, so a reset leaves no shortcut pointing at a removed layer.
         Me.Hotkeys.Clear()
         Me.Layers.Clear()
-        ' The timestamp, 14 digits, is both the dictionary key and the Caption, matching how
-        ' LoadLayers keys layers by Caption.
+        ' The timestamp, 14 digits, is both the dictionary key and the LayerKey, matching how
+        ' LoadLayers keys layers by LayerKey.
         Dim key As String = Now.ToString("yyyyMMddhhmmss")
         Dim layr As New NodeGraph
         ' Layers was just cleared, so Count is 0 and the title is always "Layer 0".
         layr.Title = "Layer " & Me.Layers.Count
-        layr.Caption = key
+        layr.LayerKey = key
         Me.Layers.Add(key, layr)
     End Sub
 
@@ -84,9 +84,9 @@ Public Class SettingsStore
         Me.Layers.Clear()
         For Each lrNode As XmlElement In node.ChildNodes
             lr = LoadLayer(lrNode)
-            ' Caption is the dictionary key. Two layers with the same key attribute make Add
+            ' LayerKey is the dictionary key. Two layers with the same key attribute make Add
             ' throw, which fails the whole load.
-            Me.Layers.Add(lr.Caption, lr)
+            Me.Layers.Add(lr.LayerKey, lr)
         Next lrNode
 
         ' Links are resolved only after every layer is in the dictionary, because a gate may name
@@ -96,7 +96,7 @@ Public Class SettingsStore
     End Sub
     Private Function LoadLayer(ByVal node As XmlElement) As NodeGraph
         Dim lr As New NodeGraph
-        lr.Caption = node.Attributes("key").Value
+        lr.LayerKey = node.Attributes("key").Value
         lr.Title = node.Attributes("name").Value
 
         Dim c As DiagramElement
@@ -243,13 +243,13 @@ Public Class SettingsStore
             ht = LoadHotkey(htNode)
             ' Hotkeys are keyed by trigger. A duplicate trigger makes Add throw, which fails the
             ' load.
-            Me.Hotkeys.Add(ht.KeyCode, ht)
+            Me.Hotkeys.Add(ht.Trigger, ht)
         Next htNode
     End Sub
     Private Function LoadHotkey(ByVal node As XmlElement) As ShortcutLabel
         Dim ht As New ShortcutLabel
-        ht.KeyCode = node.Attributes("trigger").Value
-        ht.Caption = node.Attributes("layer").Value
+        ht.Trigger = node.Attributes("trigger").Value
+        ht.LayerKey = node.Attributes("layer").Value
         ht.Location = New Point(GraphicsUtil.SplitField(node.Attributes("startposition").Value, 0), GraphicsUtil.SplitField(node.Attributes("startposition").Value, 1))
         ht.IsDoubled = node.Attributes("tenkeyareavisible").Value
 
@@ -287,7 +287,7 @@ Public Class SettingsStore
     Private Sub SaveLayer(ByVal xdoc As XmlDocument, ByVal pnode As XmlNode, ByVal lr As NodeGraph)
         Dim lrNode As XmlElement = xdoc.CreateElement("layer")
         pnode.AppendChild(lrNode)
-        Me.AddAttribute(xdoc, lrNode, "key", lr.Caption)
+        Me.AddAttribute(xdoc, lrNode, "key", lr.LayerKey)
         Me.AddAttribute(xdoc, lrNode, "name", lr.Title)
 
         Dim csNode As XmlElement = xdoc.CreateElement("chips")
@@ -379,10 +379,10 @@ Public Class SettingsStore
         If gt.EndPort Is Nothing OrElse gt.EndPort.Mode <> NodeGraph.NodeMode.Normal Then
             Me.AddAttribute(xdoc, gtNode, "tolayer", "")
         Else
-            ' The layer's Caption is written because LoadLayers keys Layers by Caption, and
+            ' The layer's LayerKey is written because LoadLayers keys Layers by LayerKey, and
             ' ResolveLinks looks the target up by that key. An empty value means the gate has no
             ' target.
-            Me.AddAttribute(xdoc, gtNode, "tolayer", gt.EndPort.Caption)
+            Me.AddAttribute(xdoc, gtNode, "tolayer", gt.EndPort.LayerKey)
         End If
         Me.AddAttribute(xdoc, gtNode, "toposition", Me.JoinValues(gt.OffsetX, gt.OffsetY))
         Me.AddAttribute(xdoc, gtNode, "color", Me.JoinValues(gt.OutlineColor.A, gt.OutlineColor.R, gt.OutlineColor.G, gt.OutlineColor.B))
@@ -409,8 +409,8 @@ Public Class SettingsStore
     Private Sub SaveHotkey(ByVal xdoc As XmlDocument, ByVal pnode As XmlNode, ByVal hk As ShortcutLabel)
         Dim hkNode As XmlElement = xdoc.CreateElement("hotkey")
         pnode.AppendChild(hkNode)
-        Me.AddAttribute(xdoc, hkNode, "trigger", hk.KeyCode)
-        Me.AddAttribute(xdoc, hkNode, "layer", hk.Caption)
+        Me.AddAttribute(xdoc, hkNode, "trigger", hk.Trigger)
+        Me.AddAttribute(xdoc, hkNode, "layer", hk.LayerKey)
         Me.AddAttribute(xdoc, hkNode, "startposition", Me.JoinValues(hk.Location.X, hk.Location.Y))
         Me.AddAttribute(xdoc, hkNode, "tenkeyareavisible", hk.IsDoubled)
     End Sub

@@ -1,26 +1,26 @@
 ''' <summary>
-''' Holds one captured mouse-button or repeated-key shortcut. KeyCode alone decides its display
+''' Holds one captured mouse-button or repeated-key shortcut. Trigger alone decides its display
 ''' name.
 ''' </summary>
 Public Class ShortcutLabel
 
-    Dim _keyCode As AppSettings.ShapeKind
-    Public Property KeyCode As AppSettings.ShapeKind
+    Dim _trigger As AppSettings.ShapeKind
+    Public Property Trigger As AppSettings.ShapeKind
         Get
-            Return Me._keyCode
+            Return Me._trigger
         End Get
         Set(ByVal value As AppSettings.ShapeKind)
-            Me._keyCode = value
+            Me._trigger = value
         End Set
     End Property
 
-    Dim _caption As String
-    Public Property Caption As String
+    Dim _layerKey As String
+    Public Property LayerKey As String
         Get
-            Return Me._caption
+            Return Me._layerKey
         End Get
         Set(ByVal value As String)
-            Me._caption = value
+            Me._layerKey = value
         End Set
     End Property
 
@@ -120,7 +120,7 @@ Public Class ShortcutLabel
     End Sub
 
     ''' <summary>
-    ''' DisplayText is rebuilt from KeyCode on every read and never uses Caption.
+    ''' DisplayText is rebuilt from Trigger on every read and never uses LayerKey.
     ''' </summary>
     Public ReadOnly Property DisplayText As String
         Get
@@ -133,7 +133,7 @@ Public Class ShortcutLabel
     ''' listed here shows as "######".
     ''' </summary>
     Private Function GetDisplayText() As String
-        Select Case Me._keyCode
+        Select Case Me._trigger
             Case AppSettings.ShapeKind.XButton1 : Return "拡張ﾎﾞﾀﾝ1"
             Case AppSettings.ShapeKind.XButton2 : Return "拡張ﾎﾞﾀﾝ2"
             Case AppSettings.ShapeKind.MiddleButton : Return "中央ﾎﾞﾀﾝ"

@@ -77,9 +77,9 @@ Public Class TrayHost
     ''' <summary>Opens the launcher on the hot key's layer and start position (or the last view).</summary>
     Public Sub OpenLauncher(ByVal hotkey As ShortcutLabel)
         Dim anchor As ShortcutLabel = Me.Launcher.ViewAnchor
-        Dim keep As Boolean = Me.Settings.KeepLastLayer AndAlso anchor.Current IsNot Nothing AndAlso anchor.KeyCode = hotkey.KeyCode
-        anchor.KeyCode = hotkey.KeyCode
-        anchor.Caption = hotkey.Caption
+        Dim keep As Boolean = Me.Settings.KeepLastLayer AndAlso anchor.Current IsNot Nothing AndAlso anchor.Trigger = hotkey.Trigger
+        anchor.Trigger = hotkey.Trigger
+        anchor.LayerKey = hotkey.LayerKey
         anchor.Location = hotkey.Location
         anchor.IsDoubled = hotkey.IsDoubled
         Me.Launcher.NodeHistory.Clear()
@@ -95,7 +95,7 @@ Public Class TrayHost
             Me.Launcher.IconLayer.PanX = anchor.PanX
             Me.Launcher.IconLayer.PanY = anchor.PanY
         Else
-            Me.Launcher.CurrentState = Me.Store.Layers(hotkey.Caption)
+            Me.Launcher.CurrentState = Me.Store.Layers(hotkey.LayerKey)
             Me.Launcher.CurrentState.Scale = Me.Settings.InitialZ
             Dim layer As NodeGraph = Me.Launcher.CurrentState
             ' The start position's chip, as FocusShortcut pans to it; an empty start cell as a cell.
@@ -113,7 +113,7 @@ Public Class TrayHost
     Public Sub OnTrigger(ByVal trigger As AppSettings.ShapeKind)
         If Me.Editor.Visible OrElse Not Me.Store.Hotkeys.ContainsKey(trigger) Then Return
         If Me.Launcher.Visible Then
-            If Me._openKey IsNot Nothing AndAlso Me._openKey.KeyCode = trigger Then Me.CloseLauncher()
+            If Me._openKey IsNot Nothing AndAlso Me._openKey.Trigger = trigger Then Me.CloseLauncher()
             Return
         End If
         Me.OpenLauncher(Me.Store.Hotkeys(trigger))
