@@ -84,23 +84,23 @@ Public Class GradientShape
     End Sub
 
 
-    Public Overrides Sub UpdateLayout(ByVal e As Double, ByVal t As Double, ByVal [as] As Double, ByVal [by] As Double, _
-    ByVal [do] As Double, ByVal [if] As Double, ByVal [in] As Double, ByVal [is] As Double, ByVal [on] As Double, _
-    ByVal [or] As Double, ByVal ts As Double, ByVal trackLevels As Double)
+    Public Overrides Sub UpdateLayout(ByVal originX As Double, ByVal originY As Double, ByVal cellSize As Double, ByVal gap As Double, _
+    ByVal zoom As Double, ByVal refX As Double, ByVal refY As Double, ByVal targetX As Double, ByVal targetY As Double, _
+    ByVal shiftX As Double, ByVal shiftY As Double, ByVal scale As Double)
 
         Dim tCurX As Double
         Dim tCurY As Double
         Dim tCurH As Double
         Dim tCurW As Double
 
-        Dim scaleFactor As Double
+        Dim shiftedX As Double
 
-        ' The inner ring is laid out at [do] + 0.06. The Bounds that the base call below produces
+        ' The inner ring is laid out at zoom + 0.06. The Bounds that the base call below produces
         ' are read back to size it.
-        scaleFactor = GraphicsUtil.ComputeNextValue([if], [is], [or], trackLevels, [do] + 0.06, Theme.PerspectivePower)
-        tCurY = GraphicsUtil.ComputeNextValueAlt([in], [on], ts, trackLevels, [do] + 0.06, Theme.PerspectivePower)
+        shiftedX = GraphicsUtil.ComputeNextValue(refX, targetX, shiftX, scale, zoom + 0.06, Theme.PerspectivePower)
+        tCurY = GraphicsUtil.ComputeNextValue(refY, targetY, shiftY, scale, zoom + 0.06, Theme.PerspectivePower)
 
-        MyBase.UpdateLayout(scaleFactor, tCurY, [as], [by], [do] + 0.06, [if], [in], [is], [on], [or], ts, trackLevels)
+        MyBase.UpdateLayout(shiftedX, tCurY, cellSize, gap, zoom + 0.06, refX, refY, targetX, targetY, shiftX, shiftY, scale)
 
         tCurW = Bounds.Width / 2
         tCurH = Bounds.Height / 2
@@ -113,11 +113,11 @@ Public Class GradientShape
         _innerBounds.Y = CInt(tCurY - ((tCurH * 0.5)))
         _innerBounds.Height = CInt((tCurH * 0.5) * 2)
 
-        ' The middle ring uses [do] + 0.03, between the inner offset and the outer one.
-        scaleFactor = GraphicsUtil.ComputeNextValue([if], [is], [or], trackLevels, [do] + 0.03, Theme.PerspectivePower)
-        tCurY = GraphicsUtil.ComputeNextValueAlt([in], [on], ts, trackLevels, [do] + 0.03, Theme.PerspectivePower)
+        ' The middle ring uses zoom + 0.03, between the inner offset and the outer one.
+        shiftedX = GraphicsUtil.ComputeNextValue(refX, targetX, shiftX, scale, zoom + 0.03, Theme.PerspectivePower)
+        tCurY = GraphicsUtil.ComputeNextValue(refY, targetY, shiftY, scale, zoom + 0.03, Theme.PerspectivePower)
 
-        MyBase.UpdateLayout(scaleFactor, tCurY, [as], [by], [do] + 0.03, [if], [in], [is], [on], [or], ts, trackLevels)
+        MyBase.UpdateLayout(shiftedX, tCurY, cellSize, gap, zoom + 0.03, refX, refY, targetX, targetY, shiftX, shiftY, scale)
 
         tCurW = Bounds.Width / 2
         tCurH = Bounds.Height / 2
@@ -132,8 +132,8 @@ Public Class GradientShape
 
 
         ' Must run last. The two earlier base calls leave Bounds at the ring geometry, and this
-        ' call restores Bounds from the caller's own e and t.
-        MyBase.UpdateLayout(e, t, [as], [by], [do], [if], [in], [is], [on], [or], ts, trackLevels)
+        ' call restores Bounds from the caller's own originX and originY.
+        MyBase.UpdateLayout(originX, originY, cellSize, gap, zoom, refX, refY, targetX, targetY, shiftX, shiftY, scale)
 
     End Sub
 

@@ -87,14 +87,6 @@ Public Class GraphicsUtil
     End Function
 
     ''' <summary>
-    ''' Same formula as ComputeNextValue; PolygonNode.UpdateLayout uses it for the vertical axis.
-    ''' </summary>
-    Public Shared Function ComputeNextValueAlt(ByVal reference As Double, ByVal target As Double, ByVal shift As Double, ByVal scale As Double, ByVal zoom As Double, ByVal power As Double) As Double
-        If zoom < 0.01 Then Return 0
-        Return (target - reference - shift) * scale / (zoom * power) + target
-    End Function
-
-    ''' <summary>
     ''' Builds the outline clockwise from the top-left corner, one arc per corner with straight
     ''' edges between. PaintEdgeGradient never calls it with radius 0.
     ''' </summary>

@@ -391,7 +391,7 @@ NoDraw:
         ' the window edges.
         gridBrush.FocusScales = New PointF(0.6F, 0.6F)
         nextX = GraphicsUtil.ComputeNextValue(Me.PanX, Me.ViewWidth, item.OffsetX, item.Zoom, depthScale, Settings.PerspectivePower)
-        nextY = GraphicsUtil.ComputeNextValueAlt(Me.PanY, Me.ViewHeight, item.OffsetY, item.Zoom, depthScale, Settings.PerspectivePower)
+        nextY = GraphicsUtil.ComputeNextValue(Me.PanY, Me.ViewHeight, item.OffsetY, item.Zoom, depthScale, Settings.PerspectivePower)
         ' One grid cell on screen is (IconMargin + IconSize) × Zoom / (depthScale ×
         ' PerspectivePower). For example, margin 8, size 32, zoom 1, scale 2 and power 1 give
         ' 20 px.

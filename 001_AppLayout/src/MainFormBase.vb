@@ -208,7 +208,7 @@ Public Class MainFormBase
     Private Function GetFitZoom(ByVal graph As NodeGraph, ByVal partitioner As GridPartitioner) As Double
         Dim cellHeight, cellWidth As Double
         Dim nextX As Double = GraphicsUtil.ComputeNextValue(IconLayer.PanX, IconLayer.ViewWidth, graph.OffsetX, graph.Zoom, graph.Scale, App.PerspectivePower)
-        Dim nextY As Double = GraphicsUtil.ComputeNextValueAlt(IconLayer.PanY, IconLayer.ViewHeight, graph.OffsetY, graph.Zoom, graph.Scale, App.PerspectivePower)
+        Dim nextY As Double = GraphicsUtil.ComputeNextValue(IconLayer.PanY, IconLayer.ViewHeight, graph.OffsetY, graph.Zoom, graph.Scale, App.PerspectivePower)
         cellWidth = graph.GetCellWidth()
         cellHeight = graph.GetCellHeight()
         Dim bounds As Rectangle

@@ -355,7 +355,7 @@ Public Class NodeGraph
             cellHeight = GetCellHeight()
 
             Dim screenX As Double = GraphicsUtil.ComputeNextValue(eyeX, AnchorX, _offsetX, _zoom, _scale, Settings.PerspectivePower)
-            Dim screenY As Double = GraphicsUtil.ComputeNextValueAlt(eyeY, AnchorY, _offsetY, _zoom, _scale, Settings.PerspectivePower)
+            Dim screenY As Double = GraphicsUtil.ComputeNextValue(eyeY, AnchorY, _offsetY, _zoom, _scale, Settings.PerspectivePower)
 
             Dim overlay As TextOverlay
             Dim gradient As GradientShape

@@ -61,7 +61,7 @@ Public Class PolygonNode
 
         ' The origin is shifted before the base layout, so Bounds already reflects the shift.
         shiftedX = GraphicsUtil.ComputeNextValue(refX, targetX, shiftX, scale, zoom + 0.0, DiagramElement.Theme.PerspectivePower)
-        shiftedY = GraphicsUtil.ComputeNextValueAlt(refY, targetY, shiftY, scale, zoom + 0.0, DiagramElement.Theme.PerspectivePower)
+        shiftedY = GraphicsUtil.ComputeNextValue(refY, targetY, shiftY, scale, zoom + 0.0, DiagramElement.Theme.PerspectivePower)
 
         MyBase.UpdateLayout(shiftedX, shiftedY, cellSize, gap, zoom + 0.0, refX, refY, targetX, targetY, shiftX, shiftY, scale)
 

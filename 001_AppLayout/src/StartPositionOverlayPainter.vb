@@ -19,7 +19,7 @@ Public Class StartPositionOverlayPainter
 
         ' The screen position is computed once and shared by all nine cells.
         Dim nextX As Integer = CInt(GraphicsUtil.ComputeNextValue(baseX, pointX, graph.OffsetX, graph.Zoom, graph.Scale, ratio))
-        Dim nextY As Integer = CInt(GraphicsUtil.ComputeNextValueAlt(baseY, pointY, graph.OffsetY, graph.Zoom, graph.Scale, ratio))
+        Dim nextY As Integer = CInt(GraphicsUtil.ComputeNextValue(baseY, pointY, graph.OffsetY, graph.Zoom, graph.Scale, ratio))
 
         cellWidth = graph.GetCellWidth()
         cellHeight = graph.GetCellHeight()
