@@ -502,9 +502,7 @@ Public Class AppSettings
     ''' other one still holds.
     ''' </summary>
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Dim l_obj As AppSettings
-        l_obj = Me.MemberwiseClone()
-        Return l_obj
+        Return Me.MemberwiseClone()
     End Function
     ''' <summary>
     ''' This copies only the text chip and gate chip defaults. The font is shared by reference, not

@@ -161,7 +161,7 @@ Module IconLoader
     Public Function LoadIcon(ByVal File As String, ByVal Which As Integer, ByVal size As Integer) As Icon
 
         ' The file is part of the key, so each file keeps its own icons.
-        Dim key As String = File & "::" & CStr(Which) & "::" & CStr(size)
+        Dim key As String = File & "::" & Which & "::" & size
         If dict.ContainsKey(key) Then
             Return dict(key)
         End If

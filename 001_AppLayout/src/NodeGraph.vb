@@ -324,8 +324,7 @@ Public Class NodeGraph
         rectTop = minRow
 
         ' Width and height count cells inclusively; columns 2 through 5 give a width of 4.
-        Dim bounds As Rectangle = New Rectangle(rectLeft, rectTop, maxColumn - rectLeft + 1, maxRow - rectTop + 1)
-        Return bounds
+        Return New Rectangle(rectLeft, rectTop, maxColumn - rectLeft + 1, maxRow - rectTop + 1)
     End Function
 
     Overloads Sub Layout(ByVal eyeX As Double, ByVal eyeY As Double, ByVal distance As Double, ByRef visited As List(Of NodeGraph), ByVal followFocus As Boolean)

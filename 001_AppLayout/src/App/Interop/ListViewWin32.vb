@@ -40,7 +40,7 @@ Public Class ListViewWin32
             listKind = CType(LVSIL_STATE, IntPtr)
         End If
 
-        ListViewWin32.SendMessage(listView.Handle, CType(LVM_SETIMAGELIST, Integer), listKind, extractor.ImageListHandle)
+        ListViewWin32.SendMessage(listView.Handle, LVM_SETIMAGELIST, listKind, extractor.ImageListHandle)
     End Sub
     ''' <summary>
     ''' Tree views have only normal and state slots, so icon size is not checked here.
@@ -51,7 +51,7 @@ Public Class ListViewWin32
         If useStateList Then
             listKind = CType(TVSIL_STATE, IntPtr)
         End If
-        ListViewWin32.SendMessage(treeView.Handle, CType(TVM_SETIMAGELIST, Integer), listKind, extractor.ImageListHandle)
+        ListViewWin32.SendMessage(treeView.Handle, TVM_SETIMAGELIST, listKind, extractor.ImageListHandle)
     End Sub
 End Class
 End Namespace
