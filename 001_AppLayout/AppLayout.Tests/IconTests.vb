@@ -36,7 +36,7 @@ Public Class IconTests
             Dim text As String = WrittenFile(".txt")
             Dim chip As IconItem = Loaded(text)
             Assert.NotSame(IconResources.FolderIcon, chip(32))
-            Assert.Contains(chip(32), IconResources.ThumbnailCache.Values)
+            Assert.Contains(chip(32), DiagramElement.Theme.ThumbnailCache.Values)
             Dim other As String = WrittenFile(".txt")
             Assert.Same(chip(32), Loaded(other)(32))
         End Using
@@ -47,7 +47,7 @@ Public Class IconTests
         Using host As TrayHost = Running.Start()
             Dim program As String = WrittenFile(".exe")
             Dim chip As IconItem = Loaded(program)
-            Assert.DoesNotContain(chip(32), IconResources.ThumbnailCache.Values)
+            Assert.DoesNotContain(chip(32), DiagramElement.Theme.ThumbnailCache.Values)
         End Using
     End Sub
 

@@ -223,7 +223,7 @@ Public Class IconItem
 
         Bitmaps = New List(Of Bitmap)
 
-        Dim displayName = CStr(GraphicsUtil.GetFileNameForDisplay(path, IconResources.CaptionDefaultType))
+        Dim displayName = CStr(GraphicsUtil.GetFileNameForDisplay(path, Theme.CaptionDefaultType))
 
         InitializeItem(path, displayName, GraphicsUtil.NodeKind.e子アイテムを展開しない)
     End Sub
@@ -237,7 +237,7 @@ Public Class IconItem
 
         Bitmaps = New List(Of Bitmap)
 
-        Dim displayName = CStr(GraphicsUtil.GetFileNameForDisplay(path, IconResources.CaptionDefaultType))
+        Dim displayName = CStr(GraphicsUtil.GetFileNameForDisplay(path, Theme.CaptionDefaultType))
 
         InitializeItem(path, displayName, kind)
     End Sub
@@ -307,7 +307,7 @@ Public Class IconItem
         ' The large thumbnail is sized by BitmapThumbnailMaxSize, while the large shell icon is 256.
         If LargeIconPath <> "" AndAlso
            UseLargeIcon AndAlso
-           Not TryLoadImageFile(LargeIconPath, IconResources.BitmapThumbnailMaxSize) Then LoadShellIcon(LargeIconPath, 256)
+           Not TryLoadImageFile(LargeIconPath, Theme.BitmapThumbnailMaxSize) Then LoadShellIcon(LargeIconPath, 256)
 
         ' If every size was skipped or failed, the FolderIcon placeholder keeps the list from being
         ' empty.
@@ -418,10 +418,10 @@ Public Class IconItem
             ' Extensions listed in LinkExtensions never read or fill the cache, so each such file
             ' gets its own extracted icon. All other extensions share one bitmap per size mode and
             ' extension.
-            If Not IconResources.LinkExtensions.ContainsKey(System.IO.Path.GetExtension(path).ToLower) AndAlso
-               IconResources.ThumbnailCache.ContainsKey(iKey) Then
+            If Not Theme.LinkExtensions.ContainsKey(System.IO.Path.GetExtension(path).ToLower) AndAlso
+               Theme.ThumbnailCache.ContainsKey(iKey) Then
 
-                Bitmaps.Add(IconResources.ThumbnailCache(iKey))
+                Bitmaps.Add(Theme.ThumbnailCache(iKey))
 
                 Exit Sub
             End If
@@ -429,10 +429,10 @@ Public Class IconItem
             Using f As New ShellIconExtractor(sp)
                 Bitmaps.Add(f.GetIcon(f.AddIcon(path)).ToBitmap)
 
-                If Not IconResources.LinkExtensions.ContainsKey(System.IO.Path.GetExtension(path).ToLower) Then
+                If Not Theme.LinkExtensions.ContainsKey(System.IO.Path.GetExtension(path).ToLower) Then
                     ' From here the bitmap belongs to the cache, and ReleaseBitmaps will leave it
                     ' undisposed.
-                    IconResources.ThumbnailCache.Add(iKey, Bitmaps(Bitmaps.Count - 1))
+                    Theme.ThumbnailCache.Add(iKey, Bitmaps(Bitmaps.Count - 1))
                 End If
             End Using
         Catch ex As Exception
@@ -453,7 +453,7 @@ Public Class IconItem
             ' Bitmaps in the ThumbnailCache and the FolderIcon fallback are shared by many items, so
             ' only bitmaps this item owns are disposed.
             If i IsNot IconResources.FolderIcon AndAlso
-               Not IconResources.ThumbnailCache.ContainsValue(i) Then
+               Not Theme.ThumbnailCache.ContainsValue(i) Then
                 i.Dispose()
             End If
 
@@ -634,7 +634,7 @@ Public Class IconItem
         ' Bounds.Width / Size.Width / 6 long, so width 120 with a Size.Width of 2 gives 10 pixels.
         ' The bottom corners use the width for their vertical leg too.
         Dim points(2) As Point
-        Dim bg As Color = IconResources.ExtendFolderSymbolColor
+        Dim bg As Color = Theme.ExtendFolderSymbolColor
 
         With points(0)
             .X = Bounds.X

@@ -1,9 +1,7 @@
 ''' <summary>
-''' What chips draw with, read from the shared settings (DiagramElement.Theme): the stock bitmaps,
-''' the caption kind, the thumbnail size, the extensions that get an icon of their own, the icon
-''' cache and the folder corner colour. A stock bitmap the settings don't hold yet is a plain
-''' grey placeholder (the blank one stays empty), kept in the settings so that their Dispose
-''' frees it.
+''' The stock bitmaps chips draw with, read from the shared settings (DiagramElement.Theme). A
+''' stock bitmap the settings don't hold yet is a plain grey placeholder (the blank one stays
+''' empty), kept in the settings so that their Dispose frees it.
 ''' </summary>
 Public Class IconResources
 
@@ -67,36 +65,6 @@ Public Class IconResources
     Public Shared ReadOnly Property VanishIcon As Bitmap
         Get
             Return Stock(Function(s) s.VanishIcon, Sub(s, b) s.VanishIcon = b)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property CaptionDefaultType As AppSettings.CaptionKind
-        Get
-            Return DiagramElement.Theme.CaptionDefaultType
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property BitmapThumbnailMaxSize As Integer
-        Get
-            Return DiagramElement.Theme.BitmapThumbnailMaxSize
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LinkExtensions As Dictionary(Of String, String)
-        Get
-            Return DiagramElement.Theme.LinkExtensions
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property ThumbnailCache As Dictionary(Of String, Bitmap)
-        Get
-            Return DiagramElement.Theme.ThumbnailCache
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property ExtendFolderSymbolColor As Color
-        Get
-            Return DiagramElement.Theme.ExtendFolderSymbolColor
         End Get
     End Property
 End Class
