@@ -69,16 +69,6 @@ Partial Public Class ConfigMainForm
 
     Public Property LayerSetDocument As SettingsStore
 
-    ''' <summary>The shared settings, MainFormBase.App, under the name the editor reads them by.</summary>
-    Public Property AppConfig As AppSettings
-        Get
-            Return App
-        End Get
-        Set(ByVal value As AppSettings)
-            App = value
-        End Set
-    End Property
-
     ''' <summary>その時にユーザーが何をしているかを返す</summary>
     Private Function _GetNowForm() As EditMode
         ' Checked in this order, so if several flags are set, gate-link selection wins over
@@ -107,8 +97,8 @@ Partial Public Class ConfigMainForm
     End Sub
     ''' <summary>背景色とタイトルを更新してサイズを合わせ、レイヤー画面が見えてなかったら表示する</summary>
     Private Sub _SetActive()
-        Me.BackgroundPanel.BackColor = AppConfig.BackgroundColor
-        Me.Text = "編集画面 <" & AppConfig.LayerSetFile & ">"
+        Me.BackgroundPanel.BackColor = App.BackgroundColor
+        Me.Text = "編集画面 <" & App.LayerSetFile & ">"
         Me._SetSize()
 
         ' The layer window is shown owned by this form, and the tree bound to the document, only
@@ -160,13 +150,13 @@ Partial Public Class ConfigMainForm
             Me.SauseClipboard = Nothing
         End If
 
-        ' AppConfig is saved before the layer set, so it is written even when no layer set file is
+        ' App is saved before the layer set, so it is written even when no layer set file is
         ' chosen.
-        AppConfig.SaveToFile()
+        App.SaveToFile()
 
         ' With no file name yet, the user is asked once. Cancelling leaves LayerSetFile empty and
         ' the set unsaved, but the windows are still hidden.
-        If AppConfig.LayerSetFile = "" Then
+        If App.LayerSetFile = "" Then
             MessageBox.Show("レイヤーセットの保存先ファイル名が指定されていません。" & vbNewLine & _
                             "ファイル名を指定してください。", _
                             "保存先ﾚｲﾔｰｾｯﾄﾌｧｲﾙの指定", _
@@ -180,11 +170,11 @@ Partial Public Class ConfigMainForm
             Me.LayerSetSaveDialog.Filter = "ﾚｲﾔｰｾｯﾄﾌｧｲﾙ(*.lys)|*.lys|All files (*.*)|*.*"
             Me.LayerSetSaveDialog.Title = "新規ﾚｲﾔｰｾｯﾄの保存先"
             If Me.LayerSetSaveDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                AppConfig.LayerSetFile = Me.LayerSetSaveDialog.FileName
+                App.LayerSetFile = Me.LayerSetSaveDialog.FileName
             End If
         End If
-        If AppConfig.LayerSetFile <> "" Then
-            Me.LayerSetDocument.SaveFile(AppConfig.LayerSetFile)
+        If App.LayerSetFile <> "" Then
+            Me.LayerSetDocument.SaveFile(App.LayerSetFile)
         Else
             MessageBox.Show("保存先ファイル名が指定されていないと、設定内容を保存できません", "警告", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
@@ -390,7 +380,7 @@ Partial Public Class ConfigMainForm
             e.Effect = Windows.Forms.DragDropEffects.Move
         ElseIf (e.KeyState And CtrlKeyState) = CtrlKeyState Then
             e.Effect = Windows.Forms.DragDropEffects.Copy
-        ElseIf AppConfig.TextChipDefaultCreate Then
+        ElseIf App.TextChipDefaultCreate Then
             e.Effect = Windows.Forms.DragDropEffects.Copy
         Else
             e.Effect = Windows.Forms.DragDropEffects.Move
@@ -648,11 +638,11 @@ Partial Public Class ConfigMainForm
 #Region "Property Operation -- Property操作"
     ''' <summary>ファイルチップを作成</summary>
     Private Overloads Sub CreateFileTip(ByVal FilePath As String, ByVal x As Integer, ByVal y As Integer)
-        Call Me.CreateFileTip(FilePath, x, y, AppConfig.TextChipDefaultCreate)
+        Call Me.CreateFileTip(FilePath, x, y, App.TextChipDefaultCreate)
     End Sub
     Private Overloads Sub CreateFileTip(ByVal FilePath As String, ByVal x As Integer, ByVal y As Integer, ByVal IsCopy As Boolean)
         ' チップを作る
-        Dim ResultFileTip As IconItem = GraphicsUtil.CreateNode(Me.IconLayer.CurrentItem, FilePath, x, y, IsCopy, AppConfig)
+        Dim ResultFileTip As IconItem = GraphicsUtil.CreateNode(Me.IconLayer.CurrentItem, FilePath, x, y, IsCopy, App)
 
         Me.RaiseEffectFinished()
 
@@ -854,8 +844,8 @@ Partial Public Class ConfigMainForm
     ''' <summary>ゲートチップの追加</summary>
     Private Sub _AddGatePullDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GateTipMenuItem.Click
         Dim newGate As GradientShape = New GradientShape()
-        newGate.OutlineColor = AppConfig.GateChipDefaultColor
-        newGate.Figure = AppConfig.GateChipDefaultFigure
+        newGate.OutlineColor = App.GateChipDefaultColor
+        newGate.Figure = App.GateChipDefaultFigure
         newGate.EndPort = Nothing
 
         ' The left-click menu opens only on an empty cell or a link marker, so a node found here
@@ -875,10 +865,10 @@ Partial Public Class ConfigMainForm
     ''' <summary>テキストチップの追加</summary>
     Private Sub _AddTextPullDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextTipMenuItem.Click
         Dim newTextTip As TextOverlay = New TextOverlay()
-        newTextTip.TextFont = AppConfig.TextChipDefaultFont
-        newTextTip.TextColor = AppConfig.TextChipDefaultForeColor
-        newTextTip.OutlineColor = AppConfig.TextChipDefaultBackColor
-        newTextTip.Alignment = AppConfig.TextChipDefaultCreateAlign
+        newTextTip.TextFont = App.TextChipDefaultFont
+        newTextTip.TextColor = App.TextChipDefaultForeColor
+        newTextTip.OutlineColor = App.TextChipDefaultBackColor
+        newTextTip.Alignment = App.TextChipDefaultCreateAlign
 
         newTextTip.Content = "テキストを入力してください"
 
@@ -917,7 +907,7 @@ Partial Public Class ConfigMainForm
     End Sub
     ''' <summary>レイヤーセットを保存する</summary>
     Private Sub _SaveLayerSet(ByVal sender As Object, ByVal e As EventArgs) Handles SaveLayerSetMenuItem.Click
-        Me.LayerSetDocument.SaveFile(AppConfig.LayerSetFile)
+        Me.LayerSetDocument.SaveFile(App.LayerSetFile)
     End Sub
 #End Region
 
@@ -1158,12 +1148,12 @@ Partial Public Class ConfigMainForm
         Me.LayerSetSaveDialog.Title = "新規ﾚｲﾔｰｾｯﾄの保存先"
         ' Cancelling leaves the current set untouched.
         If Me.LayerSetSaveDialog.ShowDialog(Me) = Windows.Forms.DialogResult.Cancel Then Exit Sub
-        AppConfig.LayerSetFile = Me.LayerSetSaveDialog.FileName
+        App.LayerSetFile = Me.LayerSetSaveDialog.FileName
 
         Me.LayerSetDocument.ResetLayers()
         Me.IconLayer.CurrentItem = Me.LayerSetDocument.FirstLayer
 
-        Me.IconLayer.CurrentItem.Scale = AppConfig.InitialZ
+        Me.IconLayer.CurrentItem.Scale = App.InitialZ
 
         Call Me._SetActive()
 
@@ -1177,11 +1167,11 @@ Partial Public Class ConfigMainForm
 
         Me.LayerSetOpenDialog.CheckFileExists = True
         ' The dialog starts in the current file's folder only when that file exists.
-        If File.Exists(AppConfig.LayerSetFile) Then
-            Me.LayerSetOpenDialog.InitialDirectory = Path.GetDirectoryName(AppConfig.LayerSetFile)
+        If File.Exists(App.LayerSetFile) Then
+            Me.LayerSetOpenDialog.InitialDirectory = Path.GetDirectoryName(App.LayerSetFile)
         End If
         Me.LayerSetOpenDialog.Filter = "ﾚｲﾔｰｾｯﾄﾌｧｲﾙ(*.lys)|*.lys|All files (*.*)|*.*"
-        Me.LayerSetOpenDialog.FileName = Path.GetFileName(AppConfig.LayerSetFile)
+        Me.LayerSetOpenDialog.FileName = Path.GetFileName(App.LayerSetFile)
         If Me.LayerSetOpenDialog.ShowDialog(Me) = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
         If Not Me.LayerSetDocument.LoadFile(Me.LayerSetOpenDialog.FileName) Then
@@ -1189,10 +1179,10 @@ Partial Public Class ConfigMainForm
             Exit Sub
         End If
         ' Changed only after a successful load, so a failed load keeps the previous save target.
-        AppConfig.LayerSetFile = Me.LayerSetOpenDialog.FileName
+        App.LayerSetFile = Me.LayerSetOpenDialog.FileName
 
         Me.IconLayer.CurrentItem = Me.LayerSetDocument.FirstLayer
-        Me.IconLayer.CurrentItem.Scale = AppConfig.InitialZ
+        Me.IconLayer.CurrentItem.Scale = App.InitialZ
 
         Call Me._SetActive()
 
@@ -1253,7 +1243,7 @@ Partial Public Class ConfigMainForm
         Me._generalForm = Nothing
 
         Me._generalForm = New SettingsForm()
-        Me._generalForm.ExtraSettings = AppConfig
+        Me._generalForm.ExtraSettings = App
         Me._generalForm.LoadSettingsIntoControls()
         Me._generalForm.ShowModal(Me)
     End Sub
@@ -1263,7 +1253,7 @@ Partial Public Class ConfigMainForm
         Me.DefaultConfigPopup = Nothing
 
         Me.DefaultConfigPopup = New TipDefaultForm()
-        Me.DefaultConfigPopup.Settings = AppConfig
+        Me.DefaultConfigPopup.Settings = App
         Me.DefaultConfigPopup.ShowFor(Me)
     End Sub
     ''' <summary>選択中のチップを最背面へ移動する</summary>
@@ -1277,14 +1267,14 @@ Partial Public Class ConfigMainForm
 
     ''' <summary>全体設定の値が変わった時、画面の色などを反映する</summary>
     Private Sub On_ConfigSet() Handles _generalForm.ValueChanged
-        Me.BackgroundPanel.BackColor = AppConfig.BackgroundColor
-        CType(Me.IconLayer, Form).BackColor = AppConfig.BackgroundColor
+        Me.BackgroundPanel.BackColor = App.BackgroundColor
+        CType(Me.IconLayer, Form).BackColor = App.BackgroundColor
         Me.Refresh()
 
         ' Set through the type name, so these values apply to IconLayerForm as a whole rather than
         ' to this one window.
-        IconLayerForm.FadeFactor = AppConfig.FogDensity
-        IconLayerForm.ShowBackground = AppConfig.GridVisible
+        IconLayerForm.FadeFactor = App.FogDensity
+        IconLayerForm.ShowBackground = App.GridVisible
 
         Me.IconLayer.Invalidate()
     End Sub

@@ -42,7 +42,6 @@ Public Class TrayHost
         Me.Editor = New ConfigMainForm
         Me.Editor.ViewAnchor = New ShortcutLabel
         Me.Editor.LayerSetDocument = Me.Store
-        Me.Editor.AppConfig = Me.Settings
         Me.Editor.SceneNodes = Me.Store.Layers
         Me.Editor.IconLayer.CurrentItem = Me.Store.FirstLayer
         Me.Editor.IconLayer.CurrentItem.Scale = Me.Settings.InitialZ
