@@ -132,7 +132,7 @@ Public Class EditorTests
             Assert.True(Running.Pump(Function() folder.EndPort IsNot Nothing))
             host.OnKeyDown(Nothing, Running.Input(key:=InputConstants.KeyEscape))
             Assert.True(Running.Pump(Function() Not host.Launcher.Visible))
-            host.Tray.ContextMenuStrip.Items(0).PerformClick()
+            Running.OpenEditor(host)
             Dim gate As GradientShape = CType(Layer(host, 0).NodeAt(2, 0), GradientShape)
             ChooseGateLayer(host, gate, folder.EndPort)
             Assert.True(Running.Pump(Function() gate.EndPort Is folder.EndPort))

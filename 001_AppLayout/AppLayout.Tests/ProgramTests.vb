@@ -33,7 +33,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub TheTrayMenuOpensTheEditorOnTheLoadedLayerSet()
         Using host As TrayHost = Running.Start(Running.Tutorial)
-            host.Tray.ContextMenuStrip.Items(0).PerformClick()
+            Running.OpenEditor(host)
             Assert.True(host.Editor.Visible)
             Assert.Same(host.Store, host.Editor.LayerSetDocument)
             Assert.True(host.Store.Layers.Values.Contains(host.Editor.IconLayer.CurrentItem))

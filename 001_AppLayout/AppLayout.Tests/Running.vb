@@ -71,7 +71,7 @@ Public Class Running
     Public Shared Function Launcher() As TrayHost
         Dim host As TrayHost = Start(Tutorial)
         host.OnMouseDown(Nothing, Input(priterex.capture.MouseCapture.MouseButtons.Middle))
-        Pump(Function() host.Launcher.Visible AndAlso host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
+        Pump(Function() host.Launcher.Visible AndAlso host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None AndAlso Form.ActiveForm IsNot Nothing)
         Return host
     End Function
 
@@ -112,10 +112,20 @@ Public Class Running
     ''' <summary>Starts the program on the tutorial and opens the editor from the tray.</summary>
     Public Shared Function Editor() As TrayHost
         Dim host As TrayHost = Start(Tutorial)
-        host.Tray.ContextMenuStrip.Items(0).PerformClick()
-        Pump(Function() host.Editor.Visible AndAlso host.Editor.IconLayer.Visible)
+        OpenEditor(host)
         Return host
     End Function
+
+    ''' <summary>
+    ''' Opens the editor from the tray and runs the message loop until its canvas has painted, which
+    ''' lays out the layers that clicks on the canvas are mapped through.
+    ''' </summary>
+    Public Shared Sub OpenEditor(ByVal host As TrayHost)
+        Dim painted As Boolean = False
+        AddHandler host.Editor.IconLayer.Paint, Sub() painted = True
+        host.Tray.ContextMenuStrip.Items(0).PerformClick()
+        Pump(Function() host.Editor.Visible AndAlso painted)
+    End Sub
 
     ''' <summary>The tutorial layer set the program ships.</summary>
     Public Shared ReadOnly Property Tutorial As String
