@@ -455,6 +455,17 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub TheEditorClosedAndOpenedAgainFromTheTrayShowsItsCanvas()
+        Using host As TrayHost = Running.Editor()
+            host.Editor.Close()
+            Assert.True(Running.Pump(Function() Not host.Editor.Visible))
+            Assert.True(Running.OpenEditor(host))
+            Assert.True(host.Editor.IconLayer.Visible)
+            host.Editor.Hide()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FractionalFontSizesSavedUnderADecimalCommaLoadBackTheSame()
         Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Try

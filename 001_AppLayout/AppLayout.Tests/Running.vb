@@ -118,14 +118,14 @@ Public Class Running
 
     ''' <summary>
     ''' Opens the editor from the tray and runs the message loop until its canvas has painted, which
-    ''' lays out the layers that clicks on the canvas are mapped through.
+    ''' lays out the layers that clicks on the canvas are mapped through. False if it never painted.
     ''' </summary>
-    Public Shared Sub OpenEditor(ByVal host As TrayHost)
+    Public Shared Function OpenEditor(ByVal host As TrayHost) As Boolean
         Dim painted As Boolean = False
         AddHandler host.Editor.IconLayer.Paint, Sub() painted = True
         host.Tray.ContextMenuStrip.Items(0).PerformClick()
-        Pump(Function() host.Editor.Visible AndAlso painted)
-    End Sub
+        Return Pump(Function() host.Editor.Visible AndAlso painted)
+    End Function
 
     ''' <summary>The tutorial layer set the program ships.</summary>
     Public Shared ReadOnly Property Tutorial As String

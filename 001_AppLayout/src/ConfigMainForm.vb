@@ -84,11 +84,14 @@ Partial Public Class ConfigMainForm
         Return EditMode.Normal
     End Function
     ''' <summary>
-    ''' Activate raises Activated, which runs _SetActive and realigns the layer window.
+    ''' Activate raises Activated, which runs _SetActive and realigns the layer window. A form hidden
+    ''' without Deactivate (Mono's hide) still counts as active and raises none, so _SetActive runs
+    ''' here first, and Activate takes activation back from the layer window it shows.
     ''' </summary>
     Public Overrides Sub UpdateClipRegions()
         MyBase.UpdateClipRegions()
         Show()
+        Me._SetActive()
         Activate()
     End Sub
     ''' <summary>アクティブになった時に表示を整える</summary>
@@ -504,8 +507,13 @@ Partial Public Class ConfigMainForm
                 Call Me._RightClickOperation(e)
         End Select
     End Sub
+    ''' <summary>
+    ''' The panel paints once the window manager has placed the shown form, so the layer window is
+    ''' realigned here too; a show's _SetActive can run before that and read the form's old place.
+    ''' </summary>
     Private Sub On_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles BackgroundPanel.Paint
         MyBase.OnPaint(e)
+        Me._SetSize()
     End Sub
 
     ''' <summary>BackgroundPanelの大きさが変わった時、レイヤー画面を合わせる</summary>
