@@ -109,10 +109,14 @@ Public Class Running
         timer.Start()
     End Sub
 
-    ''' <summary>Starts the program on the tutorial and opens the editor from the tray.</summary>
+    ''' <summary>
+    ''' Starts the program on the tutorial, opens the editor from the tray and waits until the window
+    ''' manager has made it the active window, as MainFormBase.OnMouseWheel requires.
+    ''' </summary>
     Public Shared Function Editor() As TrayHost
         Dim host As TrayHost = Start(Tutorial)
         OpenEditor(host)
+        Pump(Function() Form.ActiveForm Is host.Editor)
         Return host
     End Function
 
