@@ -157,18 +157,44 @@ Public Class LauncherTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub TheRingMenusEditCommandOpensTheEditorOnTheChip()
-        Using host As TrayHost = Running.Launcher()
-            Dim folder As DiagramElement = Chip(host, 1, 0)
-            host.Launcher.CurrentState.Focus = folder
+    ''' <summary>
+    ''' A chip on the gate's layer, on the editor's first open or once the editor was opened from the
+    ''' tray and closed on the first layer, which the gate's zoom then leaves far inside: once painted,
+    ''' the canvas shows the chip's cell among others, not the inside of one cell.
+    ''' </summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub TheRingMenusEditCommandOpensTheEditorOnTheChip(ByVal editorOpenedBefore As Boolean)
+        Using host As TrayHost = Running.Launcher(Sub(started)
+                                                      If Not editorOpenedBefore Then Return
+                                                      Running.OpenEditor(started)
+                                                      started.Editor.LayersControl.SelectedItem = started.Store.FirstLayer
+                                                      started.Editor.Close()
+                                                      Running.Pump(Function() Not started.Editor.Visible)
+                                                  End Sub)
+            Dim layer As NodeGraph = host.Store.Layers("20260101000001")
+            Dim file As New IconItem(Running.Tutorial)
+            layer.PlaceNode(file, 1, 1)
+            host.Launcher.CurrentState.Focus = Chip(host, 2, 0)
+            Running.Click(host.Launcher.IconLayer, MouseButtons.Left)
+            Assert.True(Running.Pump(Function() host.Launcher.IconLayer.CurrentItem Is layer AndAlso host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None))
+            layer.Focus = file
             Running.Click(host.Launcher.IconLayer, MouseButtons.Right)
             Dim menu As NodeGraph = host.Launcher.IconLayer.CurrentItem
             Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
             menu.Focus = menu.Values.First(Function(c) c.Text = InputConstants.GotoConfig)
+            Dim painted As Boolean = False
+            AddHandler host.Editor.IconLayer.Paint, Sub() painted = True
             Running.Click(host.Launcher.IconLayer, MouseButtons.Left)
-            Assert.True(Running.Pump(Function() host.Editor.Visible))
-            Assert.Same(folder, host.Editor.IconLayer.CurrentItem.Focus)
+            Assert.True(Running.Pump(Function() host.Editor.Visible AndAlso painted))
+            Assert.Same(file, host.Editor.IconLayer.CurrentItem.Focus)
+            Dim canvas As IconLayerForm = host.Editor.IconLayer
+            Dim topLeft As Point = canvas.ScreenToItem(0, 0)
+            Dim bottomRight As Point = canvas.ScreenToItem(canvas.ClientSize.Width, canvas.ClientSize.Height)
+            Assert.NotEqual(topLeft, bottomRight)
+            Assert.InRange(1, topLeft.X, bottomRight.X)
+            Assert.InRange(1, topLeft.Y, bottomRight.Y)
             host.Editor.Hide()
         End Using
     End Sub

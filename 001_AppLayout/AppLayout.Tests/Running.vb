@@ -67,9 +67,10 @@ Public Class Running
         If Not Application.FilterMessage(m) AndAlso target IsNot Nothing Then target.WindowTarget.OnMessage(m)
     End Sub
 
-    ''' <summary>Starts the program on the tutorial and opens the launcher with its middle-button hot key.</summary>
-    Public Shared Function Launcher() As TrayHost
+    ''' <summary>Starts the program on the tutorial, runs the step given, and opens the launcher with its middle-button hot key.</summary>
+    Public Shared Function Launcher(Optional ByVal before As Action(Of TrayHost) = Nothing) As TrayHost
         Dim host As TrayHost = Start(Tutorial)
+        If before IsNot Nothing Then before(host)
         host.OnMouseDown(Nothing, Input(priterex.capture.MouseCapture.MouseButtons.Middle))
         Pump(Function() host.Launcher.Visible AndAlso host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None AndAlso Form.ActiveForm IsNot Nothing)
         Return host

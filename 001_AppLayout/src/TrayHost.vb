@@ -202,6 +202,9 @@ Public Class TrayHost
 
     ''' <summary>The ring menu's "edit" command opens the editor on that chip.</summary>
     Private Sub OnConfigTipRequested(ByVal chip As DiagramElement) Handles Launcher.ConfigTipRequested
+        ' The editor opens on the chip's layer: the tree that its open rebuilds, and ShowChip, hand
+        ' the editor's current layer's offset and scale on to the layer they select.
+        Me.Editor.IconLayer.CurrentItem = chip.StartPort
         Me.ShowEditor()
         Me.Editor.ShowChip(chip)
     End Sub
