@@ -184,10 +184,7 @@ Public Class LauncherTests
             Dim menu As NodeGraph = host.Launcher.IconLayer.CurrentItem
             Running.Pump(Function() host.Launcher.CurrentEffect.CurrentZoom = DisplaySettings.ZoomLevel.None)
             menu.Focus = menu.Values.First(Function(c) c.Text = InputConstants.GotoConfig)
-            Dim painted As Boolean = False
-            AddHandler host.Editor.IconLayer.Paint, Sub() painted = True
-            Running.Click(host.Launcher.IconLayer, MouseButtons.Left)
-            Assert.True(Running.Pump(Function() host.Editor.Visible AndAlso painted))
+            Assert.True(Running.OpenEditor(host, Sub() Running.Click(host.Launcher.IconLayer, MouseButtons.Left)))
             Assert.Same(file, host.Editor.IconLayer.CurrentItem.Focus)
             Dim canvas As IconLayerForm = host.Editor.IconLayer
             Dim topLeft As Point = canvas.ScreenToItem(0, 0)

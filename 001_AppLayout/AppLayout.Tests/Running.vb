@@ -122,13 +122,14 @@ Public Class Running
     End Function
 
     ''' <summary>
-    ''' Opens the editor from the tray and runs the message loop until its canvas has painted, which
-    ''' lays out the layers that clicks on the canvas are mapped through. False if it never painted.
+    ''' Opens the editor from the tray, or by the step given, and runs the message loop until its canvas
+    ''' has painted, which lays out the layers that clicks on the canvas are mapped through. False if
+    ''' it never painted.
     ''' </summary>
-    Public Shared Function OpenEditor(ByVal host As TrayHost) As Boolean
+    Public Shared Function OpenEditor(ByVal host As TrayHost, Optional ByVal open As Action = Nothing) As Boolean
         Dim painted As Boolean = False
         AddHandler host.Editor.IconLayer.Paint, Sub() painted = True
-        host.Tray.ContextMenuStrip.Items(0).PerformClick()
+        If open Is Nothing Then host.Tray.ContextMenuStrip.Items(0).PerformClick() Else open()
         Return Pump(Function() host.Editor.Visible AndAlso painted)
     End Function
 
